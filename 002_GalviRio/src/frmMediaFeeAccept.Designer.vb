@@ -1,0 +1,132 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMediaFeeAccept
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.btnYes = New System.Windows.Forms.Button()
+        Me.btnNo = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.tmrTimeout = New System.Windows.Forms.Timer(Me.components)
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.lblTheFee = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'btnYes
+        '
+        Me.btnYes.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.btnYes.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnYes.Location = New System.Drawing.Point(88, 400)
+        Me.btnYes.Name = "btnYes"
+        Me.btnYes.Size = New System.Drawing.Size(240, 145)
+        Me.btnYes.TabIndex = 0
+        Me.btnYes.Text = "Yes," & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Accept"
+        Me.btnYes.UseVisualStyleBackColor = False
+        '
+        'btnNo
+        '
+        Me.btnNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.btnNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnNo.Location = New System.Drawing.Point(660, 400)
+        Me.btnNo.Name = "btnNo"
+        Me.btnNo.Size = New System.Drawing.Size(275, 145)
+        Me.btnNo.TabIndex = 0
+        Me.btnNo.Text = "No," & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Cancel"
+        Me.btnNo.UseVisualStyleBackColor = False
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(108, 56)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(815, 76)
+        Me.Label1.TabIndex = 1
+        Me.Label1.Text = "This item has a media charge."
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'tmrTimeout
+        '
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(108, 224)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(815, 162)
+        Me.Label2.TabIndex = 1
+        Me.Label2.Text = "Do you still wish to check out this item?"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 24.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.White
+        Me.Label3.Location = New System.Drawing.Point(88, 624)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(836, 140)
+        Me.Label3.TabIndex = 1
+        Me.Label3.Text = "The DVD unlocker for Media Security will not be enabled until Media Fees have bee" & _
+            "n paid at the end of this transaction."
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lblTheFee
+        '
+        Me.lblTheFee.BackColor = System.Drawing.Color.Transparent
+        Me.lblTheFee.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTheFee.Location = New System.Drawing.Point(108, 132)
+        Me.lblTheFee.Name = "lblTheFee"
+        Me.lblTheFee.Size = New System.Drawing.Size(815, 76)
+        Me.lblTheFee.TabIndex = 1
+        Me.lblTheFee.Text = "$ 0.00"
+        Me.lblTheFee.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'frmMediaFeeAccept
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Cyan
+        Me.BackgroundImage = My.Resources.Resources.gradientblue
+        Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.ClientSize = New System.Drawing.Size(1024, 806)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.lblTheFee)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.btnNo)
+        Me.Controls.Add(Me.btnYes)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "frmMediaFeeAccept"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "PrintReceipt"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents btnYes As System.Windows.Forms.Button
+    Friend WithEvents btnNo As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tmrTimeout As System.Windows.Forms.Timer
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblTheFee As System.Windows.Forms.Label
+End Class

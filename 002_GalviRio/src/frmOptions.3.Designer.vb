@@ -1,0 +1,55 @@
+Partial Class frmOptions
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSecurityAdmin As System.Windows.Forms.TextBox
+    Friend WithEvents txtSecurityUtil As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Passwords As System.Windows.Forms.GroupBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents btnEdit As System.Windows.Forms.Button
+    Friend WithEvents grpAutoShutdown As System.Windows.Forms.GroupBox
+    Friend WithEvents Receipts As System.Windows.Forms.TabPage
+    Friend WithEvents rbLogoTop As System.Windows.Forms.RadioButton
+    Friend WithEvents cbReceiptLogo As System.Windows.Forms.CheckBox
+    Friend WithEvents rbLogoBottom As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtReceiptTop1 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtReceiptBottom4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptBottom3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptBottom2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptBottom1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptTop4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptTop3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptTop2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents tmrChange As System.Windows.Forms.Timer
+    Friend WithEvents ReceiptCheckIn As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtReceiptBottom4_CI As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptBottom3_CI As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptBottom2_CI As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptBottom1_CI As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox19 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtReceiptTop4_CI As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptTop3_CI As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptTop2_CI As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptTop1_CI As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
+    Friend WithEvents cbReceiptLogo_CI As System.Windows.Forms.CheckBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents rbLogoTop_CI As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLogoBottom_CI As System.Windows.Forms.RadioButton
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents btnReceiptCIsame As System.Windows.Forms.Button
+    Friend WithEvents cbSIPTimeOut As System.Windows.Forms.ComboBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbReceipt_Yes As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmOptions
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnFeesScrollDown As System.Windows.Forms.Button
+    Friend WithEvents grpMediaFees As System.Windows.Forms.GroupBox
+    Friend WithEvents btnAddMediaFee As System.Windows.Forms.Button
+    Friend WithEvents btnRemoveMediaFee As System.Windows.Forms.Button
+    Friend WithEvents grpMediaUpDn As System.Windows.Forms.GroupBox
+    Friend WithEvents btnMoveFeeDown As System.Windows.Forms.Button
+    Friend WithEvents btnMoveFeeUp As System.Windows.Forms.Button
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents clmLookIn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents clmFind As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents clmPrice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Comment As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Payment As System.Windows.Forms.TabPage
+    Friend WithEvents chkPaymentCoinEnabled As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox34 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkPaymentAcceptCredit As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMediaFeesEnabled As System.Windows.Forms.CheckBox
+    Friend WithEvents CaseOpener As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox35 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkCaseOpenerDuringCheckout As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCaseOpenerAfterPayment As System.Windows.Forms.CheckBox
+    Friend WithEvents chkTouchDisabled As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox36 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAutoReporting As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDiagnosticReportCopy As System.Windows.Forms.CheckBox
+    Friend WithEvents txtDiagnosticReportEmail As System.Windows.Forms.TextBox
+    Friend WithEvents Label68 As Label
+    Friend WithEvents Label69 As Label
+    Friend WithEvents grpTiming As GroupBox
+    Friend WithEvents btnSelCheckOutTimer As Button
+    Friend WithEvents lblCheckOutTimer As Label
+    Friend WithEvents chkDesensitizerDoublePass As CheckBox
+    Friend WithEvents btnEditPatron As Button
+    Friend WithEvents chkCaseOpenerAlways As CheckBox
+    Friend WithEvents chkDesensitizerNoDesensitizer As CheckBox
+    Friend WithEvents rbilsTLC As RadioButton
+    Friend WithEvents chkFineDetails As CheckBox
+    Friend WithEvents grpAssociatedItems As GroupBox
+    Friend WithEvents chkAssociatedItems As CheckBox
+    Friend WithEvents txtReceiptBottom6 As TextBox
+    Friend WithEvents txtReceiptTop6 As TextBox
+    Friend WithEvents chkPaymentDonateButton As CheckBox
+    Friend WithEvents rbilsAleph500 As RadioButton
+    Friend WithEvents GroupBox37 As GroupBox
+    Friend WithEvents Label71 As Label
+    Friend WithEvents chkBarcodePatronIDvalidationEnable As CheckBox
+    Friend WithEvents btnEditBarcode As Button
+    Friend WithEvents txtBarcodePatronIDprefix As TextBox
+    Friend WithEvents chkBarcodePatronIDshowerr As CheckBox
+    Friend WithEvents GroupBox38 As GroupBox
+    Friend WithEvents txtBarcodeItemIDprefix As TextBox
+    Friend WithEvents chkBarcodeItemIDshowerr As CheckBox
+    Friend WithEvents chkBarcodeItemIDvalidationEnable As CheckBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmOptions
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents txtOfflineEmail As System.Windows.Forms.TextBox
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents btnOfflineEdit As System.Windows.Forms.Button
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents rbilsAGentVERSO As System.Windows.Forms.RadioButton
+    Friend WithEvents rbilsVoyager As System.Windows.Forms.RadioButton
+    Friend WithEvents trkVolumeMaximum As System.Windows.Forms.TrackBar
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents lblVolumeMaximum As System.Windows.Forms.Label
+    Friend WithEvents grpHolds As System.Windows.Forms.GroupBox
+    Friend WithEvents chkHoldsNotify As System.Windows.Forms.CheckBox
+    Friend WithEvents rbilsKoha As System.Windows.Forms.RadioButton
+    Friend WithEvents grpCheckinButtons As System.Windows.Forms.GroupBox
+    Friend WithEvents chkCheckinButtonMain As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBarcodeDemoItems As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAutomaticUpdates As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox39 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkMyAcctButton As System.Windows.Forms.CheckBox
+    Friend WithEvents chkHideVolumeControlCheckout As System.Windows.Forms.CheckBox
+    Friend WithEvents chkHideVolumeControlMain As System.Windows.Forms.CheckBox
+    Friend WithEvents rbilsWorldShare As System.Windows.Forms.RadioButton
+    Friend WithEvents rbilsSierra As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox40 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkBlockOverdue As System.Windows.Forms.CheckBox
+    Friend WithEvents rbilsAtriuum As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox41 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtEmailServer As System.Windows.Forms.TextBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents txtEmailPort As System.Windows.Forms.TextBox
+    Friend WithEvents txtEmailPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtEmailUserName As System.Windows.Forms.TextBox
+    Friend WithEvents BlueLine1 As GalviRio.BlueLine
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents txtEmailTestDest As System.Windows.Forms.TextBox
+    Friend WithEvents btnTestEmail As System.Windows.Forms.Button
+    Friend WithEvents GroupBox42 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbReceiptEmail_UserDecides As System.Windows.Forms.RadioButton
+    Friend WithEvents rbReceiptEmail_No As System.Windows.Forms.RadioButton
+    Friend WithEvents rbReceiptEmail_Yes As System.Windows.Forms.RadioButton
+    Friend WithEvents lblEmailStatus As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents txtEmailBcc As System.Windows.Forms.TextBox
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents grpColor As System.Windows.Forms.GroupBox
+    Friend WithEvents radDispColorRoyalRed As System.Windows.Forms.RadioButton
+    Friend WithEvents radDispColorBlue As System.Windows.Forms.RadioButton
+    Friend WithEvents radDispColorDarkGreen As System.Windows.Forms.RadioButton
+End Class
