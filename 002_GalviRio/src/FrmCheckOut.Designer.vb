@@ -50,7 +50,7 @@ Partial Class FrmCheckOut
         Me.btnDonePay = New GalviRio.BlueButton()
         Me.btnDoneNew = New GalviRio.BlueButton()
         Me.cmdItemEntry = New GalviRio.LangSel2()
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.VerSep1 = New GalviRio.VerSep()
         Me.lblKeyEcho = New System.Windows.Forms.Label()
         Me.TmrBlink = New System.Windows.Forms.Timer(Me.components)
@@ -441,7 +441,7 @@ Partial Class FrmCheckOut
     Friend WithEvents dPrice As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents lblOfflineDueDate As System.Windows.Forms.Label
     Friend WithEvents BtnMyAccount1 As GalviRio.btnMyAccount
-    Friend WithEvents UcLine1 As GalviRio.HorSep
+    Friend WithEvents UcLine1 As GalviRio.BlueLine
     Friend WithEvents VerSep1 As GalviRio.VerSep
     Friend WithEvents lblKeyEcho As System.Windows.Forms.Label
     Friend WithEvents TmrBlink As System.Windows.Forms.Timer

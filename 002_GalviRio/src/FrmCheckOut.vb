@@ -1190,7 +1190,7 @@ Public Class FrmCheckOut
                     DisplayError(Errors.Detuning)
                     Player.URL = MediaFolder + "vid_detuninglabel.wmv"
                     Player.Ctlcontrols.play()
-                    PrintLabel.af(Title, DateDue)
+                    PrintLabel.PrintDueLabel(Title, DateDue)
                     Language.Sound(Language.LangID, "070_sticker")
                 End If
             End If
@@ -2013,7 +2013,7 @@ Public Class FrmCheckOut
 
         ' Check if Money on Hand from Merch Purchase did not come out to deposit total and unlock cases. If so, go back.
         'Merch Item Purchase can take this path
-        If FrmCoin.checkOut > 0 Then
+        If frmCoin("checkOut") > 0 Then
             FrmPayCash.CheckOutCompleteMoneyOnHand()
             TimersStopForScreenExit()
             Exit Sub

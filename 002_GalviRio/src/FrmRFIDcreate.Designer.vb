@@ -74,7 +74,7 @@ Partial Class frmRFIDcreate
         Me.LineShape7 = New Microsoft.VisualBasic.PowerPacks.LineShape()
         Me.LineShape8 = New Microsoft.VisualBasic.PowerPacks.LineShape()
         Me.LineShape9 = New Microsoft.VisualBasic.PowerPacks.LineShape()
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.GrpStep1.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.grpDetail.SuspendLayout()
@@ -677,7 +677,7 @@ Partial Class frmRFIDcreate
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents UcLine1 As GalviRio.HorSep
+    Friend WithEvents UcLine1 As GalviRio.BlueLine
     Friend WithEvents tmrResponse As System.Windows.Forms.Timer
     Friend WithEvents lblPrompt As System.Windows.Forms.Label
     Friend WithEvents btnDone As System.Windows.Forms.Button

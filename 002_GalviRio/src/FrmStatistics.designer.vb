@@ -44,7 +44,7 @@ Partial Class FrmStatistics
         Me.lblStart = New System.Windows.Forms.Label()
         Me.lblEnds = New System.Windows.Forms.Label()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -349,7 +349,7 @@ Partial Class FrmStatistics
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents UcLine1 As GalviRio.HorSep
+    Friend WithEvents UcLine1 As GalviRio.BlueLine
     Friend WithEvents tmrResponse As System.Windows.Forms.Timer
     Friend WithEvents lblPrompt As System.Windows.Forms.Label
     Friend WithEvents btnDone As System.Windows.Forms.Button

@@ -169,7 +169,7 @@ Public Class FrmUpdateGet
         End Select
     End Sub
     Public Sub AutomaticUpdateCheck()
-        If Not Options.AutomaticUpdates Then Exit Sub
+        If Not Opt.Options.AutomaticUpdates Then Exit Sub
         Dim lastautofname As String = DataFolder & "LastAutomaticUpdate.txt"
         Static updatecounter As Double = 0
         Static lastautoupdatedate As String = ""

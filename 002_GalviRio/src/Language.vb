@@ -6,7 +6,7 @@ Imports System.Media
 Module Language
     Private Const MessMax As Integer = 100
     ''' <summary>
-    ''' Indices 0 to 100; index 0 is never used. Slots 57 to 70 and 73 to 100 stay empty unless the
+    ''' Indices 0 to 100; index 0 is never used. Slots 57 to 70 and 79 to 100 stay empty unless the
     ''' ini file fills them.
     ''' </summary>
     Public Mess(MessMax) As String
@@ -122,6 +122,12 @@ Module Language
         Mess(56) = "Please see the circulation desk to check out this item."
         Mess(71) = "Please scan LIBRARY barcode on front of item. (That was the publisher barcode.)"
         Mess(72) = "Please enter your PIN."
+        Mess(73) = "Toy"
+        Mess(74) = "Pass"
+        Mess(75) = "Launch Pass"
+        Mess(76) = "Kit"
+        Mess(77) = "Interlibrary Loan"
+        Mess(78) = "CD-ROM"
 
     End Sub
 

@@ -110,6 +110,13 @@ Module Master
         Zensadex = 29
         MelveTro = 30
         RalvoTro = 31
+        VelmeZoBraridex = 32
+        VelmeZoLanvozo = 33
+        Bitterroot = 34
+        WestGarderio = 35
+        ' The card-parsing rules name the two VelmeZo units by their university's name.
+        SynevelUnivBraridex = VelmeZoBraridex
+        SynevelUnivLanvozo = VelmeZoLanvozo
     End Enum
 
     ''' <summary>

@@ -132,25 +132,25 @@ Module PrintReceipt
             BoldFont = New Font("Arial", 10, FontStyle.Bold)  ' patron ID font
             ' A blank line before each item, so every item takes four line heights.
             yPos = yPos + printFont.GetHeight(ev.Graphics)
-            s = ReceiptItemTitle.Item(CurrentItem)
+            s = ReceiptItemTitle(CInt(CurrentItem))
             ev.Graphics.DrawString(s, printFont, Brushes.Black, _
                         leftMargin, yPos, New StringFormat())
             yPos = yPos + printFont.GetHeight(ev.Graphics)
-            s = ReceiptItemID.Item(CurrentItem) & "   Due:"
+            s = ReceiptItemID(CInt(CurrentItem)) & "   Due:"
             ev.Graphics.DrawString(s, printFont, Brushes.Black, _
                         leftMargin, yPos, New StringFormat())
             ' compute offset for due date location
             xPos = leftMargin + ev.Graphics.MeasureString(s, printFont).Width
             ' Unparsable due-date text passes through unchanged, which lets the check below see
             ' it.
-            s = Trimdate(ReceiptDueDate.Item(CurrentItem))
+            s = Trimdate(ReceiptDueDate(CInt(CurrentItem)))
             ' Each item overwrites this flag, so the footer note depends only on the last item
             ' printed.
             Offline = (s.ToUpper.Contains("UNAVAILABLE"))
             ev.Graphics.DrawString(s, BoldFont, Brushes.Black, _
                         xPos, yPos, New StringFormat())
             yPos = yPos + printFont.GetHeight(ev.Graphics)
-            s = ReceiptItemType.Item(CurrentItem)
+            s = ReceiptItemType(CInt(CurrentItem))
             ev.Graphics.DrawString(s, printFont, Brushes.Black, _
                         leftMargin, yPos, New StringFormat())
             yPos = yPos + printFont.GetHeight(ev.Graphics)

@@ -57,7 +57,7 @@ Module PrintStatistics
             ev.Graphics.DrawString(s, printFont, Brushes.Black, _
                     leftMargin, yPos, New StringFormat())
             yPos = yPos + printFont.GetHeight(ev.Graphics)
-            s = GetDesc()
+            s = modEmailDiags.GetDesc()
             ev.Graphics.DrawString(s, printFont, Brushes.Black, _
                     leftMargin, yPos, New StringFormat())
             yPos = yPos + printFont.GetHeight(ev.Graphics)
@@ -69,10 +69,10 @@ Module PrintStatistics
             printFont = New Font("Arial", 10)
             printFont2 = New Font("Arial", 10, FontStyle.Bold)
 
-            s = ReceiptItemTitle.Item(CurrentItem)
+            s = ReceiptItemTitle(CInt(CurrentItem))
             ev.Graphics.DrawString(s, printFont, Brushes.Black, _
                    leftMargin, yPos, New StringFormat())
-            s = ReceiptItemID.Item(CurrentItem)
+            s = ReceiptItemID(CInt(CurrentItem))
             ' The ID is drawn in bold at a fixed x of 150, on the same line as the title.
             ev.Graphics.DrawString(s, printFont2, Brushes.Black, _
                    150, yPos, New StringFormat())

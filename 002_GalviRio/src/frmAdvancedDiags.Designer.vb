@@ -89,7 +89,7 @@ Partial Class frmAdvancedDiags
         Me.lblTraySensor = New System.Windows.Forms.Label()
         Me.lblPowerReady = New System.Windows.Forms.Label()
         Me.lblX7DpowerReady = New System.Windows.Forms.Label()
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.Label12 = New System.Windows.Forms.Label()
         Me.lblDLPio = New System.Windows.Forms.Label()
         Me.GroupBox1.SuspendLayout()
@@ -1050,7 +1050,7 @@ Partial Class frmAdvancedDiags
     Friend WithEvents lblTraySensor As System.Windows.Forms.Label
     Friend WithEvents lblPowerReady As System.Windows.Forms.Label
     Friend WithEvents lblX7DpowerReady As System.Windows.Forms.Label
-    Friend WithEvents UcLine1 As GalviRio.HorSep
+    Friend WithEvents UcLine1 As GalviRio.BlueLine
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents lblDLPio As Label
 End Class

@@ -62,7 +62,7 @@ Public Class frmAdvancedDiags
             Case IOmod.TraySensorStatus.ItemPresent
                 lblTraySensor.Text = "Present"
                 lblTraySensor.ForeColor = Color.GreenYellow
-            Case IOmod.TraySensorStatus.NoItem
+            Case IOmod.TraySensorStatus.NoItemPresent
                 lblTraySensor.Text = "No Item"
                 lblTraySensor.ForeColor = Color.DarkGray
         End Select
@@ -691,7 +691,7 @@ L0:
 
     Private Sub BtnTestLabel_Click(sender As Object, e As EventArgs) Handles btnTestLabel.Click
         ' Prints a sample title label dated seven days from today, in MM/dd/yy form.
-        PrintLabel.PrintTitle("Title",
+        PrintLabel.PrintDueLabel("Title",
                    (Format(Now.AddDays(7), "MM/dd/yy")))
     End Sub
 

@@ -48,8 +48,8 @@ Partial Class frmCard
         Me.cmdCardEntry = New GalviRio.LangSel2()
         Me.btnSpanish = New GalviRio.LangCard()
         Me.btnEnglish = New GalviRio.LangCard()
-        Me.HorSep1 = New GalviRio.HorSep()
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.HorSep1 = New GalviRio.BlueLine()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.VerSep1 = New GalviRio.VerSep()
         Me.GrpVideo.SuspendLayout()
         CType(Me.Player, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -355,7 +355,7 @@ Partial Class frmCard
     End Sub
 
     Friend WithEvents lblPrompt As Label
-    Friend WithEvents UcLine1 As HorSep
+    Friend WithEvents UcLine1 As BlueLine
     Friend WithEvents Player As AxWMPLib.AxWindowsMediaPlayer
     Friend WithEvents tmrVideoRepeat As Timer
     Friend WithEvents btnSend As Button
@@ -378,7 +378,7 @@ Partial Class frmCard
     Friend WithEvents btnDonate As YellowButton
     Friend WithEvents BtnCheckin1 As btnCheckin
     Friend WithEvents tmrLangVolumeReset As Timer
-    Friend WithEvents HorSep1 As HorSep
+    Friend WithEvents HorSep1 As BlueLine
     Friend WithEvents VerSep2 As VerSep
     Friend WithEvents lblTestInfo As Label
     Friend WithEvents tmrFocus As Timer

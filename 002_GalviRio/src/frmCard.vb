@@ -385,7 +385,7 @@ Public Class frmCard
         End If
 
         ' turn CHECK IN button on instead of other other langs
-        If Patron.Options.CheckInButtonMain Then
+        If Opt.Patron.Options.CheckInButtonMain Then
             btnDonate.Visible = False
             BtnCheckin1.Visible = True
             BtnCheckin1.Top = btnOtherLang.Top
@@ -423,7 +423,7 @@ Public Class frmCard
         End If
         btnSound.BackgroundImage = My.Resources.SoundOn
 
-        cmdCardEntry.Visible = Patron.Options.CanEnterID
+        cmdCardEntry.Visible = Opt.Patron.Options.CanEnterID
 
         frmOffline.OfflineInProgress = False
 
@@ -646,7 +646,7 @@ Public Class frmCard
         a = a & "AO" & AO & delimiter ' AO Institution ID 
         a = a & "AA" & AA & delimiter ' AA Patron identifier Card id
         ' The PIN is sent in AD only when the site requires a password.
-        If Patron.Options.PasswordRequired Then
+        If Opt.Patron.Options.PasswordRequired Then
             a = a & "AD" & Patron.PIN & delimiter ' AD Patron password 
         End If
 
@@ -677,12 +677,12 @@ Public Class frmCard
         AD = "1111"
         Patron.PIN = ""
         MyState = States.c05_Password
-        If Patron.Options.PasswordRequired Then
+        If Opt.Patron.Options.PasswordRequired Then
             ' Load standard screen (I may not exit password keyed ID
             KeyPadHead = "Please Enter Your PIN"
             lblPrompt.Text = Mess(72) ' Password prompt
             Sound(LangID, "072_pin")
-            If Patron.Options.PasswordType = Patron.passTypes.Numeric Then
+            If Opt.Patron.Options.PasswordType = Opt.Patron.Options.PasswordTypes.Numeric Then
                 frmKeyPad.ShowDialog()
                 If frmKeyPad.DialogResult = DialogResult.OK Then
                     Patron.PIN = KeyPadEntry
@@ -746,7 +746,7 @@ Public Class frmCard
                 If Payment.CoinEnabled Then
                     ' Coins inserted while the card screen is up start a donation right away,
                     ' before any barcode is read on this tick.
-                    If frmCoin.Amt("card") > 0 Then
+                    If frmCoin("card") > 0 Then
                         ' start donation
                         MyState = States.c07_Inactive 'doCardGotFormCheckout
                         GotoFrmDonation()
@@ -865,7 +865,7 @@ Public Class frmCard
                             '            Firstname M Lastname
                             '            Lastname, Firstname Middlename
 
-                            If Patron.Options.HoldsNotify = False Then
+                            If Opt.Patron.Options.HoldsNotify = False Then
                                 ' let here to avoid log noise
                                 HoldsReady = 0
                             End If
@@ -881,7 +881,7 @@ Public Class frmCard
                                     GotoFormOverdue()
                                 ElseIf HoldsReady > 0 Then
                                     GotoFormHoldsReady()
-                                ElseIf Patron.Hasfees And Patron.Options.FineEnabled Then
+                                ElseIf Patron.Hasfees And Opt.Patron.Options.FineEnabled Then
                                     GotoFormFines()
                                 Else
                                     GotoFormCheckOut()
@@ -889,7 +889,7 @@ Public Class frmCard
                             Else
                                 If HoldsReady > 0 Then
                                     GotoFormHoldsReady()
-                                ElseIf Patron.Hasfees And Patron.Options.FineEnabled Then
+                                ElseIf Patron.Hasfees And Opt.Patron.Options.FineEnabled Then
                                     GotoFormFines()
                                 Else
                                     GotoFormCheckOut()

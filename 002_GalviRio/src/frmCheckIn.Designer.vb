@@ -35,7 +35,7 @@ Partial Class frmCheckIn
         Me.tmrResponse = New System.Windows.Forms.Timer(Me.components)
         Me.tmrBarcode = New System.Windows.Forms.Timer(Me.components)
         Me.tmrRemoved = New System.Windows.Forms.Timer(Me.components)
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.grpCheckOut.SuspendLayout()
         CType(Me.dgvItems, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -219,7 +219,7 @@ Partial Class frmCheckIn
 
     End Sub
     Friend WithEvents lblInfo As Label
-    Friend WithEvents UcLine1 As HorSep
+    Friend WithEvents UcLine1 As BlueLine
     Friend WithEvents btnSend As Button
     Friend WithEvents tmrResponse As Timer
     Friend WithEvents lblPrompt As Label

@@ -27,7 +27,7 @@ Partial Class FrmDiags
         Me.lblReportSent = New System.Windows.Forms.Label()
         Me.btnSend = New System.Windows.Forms.Button()
         Me.txtLog = New System.Windows.Forms.TextBox()
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.SuspendLayout()
         '
         'btnDone
@@ -128,7 +128,7 @@ Partial Class FrmDiags
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents UcLine1 As HorSep
+    Friend WithEvents UcLine1 As BlueLine
     Friend WithEvents tmrResponse As System.Windows.Forms.Timer
     Friend WithEvents lblPrompt As System.Windows.Forms.Label
     Friend WithEvents btnDone As System.Windows.Forms.Button

@@ -256,8 +256,8 @@ TRYing:
 
         Dim ErrMsg As String = ""
 
-        DiagsMessage = StatMessage
-        ErrMsg = ReportHome(AutoReport)
+        modEmailDiags.DiagsMessage = StatMessage
+        ErrMsg = modEmailDiags.ReportHome(AutoReport)
         ' ReportHome signals success with an empty string; any other text is shown as the error.
         If ErrMsg = "" Then
             lblReportSent.Text = "The report was sent successfully." & vbCr & "Thank you."

@@ -46,7 +46,7 @@ Partial Class frmDiagsOld
         Me.lblStepLaser = New System.Windows.Forms.Label()
         Me.lbl_IOname = New System.Windows.Forms.Label()
         Me.lbl_IOvalue = New System.Windows.Forms.Label()
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.SuspendLayout()
         '
         'btnDone
@@ -375,7 +375,7 @@ Partial Class frmDiagsOld
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents UcLine1 As GalviRio.HorSep
+    Friend WithEvents UcLine1 As GalviRio.BlueLine
     Friend WithEvents tmrResponse As System.Windows.Forms.Timer
     Friend WithEvents lblPrompt As System.Windows.Forms.Label
     Friend WithEvents btnDone As System.Windows.Forms.Button

@@ -381,7 +381,7 @@ Public Class frmDiagsOld
                 MyState = States._09_SCANNER
 
             Case States._09_SCANNER
-                Call GenerateReport() 'generate a page of report data
+                Call modEmailDiags.GenerateReport() 'generate a page of report data
                 StatMessage &= "Laser Scanner - "
                 If frmNet.LaserTest() = True Then
                     lblLaser.Text = "Okay"
@@ -558,10 +558,10 @@ Public Class frmDiagsOld
         Application.DoEvents()
 
         ' The report takes StatMessage as it stands when sending starts.
-        DiagsMessage = StatMessage 'This is for reporting to GalviRio service
+        modEmailDiags.DiagsMessage = StatMessage 'This is for reporting to GalviRio service
         ' ReportHome returns an empty string on success. Any other text is shown to the user as it
         ' stands.
-        Dim Msg As String = ReportHome(AutoReport)
+        Dim Msg As String = modEmailDiags.ReportHome(AutoReport)
 
         If Msg = "" Then
             lblReportSent.Text = "The report was sent successfully." & vbCr & "Thank you."

@@ -142,7 +142,7 @@ Public Class frmDonationNew
             lblStatus.Text = "Online"
 
             txtTotal.Text = Format(frmCoin.AmountRaw("DonNew 3"), "$ 0.00")
-            PaidSoFar = frmCoin.Debits("Donation New")
+            PaidSoFar = frmCoin("Donation New")
         Else
             lblStatus.Text = "Not Available"
         End If
@@ -154,7 +154,7 @@ Public Class frmDonationNew
     End Sub
 
     Public Sub AcceptDonation()
-        frmCoin.Debit(frmCoin.Debits("donation acc"), 0, True)
+        frmCoin.Debit(frmCoin("donation acc"), 0, True)
 
     End Sub
 
@@ -164,7 +164,7 @@ Public Class frmDonationNew
         If Initializing = True Then Exit Sub
 
         ' Thanks are given only when the amount is positive; otherwise the screen just exits.
-        If frmCoin.Debits("donation new done") > 0 Then
+        If frmCoin("donation new done") > 0 Then
             AcceptDonation()
             Sound(LangID, "051_thankyou")
         End If

@@ -143,7 +143,7 @@ Public Class frmEmulator
             x = x & "AO" & AO & delimiter
             x = x & "AA" & AA & delimiter
             x = x & "CG" & CG & delimiter
-            x = x & "BK" & BK & delimiter
+            x = x & "BK" & modGlobals.BK & delimiter
             send(x)
         End If
     End Sub

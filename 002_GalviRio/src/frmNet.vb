@@ -661,7 +661,7 @@ Public Class frmNet
 
         Dim WeAreOffNow As Boolean = False
         Select Case frmCard.MyState
-            Case frmCard.States.d00_Idle
+            Case frmCard.States.c07_Inactive
                 WeAreOffNow = True
             Case Else
         End Select

@@ -507,7 +507,7 @@ Public Class FrmOffline
         ccTo = ""
         Try
             If Opt.Options.DiagReportCopy Then ccTo = Opt.Options.DiagReportCopyEmail
-            Dim desc As String = GetDesc()
+            Dim desc As String = modEmailOffline.GetDesc()
             Subject = "Offline Transactions " & ComputerID & " " & desc
             Dim body As String = "The following offline transactions were blocked: " & vbCrLf
             For row = 0 To dgv.RowCount - 1
@@ -541,7 +541,7 @@ Public Class FrmOffline
                     body &= "Error: " & ex.Message
                 End Try
             Next
-            ReportHome(False)
+            modEmailOffline.ReportHome(False)
         Catch ex As Exception
         End Try
         Return EmailStatus
@@ -565,7 +565,7 @@ Public Class FrmOffline
                 End Try
             End If
 
-            Dim desc As String = GetDesc()
+            Dim desc As String = modEmailOffline.GetDesc()
 
 
             mail.Subject = "Offline Transactions " & ComputerID & " " & desc

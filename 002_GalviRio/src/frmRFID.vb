@@ -12,6 +12,8 @@ Public Class frmRFID
         Ready = 0
         Busy = 1
         Failed = 2
+        Done = 3
+        Idle = Done
     End Enum
     Public Status As Stati = Stati.Ready
     Public isRFon As Boolean

@@ -58,7 +58,7 @@ Partial Class frmRFIDtest
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.UcLine1 = New GalviRio.HorSep()
+        Me.UcLine1 = New GalviRio.BlueLine()
         Me.grpCheckOut.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.grpDetail.SuspendLayout()
@@ -492,7 +492,7 @@ Partial Class frmRFIDtest
 
     End Sub
     Friend WithEvents lblInfo As System.Windows.Forms.Label
-    Friend WithEvents UcLine1 As GalviRio.HorSep
+    Friend WithEvents UcLine1 As GalviRio.BlueLine
     Friend WithEvents tmrResponse As System.Windows.Forms.Timer
     Friend WithEvents lblPrompt As System.Windows.Forms.Label
     Friend WithEvents grpCheckOut As System.Windows.Forms.GroupBox

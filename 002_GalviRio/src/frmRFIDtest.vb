@@ -475,13 +475,13 @@ Public Class frmRFIDtest
         Dim val As Double = e.KeyValue
 
         Select Case val
-            Case vbKeyEscape
+            Case Keys.Escape
                 End
 
-            Case vbKeyReturn
+            Case Keys.Return
                 frmNet.InsertBarcode(Entry)
 
-            Case vbKeyBack
+            Case Keys.Back
                 If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1)
 
             Case Else

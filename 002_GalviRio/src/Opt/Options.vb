@@ -82,6 +82,11 @@ Module Options
         WorldShare = 12
         Atriuum = 13
         Apollo = 14
+        Insignia = 15
+        Inlex = 16
+        CarlX = 17
+        Workflows = 18
+        ClarityERP = 19
     End Enum
     Public ILS As ILStypes
     Public SIPlogin As String

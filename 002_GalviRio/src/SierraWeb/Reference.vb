@@ -48,7 +48,7 @@ Namespace SierraWeb
             MyBase.New
             ' The endpoint comes from application settings, so changing the setting redirects
             ' every instance built afterwards.
-            Me.Url = Global.GalviRio.My.MySettings.Default.GalviRio_com_iii_zalvozo_PatronIOService
+            Me.Url = Global.GalviRio.My.MySettings.Default.GalviRio_com_iii_escon_PatronIOService
             ' Only a localhost endpoint on port 1024 or above starts out sending the current
             ' Windows identity. The flag stays false so that moving Url away from such an endpoint
             ' later withdraws those credentials.
