@@ -93,7 +93,12 @@ Module modFEUSB
         Dim Mode As Integer = FEUSB_SCAN_FIRST
         Dim para(0) As Byte
         Dim hnd As Integer
-        hnd = FEUSB_ScanAndOpen(Mode, para)
+        Try
+            hnd = FEUSB_ScanAndOpen(Mode, para)
+        Catch ex As DllNotFoundException
+            ' Without the reader's driver there is no reader: the same failure as none found.
+            hnd = -1
+        End Try
         ' Only a positive handle is stored. Zero or a negative result leaves the previous iDevHnd
         ' in place, though the raw value is still returned.
         If hnd > 0 Then
@@ -109,14 +114,22 @@ Module modFEUSB
     Public Function Transmit(cmd As String) As Integer
         ' The length is counted in characters of cmd, and Declare passes the String as ANSI, one
         ' byte per character.
-        Return FEUSB_Transmit(iDevHnd, FEUSB_INTERFACE_OBID_RCI_V2, cmd, Len(cmd))
+        Try
+            Return FEUSB_Transmit(iDevHnd, FEUSB_INTERFACE_OBID_RCI_V2, cmd, Len(cmd))
+        Catch ex As DllNotFoundException
+            Return -1
+        End Try
     End Function
 
     Public Function Receive() As String
         ' Preallocated to 2000 characters because the driver fills a fixed-length buffer; a reply
         ' longer than that cannot fit.
         Dim s As String = Space(2000)
-        Dim n As Integer = FEUSB_Receive(iDevHnd, FEUSB_INTERFACE_OBID_RCI_V2, s, Len(s))
+        Dim n As Integer = -1
+        Try
+            n = FEUSB_Receive(iDevHnd, FEUSB_INTERFACE_OBID_RCI_V2, s, Len(s))
+        Catch ex As DllNotFoundException
+        End Try
         ' A negative count is an error code, so it becomes an empty string. Otherwise only the
         ' first n characters are kept, and 0 yields "".
         If n < 0 Then
@@ -130,12 +143,18 @@ Module modFEUSB
 
     Public Sub Reset()
         ' iDevHnd keeps its value until the next successful ScanAndOpen.
-        FEUSB_CloseDevice(iDevHnd)
+        Try
+            FEUSB_CloseDevice(iDevHnd)
+        Catch ex As DllNotFoundException
+        End Try
     End Sub
     Public Sub SetTimeout(n As Integer)
         ' Sent as decimal text, so 500 becomes "500".
         Dim ss = n.ToString
-        FEUSB_SetDevicePara(iDevHnd, "TIMEOUT", ss)
+        Try
+            FEUSB_SetDevicePara(iDevHnd, "TIMEOUT", ss)
+        Catch ex As DllNotFoundException
+        End Try
     End Sub
 
 End Module
