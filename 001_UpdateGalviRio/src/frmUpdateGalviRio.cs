@@ -136,7 +136,7 @@ namespace UpdateGalviRio
                 case Steps.s05_restart:
                     {
                         var p = new Process();
-                        p.StartInfo.FileName = MainFolder + "galvirio";
+                        p.StartInfo.FileName = MainFolder + "GalviRio.exe";
                         p.Start();
                         ProjectData.EndApp();
                         break;
@@ -191,7 +191,7 @@ namespace UpdateGalviRio
 
                     bool Skip;
                     Skip = false;
-                    if (fi.Name.EndsWith(".pdb"))
+                    if (fi.Name.ToUpper().EndsWith(".PDB"))
                     {
                         Skip = true;
                     }

@@ -199,7 +199,7 @@ Public Class FrmUpdateGet
         'load the update program to auto apply the update.
         If Not FlagFullScreen Then 'do galvirio normally and apply updates.
             Dim ps As New Process
-            ps.StartInfo.FileName = AppFolder & "UpdateGalviRio"
+            ps.StartInfo.FileName = AppFolder & "UpdateGalviRio.exe"
             ps.Start()
             frmNet.EndProgram()
             End
