@@ -50,7 +50,7 @@ Public Class frmEmulator
     ''' after a stamp are found by position, so this pattern's width must not change.
     ''' </summary>
     Public Function FixDate(ByVal tt As Date) As String
-        Return Format(tt, "yyyyMMdd    hhmmss")
+        Return Format(tt, "yyyyMMdd    HHmmss")
     End Function
     Private Sub btnCheckOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckOut.Click
         If dlgCheckout.ShowDialog = Windows.Forms.DialogResult.OK Then
