@@ -57,9 +57,9 @@ Public Class FrmUpdateGet
     Dim downloadoriginaldate As Date = CDate("1/1/07")
     Dim folderlistready As Netstat = Netstat.s0_ready
     Dim filelistready As Netstat = Netstat.s0_ready
-    Dim url1 As String = "http://www.vendor.example/galvirio/updates/"
-    Dim url2 As String = "http://203.0.113.10/galvirio/updates/"
-    Dim url3 As String = "http://192.168.0.51/galvirio/updates/"
+    Dim url1 As String = My.Settings.UpdateUrl1
+    Dim url2 As String = My.Settings.UpdateUrl2
+    Dim url3 As String = My.Settings.UpdateUrl3
     Dim url As String = url1
     Dim failed_lasttime As Boolean = False
 

@@ -66,8 +66,8 @@ Module modEmailDiags
             End If
 
             Dim attachment As System.Net.Mail.Attachment
-            ' A missing galvirio.ini ends in the general catch, and no mail is sent.
-            attachment = New System.Net.Mail.Attachment(DataFolder & "galvirio.ini")
+            ' A missing GalviRio.ini ends in the general catch, and no mail is sent.
+            attachment = New System.Net.Mail.Attachment(IniFilename)
             emessage.Attachments.Add(attachment)
 
             Try
@@ -104,8 +104,8 @@ Module modEmailDiags
 
             End Try
 
-            Dim Server As New SmtpClient("smtpout.secureserver.net")
-            Server.Port = 3535
+            Dim Server As New SmtpClient(My.Settings.SmtpHost)
+            Server.Port = My.Settings.SmtpPortDiags
             Server.Credentials = New System.Net.NetworkCredential("diagnostics@mailer.example", "YOUR_SMTP_PASSWORD")
 
             Server.DeliveryMethod = SmtpDeliveryMethod.Network

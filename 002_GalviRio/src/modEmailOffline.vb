@@ -43,7 +43,7 @@ Module modEmailOffline
 
 
     StatusMsg = ""
-    Status = Busy
+    Status = Stati.Busy
 
     Try
       '---Generate usage report---
@@ -70,9 +70,9 @@ Module modEmailOffline
         message.Subject = Subject
       message.Body = myBody
 
-      Dim client As New SmtpClient("smtpout.secureserver.net")
+      Dim client As New SmtpClient(My.Settings.SmtpHost)
 
-      client.Port = 80
+      client.Port = My.Settings.SmtpPort
       client.Credentials = New System.Net.NetworkCredential("SMTP_USERNAME", "SMTP_PASSWORD")
 
       client.DeliveryMethod = SmtpDeliveryMethod.Network

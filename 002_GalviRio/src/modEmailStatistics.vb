@@ -57,7 +57,7 @@ Module modEmailStatistics
                     ccAddress = New MailAddress(Opt.Statistics.email2)
                     eml.CC.Add(ccAddress)
                 Catch ex As Exception
-                    StatusMsg = "Error copying e-mail to '" + Opt.Options.DiagReportCopyEmail + "' " & ex.Message
+                    StatusMsg = "Error copying e-mail to '" + Opt.Statistics.email2 + "' " & ex.Message
                 End Try
             End If
 
@@ -72,8 +72,8 @@ Module modEmailStatistics
             eml.IsBodyHtml = True
             eml.Body = htmlBody
 
-            Dim SmtpMail As New SmtpClient("smtpout.secureserver.net")
-            SmtpMail.Port = 80
+            Dim SmtpMail As New SmtpClient(My.Settings.SmtpHost)
+            SmtpMail.Port = My.Settings.SmtpPort
             SmtpMail.Credentials = New System.Net.NetworkCredential("reports@kiosk.example", "YOUR_SMTP_PASSWORD")
 
             SmtpMail.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.Network

@@ -62,6 +62,60 @@ Namespace My
                 Return CType(Me("GalviRio_com_galvirio_www_galvirio"), String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("smtpout.secureserver.net")>
+        Public ReadOnly Property SmtpHost() As String
+            Get
+                Return CType(Me("SmtpHost"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("80")>
+        Public ReadOnly Property SmtpPort() As Integer
+            Get
+                Return CType(Me("SmtpPort"), Integer)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("3535")>
+        Public ReadOnly Property SmtpPortDiags() As Integer
+            Get
+                Return CType(Me("SmtpPortDiags"), Integer)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example/galvirio/updates/")>
+        Public ReadOnly Property UpdateUrl1() As String
+            Get
+                Return CType(Me("UpdateUrl1"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://203.0.113.10/galvirio/updates/")>
+        Public ReadOnly Property UpdateUrl2() As String
+            Get
+                Return CType(Me("UpdateUrl2"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://192.168.0.51/galvirio/updates/")>
+        Public ReadOnly Property UpdateUrl3() As String
+            Get
+                Return CType(Me("UpdateUrl3"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
