@@ -44,7 +44,8 @@ Partial Public Class frmOptions
     End Sub
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        GotoFormCard()
+        ' FrmOptions_Closing runs GotoFormCard once.
+        Me.Close()
     End Sub
     Private Sub GotoFormCard()
         ' When the owner is the startup form, this screen only closes and the cursor and card
@@ -129,9 +130,9 @@ Partial Public Class frmOptions
         Application.DoEvents()
         SplashWait.Hide()
 
-        ' Runs after Save, so the cursor visibility applied there uses the DisplayMouse value just
-        ' chosen.
-        GotoFormCard()
+        ' FrmOptions_Closing runs GotoFormCard after Save, so the cursor visibility applied there
+        ' uses the DisplayMouse value just chosen.
+        Me.Close()
     End Sub
     Public Sub SaveTab1_SIP2()
 
@@ -202,53 +203,53 @@ Partial Public Class frmOptions
     End Sub
     Public Sub SaveTab3_Patron()
 
-        Patron.Options.CanEnterID = Me.cbPatronCanEnterID.Checked
-        Patron.Options.CanEnterItem = Me.cbPatronCanEnterItem.Checked
-        Patron.Options.PasswordRequired = Me.chkPasswordRequired.Checked
+        Opt.Patron.Options.CanEnterID = Me.cbPatronCanEnterID.Checked
+        Opt.Patron.Options.CanEnterItem = Me.cbPatronCanEnterItem.Checked
+        Opt.Patron.Options.PasswordRequired = Me.chkPasswordRequired.Checked
 
         ' With neither button checked, PasswordType is left as it was. The same applies to
         ' ErrorMessageType and FineAllowed below.
         If Me.rbPassNumeric.Checked = True Then
-            Patron.Options.PasswordType = Patron.Options.PasswordTypes.Numeric
+            Opt.Patron.Options.PasswordType = Opt.Patron.Options.PasswordTypes.Numeric
         ElseIf Me.rbPassAlpha.Checked = True Then
-            Patron.Options.PasswordType = Patron.Options.PasswordTypes.Alpha
+            Opt.Patron.Options.PasswordType = Opt.Patron.Options.PasswordTypes.Alpha
         End If
 
         If Me.rbErrSpecific.Checked = True Then
-            Patron.Options.ErrorMessageType = Patron.Options.ErrorMessageTypes.Specific
+            Opt.Patron.Options.ErrorMessageType = Opt.Patron.Options.ErrorMessageTypes.Specific
         ElseIf Me.rbErrGeneric.Checked = True Then
-            Patron.Options.ErrorMessageType = Patron.Options.ErrorMessageTypes.Generic
+            Opt.Patron.Options.ErrorMessageType = Opt.Patron.Options.ErrorMessageTypes.Generic
         End If
 
-        Patron.Options.ErrorMessageTimeout = Me.txtErrTimeout.Text
+        Opt.Patron.Options.ErrorMessageTimeout = Me.txtErrTimeout.Text
 
 
-        Patron.Options.FineEnabled = chkFineEnabled.Checked
+        Opt.Patron.Options.FineEnabled = chkFineEnabled.Checked
         If Me.rbFineStop.Checked Then
-            Patron.Options.FineAllowed = Patron.Options.FineAllowedTypes.None
+            Opt.Patron.Options.FineAllowed = Opt.Patron.Options.FineAllowedTypes.None
         ElseIf Me.rbFineOkay.Checked Then
-            Patron.Options.FineAllowed = Patron.Options.FineAllowedTypes.Limited
+            Opt.Patron.Options.FineAllowed = Opt.Patron.Options.FineAllowedTypes.Limited
         End If
 
-        Patron.Options.FineLimit = Me.txtFineLimit.Text
-        Patron.Options.FineDetails = chkFineDetails.Checked
-        Patron.Options.AssociatedItems = chkAssociatedItems.Checked
-        Patron.Options.HoldsNotify = chkHoldsNotify.Checked
-        Patron.Options.BlockOverdue = chkBlockOverdue.Checked
-        Patron.Options.CheckInButtonMain = chkCheckinButtonMain.Checked
+        Opt.Patron.Options.FineLimit = Me.txtFineLimit.Text
+        Opt.Patron.Options.FineDetails = chkFineDetails.Checked
+        Opt.Patron.Options.AssociatedItems = chkAssociatedItems.Checked
+        Opt.Patron.Options.HoldsNotify = chkHoldsNotify.Checked
+        Opt.Patron.Options.BlockOverdue = chkBlockOverdue.Checked
+        Opt.Patron.Options.CheckInButtonMain = chkCheckinButtonMain.Checked
 
-        Patron.Options.MyAcctButton = chkMyAcctButton.Checked
+        Opt.Patron.Options.MyAcctButton = chkMyAcctButton.Checked
 
         ' When the name display is turned off, the first-name and full-name buttons are ignored
         ' and None is stored.
         If Me.cbPatronDisplayName.Checked = False Then
-            Patron.Options.ShowName = Patron.Options.ShowNames.None
+            Opt.Patron.Options.ShowName = Opt.Patron.Options.ShowNames.None
         Else
             ' Any state other than first name only, including no button checked, stores FullName.
             If Me.radPatronFirstNameOnly.Checked = True Then
-                Patron.Options.ShowName = Patron.Options.ShowNames.FirstNameOnly
+                Opt.Patron.Options.ShowName = Opt.Patron.Options.ShowNames.FirstNameOnly
             Else
-                Patron.Options.ShowName = Patron.Options.ShowNames.FullName
+                Opt.Patron.Options.ShowName = Opt.Patron.Options.ShowNames.FullName
             End If
 
         End If
@@ -461,6 +462,7 @@ Partial Public Class frmOptions
         Options.EmailUserName = Me.txtEmailUserName.Text
         Options.EmailPassword = Me.txtEmailPassword.Text
         Options.EmailTestDest = Me.txtEmailTestDest.Text
+        Options.EmailBcc = Me.txtEmailBcc.Text
 
     End Sub
     Public Sub SaveTab9_ReceiptCheckIN()
@@ -515,8 +517,8 @@ Partial Public Class frmOptions
             Options.RFID_AFI_Type = Options.AFI_Types.AFI_None
         End If
 
-        Options.RFID_AFI_OtherCheckIn = Me.txtAFI_IN.Text
-        Options.RFID_AFI_OtherCheckOut = Me.txtAFI_OUT.Text
+        Options.RFID_AFI_OtherCheckIn = Val(Me.txtAFI_IN.Text)
+        Options.RFID_AFI_OtherCheckOut = Val(Me.txtAFI_OUT.Text)
 
     End Sub
     Public Sub SaveTab11_Service()
@@ -524,7 +526,7 @@ Partial Public Class frmOptions
 
         Options.ServerEnabled = Me.chkServerEnable.Checked
         Options.AutomaticUpdates = Me.chkAutomaticUpdates.Checked
-        Options.ServerPort = Me.txtServerPort.Text
+        Options.ServerPort = Val(Me.txtServerPort.Text)
 
 
         Options.DiagAutoReport = Me.chkAutoReporting.Checked
@@ -535,15 +537,15 @@ Partial Public Class frmOptions
 
     Public Sub SaveTab12_Desensitizer()
 
-        Desensitizer.DoublePass = chkDesensitizerDoublePass.Checked
-        Desensitizer.NoDesensitizer = chkDesensitizerNoDesensitizer.Checked
+        Opt.Desensitizer.DoublePass = chkDesensitizerDoublePass.Checked
+        Opt.Desensitizer.NoDesensitizer = chkDesensitizerNoDesensitizer.Checked
 
     End Sub
     Public Sub SaveTab13_Payment()
 
-        Payment.CoinEnabled = chkPaymentCoinEnabled.Checked
-        Payment.CreditCardEnabled = chkPaymentAcceptCredit.Checked
-        Payment.DonateButtonEnabled = chkPaymentDonateButton.Checked
+        Opt.Payment.CoinEnabled = chkPaymentCoinEnabled.Checked
+        Opt.Payment.CreditCardEnabled = chkPaymentAcceptCredit.Checked
+        Opt.Payment.DonateButtonEnabled = chkPaymentDonateButton.Checked
 
     End Sub
 

@@ -62,11 +62,9 @@ Partial Public Class frmOptions
     End Sub
     Sub SaveTab16_CaseOpener()
         'Asset Exchange Case Opener
-        With Opt.CaseOpener
-            .AfterPayment = chkCaseOpenerAfterPayment.Checked
-            .DuringCheckOut = chkCaseOpenerDuringCheckout.Checked
-            .Always = chkCaseOpenerAlways.Checked 'hidden
-        End With
+        Opt.CaseOpener.AfterPayment = chkCaseOpenerAfterPayment.Checked
+        Opt.CaseOpener.DuringCheckOut = chkCaseOpenerDuringCheckout.Checked
+        Opt.CaseOpener.Always = chkCaseOpenerAlways.Checked 'hidden
     End Sub
 
     Sub LoadTab1_SIP2()
@@ -158,15 +156,15 @@ Partial Public Class frmOptions
         chkMyAcctButton.Checked = Opt.Patron.Options.MyAcctButton
         Select Case Opt.Patron.Options.ShowName
             ' The name-style radios are disabled here, but their Checked state is left untouched.
-            Case Patron.Options.ShowNames.None
+            Case Opt.Patron.Options.ShowNames.None
                 cbPatronDisplayName.Checked = False
                 radPatronFirstNameOnly.Enabled = False
                 radPatronFullName.Enabled = False
-            Case Patron.Options.ShowNames.FullName
+            Case Opt.Patron.Options.ShowNames.FullName
                 cbPatronDisplayName.Checked = True
                 radPatronFirstNameOnly.Checked = False
                 radPatronFullName.Checked = True
-            Case Patron.Options.ShowNames.FirstNameOnly
+            Case Opt.Patron.Options.ShowNames.FirstNameOnly
                 cbPatronDisplayName.Checked = True
                 radPatronFirstNameOnly.Checked = True
                 radPatronFullName.Checked = False
@@ -348,6 +346,7 @@ Partial Public Class frmOptions
         txtEmailUserName.Text = Opt.Options.EmailUserName
         txtEmailPassword.Text = Opt.Options.EmailPassword
         txtEmailTestDest.Text = Opt.Options.EmailTestDest
+        txtEmailBcc.Text = Opt.Options.EmailBcc
     End Sub
 
     Sub LoadTab9_ReceiptCheckIN()
@@ -407,27 +406,27 @@ Partial Public Class frmOptions
     End Sub
 
     Sub LoadTab12_Desensitizer()
-        chkDesensitizerDoublePass.Checked = Desensitizer.DoublePass
-        chkDesensitizerNoDesensitizer.Checked = Desensitizer.NoDesensitizer
+        chkDesensitizerDoublePass.Checked = Opt.Desensitizer.DoublePass
+        chkDesensitizerNoDesensitizer.Checked = Opt.Desensitizer.NoDesensitizer
     End Sub
 
     Sub LoadTab13_Payment()
         'Payment devices
-        chkPaymentCoinEnabled.Checked = Payment.CoinEnabled
-        chkPaymentAcceptCredit.Checked = Payment.CreditCardEnabled
-        chkPaymentDonateButton.Checked = Payment.DonateButtonEnabled
+        chkPaymentCoinEnabled.Checked = Opt.Payment.CoinEnabled
+        chkPaymentAcceptCredit.Checked = Opt.Payment.CreditCardEnabled
+        chkPaymentDonateButton.Checked = Opt.Payment.DonateButtonEnabled
     End Sub
 
     Sub LoadTab14_CreditCard()
-        txtAPIlogin.Text = CreditCard.APIloginID
-        txtTransactionKey.Text = CreditCard.TransactionKey
-        txtPostURL.Text = CreditCard.PostURL
-        chkCC_Testmode.Checked = CreditCard.TestMode
+        txtAPIlogin.Text = Opt.CreditCard.APIloginID
+        txtTransactionKey.Text = Opt.CreditCard.TransactionKey
+        txtPostURL.Text = Opt.CreditCard.PostURL
+        chkCC_Testmode.Checked = Opt.CreditCard.TestMode
         'Alternate Account
-        chkCC_UseAlternateAccount.Checked = CreditCard.UseAlternateAccount
-        txtCC_AlternateAPIlogin.Text = CreditCard.AlternateAPIlogin
-        txtCC_AlternateTransactionKey.Text = CreditCard.AlternateTransactionKey
-        txtCC_AlternatePostURL.Text = CreditCard.AlternatePostURL
+        chkCC_UseAlternateAccount.Checked = Opt.CreditCard.UseAlternateAccount
+        txtCC_AlternateAPIlogin.Text = Opt.CreditCard.AlternateAPIlogin
+        txtCC_AlternateTransactionKey.Text = Opt.CreditCard.AlternateTransactionKey
+        txtCC_AlternatePostURL.Text = Opt.CreditCard.AlternatePostURL
     End Sub
 
     ''' <summary>
@@ -436,10 +435,10 @@ Partial Public Class frmOptions
     ''' </summary>
     Sub LoadTab15_MediaFees()
         'Media Fee Setup
-        chkMediaFeesEnabled.Checked = MediaFees.Enabled
+        chkMediaFeesEnabled.Checked = Opt.MediaFees.Enabled
         With dgvMediaFees
             .Rows.Clear()
-            Dim cnt As Integer = MediaFees.Fees.Count
+            Dim cnt As Integer = Opt.MediaFees.Fees.Count
             ' Rows.Insert with a count below 1 throws ArgumentOutOfRangeException, so an empty fee
             ' list must skip the insert and leave the grid with no data rows.
             If cnt >= 1 Then
@@ -447,11 +446,11 @@ Partial Public Class frmOptions
                 ' on rows 0 to cnt-1 being exactly these new rows, which holds because Rows.Clear
                 ' ran just before.
                 .Rows.Insert(0, cnt)
-                For r = 0 To MediaFees.Fees.Count - 1
-                    .Rows(r).Cells(0).Value = MediaFees.Fees(r).Lookin
-                    .Rows(r).Cells(1).Value = MediaFees.Fees(r).Find
-                    .Rows(r).Cells(2).Value = MediaFees.Fees(r).Price
-                    .Rows(r).Cells(3).Value = MediaFees.Fees(r).Comment
+                For r = 0 To Opt.MediaFees.Fees.Count - 1
+                    .Rows(r).Cells(0).Value = Opt.MediaFees.Fees(r).Lookin
+                    .Rows(r).Cells(1).Value = Opt.MediaFees.Fees(r).Find
+                    .Rows(r).Cells(2).Value = Opt.MediaFees.Fees(r).Price
+                    .Rows(r).Cells(3).Value = Opt.MediaFees.Fees(r).Comment
                 Next
             End If
         End With
