@@ -24,4 +24,9 @@ sed -i -e 's#https://escon.iii.com/#http://127.0.0.1:6002/#' \
   -e 's#http://[^<]*/galvirio/updates/#http://127.0.0.1:8081/#' "$bin/GalviRio.exe.config"
 export PATH="$root/stubs/bin:$PATH" MONO_IOMAP=all
 sleep 2
-cd "$bin" && xvfb-run -a "$@" mono GalviRio.exe
+# On a desktop (DISPLAY set) it shows there, else on a virtual screen with a window manager
+# (openbox, if installed): without one, Mono's forms do not get the keyboard after a click.
+cd "$bin"
+if [ -n "${DISPLAY:-}" ]; then mono GalviRio.exe; exit; fi
+xvfb-run -a "$@" bash -c '{ command -v openbox >/dev/null && openbox & } ; exec mono GalviRio.exe'
+

@@ -1,0 +1,54 @@
+Imports System.Net
+Imports System.Net.Sockets
+
+''' <summary>
+''' What the tests share: the stand-in servers started as their own processes, the program's data
+''' folder, and pumping the forms' timers while a job runs.
+''' </summary>
+Public Module TestHost
+    Public ReadOnly RepoRoot As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+
+    Public Function FreePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return port
+    End Function
+
+    ''' <summary>Starts a stand-in from stubs/&lt;name&gt;/bin/Debug with mono and waits for its port.</summary>
+    Public Function StartStandIn(name As String, port As Integer, ParamArray args As String()) As Process
+        Dim exe = Path.Combine(RepoRoot, "stubs", name, "bin", "Debug", name & ".exe")
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & port & " " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Dim p = Process.Start(psi)
+        p.BeginOutputReadLine()
+        p.BeginErrorReadLine()
+        Dim until = Date.Now.AddSeconds(15)
+        Do
+            Try
+                Using c As New TcpClient("127.0.0.1", port)
+                End Using
+                Return p
+            Catch ex As SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Loop While Date.Now < until
+        Throw New TimeoutException(name & " did not start")
+    End Function
+
+    Public Sub StopStandIn(p As Process)
+        If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill()
+    End Sub
+
+    ''' <summary>Runs the message loop (the forms' timers) until done() or the time is up.</summary>
+    Public Function Pump(done As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
+        Dim until = Date.Now.AddSeconds(seconds)
+        Do
+            Application.DoEvents()
+            If done() Then Return True
+            Threading.Thread.Sleep(10)
+        Loop While Date.Now < until
+        Return done()
+    End Function
+End Module
