@@ -1,3 +1,5 @@
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 Imports System.Net
 Imports System.Net.Sockets
 
