@@ -1,7 +1,7 @@
-<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
-
 Imports System.Net
 Imports System.Net.Sockets
+
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' What the tests share: the stand-in servers started as their own processes, the program's data
