@@ -282,10 +282,17 @@ Module IOmod
     End Function
 
     ''' <summary>
-    ''' Always DataNotAvailable; no board is read.
+    ''' Read like X7D_PowerReady: the X7D pin is active low, a False read means an item is present.
     ''' </summary>
     Public Function X7D_TraySensor() As TraySensorStatus
         X7D_TraySensor = TraySensorStatus.DataNotAvailable
+        If FrmDelcom.DelcomX7Dpresent Then
+            If Not FrmDelcom.ReadX7Dpins(FrmDelcom.X7DInputPins.P07_TraySensor) Then
+                X7D_TraySensor = TraySensorStatus.ItemPresent
+            Else
+                X7D_TraySensor = TraySensorStatus.NoItemPresent
+            End If
+        End If
     End Function
 
     ''' <summary>

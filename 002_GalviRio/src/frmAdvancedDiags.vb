@@ -609,6 +609,7 @@ L0:
     End Sub
 
     Private Sub BtnResetPort_Click(sender As Object, e As EventArgs) Handles btnResetPort.Click
+        IOmod.CyclePort()
     End Sub
 
     ''' <summary>

@@ -20,6 +20,7 @@ Public Class frmDelcomX7
 		Seq(6) = "------Y"
 		Seq(7) = "-------"
 		Seq(8) = ""
+		tmrPulse.Interval = 100
 		SeqStart()
 	End Sub
 
@@ -33,7 +34,6 @@ Public Class frmDelcomX7
 		SequenceDone = False
 		SeqGo = True
 		SeqIndex = 0
-		tmrPulse.Interval = 100
 		tmrPulse.Enabled = True
 		' The first step goes out at once instead of after one interval.
 		SeqNext()

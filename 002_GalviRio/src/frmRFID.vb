@@ -427,6 +427,7 @@ Public Class frmRFID
         If DataReady Then
             DataReady = False
             Parse_Inventory(InventoryData)
+            Status = Stati.Done
         End If
     End Sub
 

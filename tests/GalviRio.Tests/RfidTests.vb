@@ -1,0 +1,43 @@
+''' <summary>
+''' The RFID reader driver (frmRFID) with no reader here, its frame check, and the tag memory
+''' layout of RFIDtag.
+''' </summary>
+Public Class RfidTests
+    <Fact>
+    Public Sub Inventory_with_no_reader_fails_and_the_patron_card_poll_idles()
+        Dim f = GalviRio.My.MyProject.Forms
+        Assert.Equal(-1, f.frmRFID.GetInventory())
+        Assert.Equal(GalviRio.frmRFID.Stati.Failed, f.frmRFID.Status)
+        f.FrmRFIDpoll.SetMode(GalviRio.FrmRFIDpoll.Modes.PatronCard)
+        Pump(Function() False, 1)
+        Assert.Equal(GalviRio.frmRFID.Stati.Failed, f.frmRFID.Status)
+        f.FrmRFIDpoll.SetMode(GalviRio.FrmRFIDpoll.Modes.Off)
+        Pump(Function() False, 0.5)
+    End Sub
+
+    <Fact>
+    Public Sub Frame_CRC_is_the_reflected_CCITT_check_and_closes_its_own_frame()
+        Dim rfid = GalviRio.My.MyProject.Forms.frmRFID
+        Assert.Equal(Chr(&H91) & Chr(&H6F), rfid.CRC16("123456789"))
+        Dim frame = Chr(7) & Chr(&HFF) & Chr(&HB0) & Chr(1) & Chr(0)
+        Assert.Equal(Chr(0) & Chr(0), rfid.CRC16(frame & rfid.CRC16(frame)))
+    End Sub
+
+    <Fact>
+    Public Sub Tag_fields_go_to_their_bytes_and_back()
+        Dim t As New GalviRio.RFIDtag With {.TypeOfUsage = GalviRio.RFIDtag.UsageTypes.ForCirculation, .Version = 1,
+            .PartsInItem = 2, .PartNumber = 1, .PrimaryItemID = "31000000000001", .CountryOfLibrary = "US", .OwnerLibrary = "MAIN"}
+        t.ModelToMem()
+        Assert.Equal(Chr(&H11) & Chr(2) & Chr(1) & "31000000000001" & Chr(0) & Chr(0) & "XXUSMAIN", t.Memory.Substring(0, 27))
+        Dim back As New GalviRio.RFIDtag With {.Memory = t.Memory}
+        back.MemToModel()
+        Assert.Equal({1, 2, 1}, {back.Version, back.PartsInItem, back.PartNumber})
+        Assert.Equal(GalviRio.RFIDtag.UsageTypes.ForCirculation, back.TypeOfUsage)
+        Assert.Equal("US", back.CountryOfLibrary)
+        Assert.Equal("MAIN", back.OwnerLibrary)
+        ' The id is read back as a binary number in bytes 13-19 when byte 12 is zero.
+        back.Memory = Chr(&H11) & Chr(1) & Chr(1) & New String(Chr(0), 10) & Chr(0) & Chr(0) & Chr(0) & Chr(0) & Chr(0) & Chr(1) & Chr(2) & New String(Chr(0), 14)
+        back.MemToModel()
+        Assert.Equal("258", back.PrimaryItemID)
+    End Sub
+End Class
