@@ -101,8 +101,15 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
 
         Public Sub New()
             Shapes = New ShapeCollection(Me)
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+            BackColor = Color.Transparent
             Dock = DockStyle.Fill
-            DoubleBuffered = True
+        End Sub
+
+        ' The shapes lie under the other controls of their parent, as drawn shapes do.
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            SendToBack()
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
