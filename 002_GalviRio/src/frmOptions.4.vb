@@ -894,8 +894,9 @@ Partial Public Class frmOptions
         ' (rw = 2): after Remove the rows are A, B, and Insert at 1 gives A, C, B.
         dg.Rows.Remove(tr)
         dg.Rows.Insert(rw - 1, tr)
-        ' The same column is reselected so that repeated Up clicks keep acting on the moved row.
-        dg.Rows(rw - 1).Cells(Cl).Selected = True
+        ' The moved row's cell in the same column becomes current, so repeated Up clicks keep
+        ' acting on the moved row.
+        dg.CurrentCell = dg.Rows(rw - 1).Cells(Cl)
     End Sub
 
     Private Sub BtnMoveFeeDown_Click(sender As Object, e As EventArgs) Handles btnMoveFeeDown.Click
@@ -911,7 +912,7 @@ Partial Public Class frmOptions
         ' the rows are B, C, and Insert at 1 gives B, A, C.
         dg.Rows.Remove(tr)
         dg.Rows.Insert(rw + 1, tr)
-        dg.Rows(rw + 1).Cells(Cl).Selected = True
+        dg.CurrentCell = dg.Rows(rw + 1).Cells(Cl)
 
     End Sub
 
