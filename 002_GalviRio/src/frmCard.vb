@@ -915,7 +915,7 @@ Public Class frmCard
                         ' for some reason
                         ' look for offline patrons ?
                         ' no record of patron, or going way too long
-                        If Options.Offline = Options.ILStypes.None Then
+                        If Options.Offline = Options.OfflineTypes.InformUser Then
                             ' nothing to do--drop out????
                             NetElapsed = 0
                             MyState = States.c01_ScanCard 'doCardSIPIsSupposedToStartOver

@@ -132,6 +132,7 @@ Partial Class frmCheckIn
         Me.dgvItems.RowTemplate.DefaultCellStyle.ForeColor = System.Drawing.Color.Black
         Me.dgvItems.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.White
         Me.dgvItems.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
+        Me.dgvItems.RowTemplate.Height = 24
         Me.dgvItems.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.dgvItems.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvItems.Size = New System.Drawing.Size(986, 472)

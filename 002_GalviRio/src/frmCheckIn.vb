@@ -104,6 +104,11 @@ Public Class frmCheckIn
                 End If
 
             Case States.WaitingSIPinfo
+                PatronTimeElapsed += tmrResponse.Interval
+                If PatronTimeElapsed > PatronTimeout * 1000 Then
+                    GotoFormCard()
+                    Exit Sub
+                End If
                 If FrmNet.SIPreplyReady Then
                     FrmNet.SIPreplyReady = False
                     FrmDatabase.Logsip2(False)
@@ -247,6 +252,7 @@ Public Class frmCheckIn
                 dgvItems.Rows(rc).Cells(DgvColumns.Status).Value = "Done"
             End If
         Next
+        dgvItems.Refresh()
     End Sub
 
     Public Sub ListViewTitle(ByVal bar As String)
@@ -395,7 +401,7 @@ Public Class frmCheckIn
             Case Keys.Escape '27
                 End
             Case Keys.Enter '13
-                If Entry <> "" Then FrmNet.InsertBarcode(Entry)
+                If Entry <> "" Then FrmNet.InsertBarcode(Entry) : Entry = ""
             Case Keys.Back ' 8
                 If Len(Entry) > 0 Then
                     Entry = Mid(Entry, 1, Len(Entry) - 1)

@@ -15,7 +15,8 @@ Public Class frmLanguage
     Private Sub LangButton1_Click1(ByVal sender As GalviRio.LangButton, ByVal e As System.EventArgs) Handles LangButton11.Click, LangButton16.Click, LangButton14.Click, LangButton9.Click, LangButton8.Click, LangButton6.Click, LangButton7.Click, LangButton5.Click, LangButton4.Click, LangButton3.Click, LangButton2.Click, LangButton12.Click, LangButton10.Click, LangButton1.Click
 
         frmCard.Start()
-
+        ' Start has already reset language and volume; its delayed reset would undo the choice.
+        frmCard.tmrLangVolumeReset.Enabled = False
 
         frmCard.Show()
 

@@ -307,6 +307,7 @@ Public Class FrmOffline
             strSQL = "select * from transactions "
             Dim command As New OleDbCommand(strSQL, cn)
             reader = command.ExecuteReader
+            dgv.Rows.Clear()
             Do While reader.Read
                 Dim row As Integer = dgv.RowCount
                 dgv.Rows.Insert(row, 1)
@@ -467,7 +468,7 @@ Public Class FrmOffline
     End Sub
 
     Private Sub BtnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
-
+        frmImport.start()
     End Sub
 
     Private Sub BtnDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDone.Click
@@ -497,7 +498,7 @@ Public Class FrmOffline
 
     Dim EmailStatus As String = ""
     ''' <summary>
-    ''' Fills the shared mail fields (Subject, Sendto, SendFrom, ccTo) and then calls ReportHome.
+    ''' Fills the shared mail fields (Subject, Sendto, SendFrom, ccTo, myBody) and then calls ReportHome.
     ''' </summary>
     Private Function EmailBlocksNewer() As String
         EmailStatus = "Sent Okay"
@@ -541,6 +542,7 @@ Public Class FrmOffline
                     body &= "Error: " & ex.Message
                 End Try
             Next
+            modEmailOffline.myBody = body
             modEmailOffline.ReportHome(False)
         Catch ex As Exception
         End Try

@@ -1,9 +1,8 @@
 Public Class frmTCPserver
 
-    Private Const portNumber As Integer = 8000
     Private TCP2 As System.Net.Sockets.TcpListener
 
-    Private tcpListener As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Any, portNumber)
+    Private tcpListener As System.Net.Sockets.TcpListener
 
     Private ServerStarted As Boolean = False
 
@@ -19,6 +18,7 @@ Public Class frmTCPserver
     End Enum
 
     Private Sub TmrStartStop_Tick(sender As Object, e As EventArgs) Handles tmrStartStop.Tick
+        If ServerStarted AndAlso CType(tcpListener.LocalEndpoint, System.Net.IPEndPoint).Port <> Opt.Options.ServerPort Then StopServer()
         If Opt.Options.ServerEnabled Then
             If Not ServerStarted Then
                 StartServer()
@@ -39,6 +39,7 @@ Public Class frmTCPserver
     Private Sub StartServer()
         ' start TCP listening
         Try
+            tcpListener = New System.Net.Sockets.TcpListener(System.Net.IPAddress.Any, Opt.Options.ServerPort)
             tcpListener.Start()
             tmrGetNewClients.Enabled = True
             tmrGetDisconnected.Enabled = True
@@ -81,7 +82,7 @@ Public Class frmTCPserver
         ' delete all closed connections
         ' check every tmrGetDisconnected.inverval 
         TimeElapsed += tmrGetDisconnected.Interval / 1000.0
-        If TimeElapsed > 300 Then txtLog.Clear()
+        If TimeElapsed > 300 Then txtLog.Clear() : TimeElapsed = 0
         Dim count As Integer = lvConn.Items.Count
         Dim index As Integer = 0
         If count = 0 Then Exit Sub
