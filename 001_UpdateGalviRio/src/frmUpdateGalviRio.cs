@@ -136,7 +136,8 @@ namespace UpdateGalviRio
                 case Steps.s05_restart:
                     {
                         var p = new Process();
-                        p.StartInfo.FileName = MainFolder + "GalviRio.exe";
+                        // Under Mono a backslash left in the path would make the folder above it GalviRio's base.
+                        p.StartInfo.FileName = Path.GetFullPath(MainFolder + "GalviRio.exe");
                         p.Start();
                         ProjectData.EndApp();
                         break;

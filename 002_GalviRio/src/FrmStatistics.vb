@@ -613,7 +613,8 @@ L0:
 
     Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ' The receipt rows are filled in list order. After printing, the screen goes back to the
-        ' card screen.
+        ' card screen. The receipt arrays grow when the report has more rows than they hold.
+        ReDim Preserve ReceiptItemTitle(Math.Max(100, lvRpt.Items.Count)), ReceiptItemID(Math.Max(100, lvRpt.Items.Count))
         For n = 0 To lvRpt.Items.Count - 1
             ReceiptItemTitle(n) = lvRpt.Items(n).Text
             ReceiptItemID(n) = lvRpt.Items(n).SubItems(1).Text

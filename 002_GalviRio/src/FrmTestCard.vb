@@ -65,10 +65,14 @@ Public Class FrmTestCard
     End Sub
 
     Private Sub Test()
-        Using final As New SoundPlayer("C:\Windows\Media\Alarm01.wav")
-            final.load()
-            final.playsync()
-        End Using
+        ' An exception on this thread would end the program, so a missing sound file is passed over.
+        Try
+            Using final As New SoundPlayer("C:\Windows\Media\Alarm01.wav")
+                final.load()
+                final.playsync()
+            End Using
+        Catch ex As Exception
+        End Try
         ' This box opens from the background thread, and only after playback has finished.
         MsgBox("Bye")
     End Sub

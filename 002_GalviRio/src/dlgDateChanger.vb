@@ -75,7 +75,7 @@ Public Class dlgDateChanger
 
     Private Sub dlgDateChanger_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
 
-        Me.Close()
+        Me.Hide()
 
 
     End Sub

@@ -131,7 +131,7 @@ Module modEmailDiags
         Try
             ' This overwrites any previous report file with a fresh copy of usagemaster.mdb. Jet
             ' opens it as a database despite the .txt name.
-            File.Copy(AppFolder & "usagemaster.mdb", DataFolder & reportFile, True)
+            File.Copy(DataFolder & "usagemaster.mdb", DataFolder & reportFile, True)
         Catch ex As Exception
             errText = "Error copying usagemaster.mdb"
             Return errText
