@@ -15,6 +15,7 @@ Public Class StaffTests
     <Fact>
     Public Sub Checkouts_and_a_payment_logged_by_frmDatabase_are_counted_by_Statistics()
         UseDataFolder()
+        Dim coin = Opt.Payment.CoinEnabled
         Opt.Payment.CoinEnabled = True
         f.FrmStatistics.Start()
         Dim before = Report()
@@ -29,6 +30,7 @@ Public Class StaffTests
         f.FrmStatistics.Showit()
         Dim after = Report()
         f.FrmStatistics.Hide()
+        Opt.Payment.CoinEnabled = coin
         Dim cd = " " & FrmStatistics.MediaTypeToString("3")
         Assert.Equal(Val(before("Patrons Served:")) + 1, Val(after("Patrons Served:")))
         Assert.Equal(Val(before("Items:")) + 2, Val(after("Items:")))
@@ -80,6 +82,7 @@ Public Class StaffTests
             Assert.Equal("BLOCKED", f.FrmOffline.GetPatronStatus(id & "1"))
             Assert.Equal("OK", f.FrmOffline.GetPatronStatus(id & "2"))
         Finally
+            Opt.Options.OfflineUseDelinq = False
             File.Delete("C:/delinquent/delinq.")
             Directory.Delete("C:/delinquent")
             Directory.Delete("C:")
