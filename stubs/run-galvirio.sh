@@ -27,6 +27,8 @@ sleep 2
 # On a desktop (DISPLAY set) it shows there, else on a virtual screen with a window manager
 # (openbox, if installed): without one, Mono's forms do not get the keyboard after a click.
 cd "$bin"
-if [ -n "${DISPLAY:-}" ]; then mono GalviRio.exe; exit; fi
-xvfb-run -a "$@" bash -c '{ command -v openbox >/dev/null && openbox & } ; exec mono GalviRio.exe'
+# The stand-ins stay up while GalviRio or the updater runs (a restart or an update starts a new one).
+run='mono GalviRio.exe; while pgrep -f "^[^ ]*mono[^ ]* .*GalviRio[.]exe" >/dev/null; do sleep 2; done'
+if [ -n "${DISPLAY:-}" ]; then bash -c "$run"; exit; fi
+xvfb-run -a "$@" bash -c "{ command -v openbox >/dev/null && openbox & } ; $run"
 
