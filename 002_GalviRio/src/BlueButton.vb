@@ -56,6 +56,7 @@ Public Class BlueButton
             SaveSmallText = lblSmall.Text
             lblSmall.Text = "Processing..."
             lblSmall.Refresh()
+            tmrFeedback.Enabled = True
         End If
     End Sub
 

@@ -207,7 +207,7 @@ Partial Class FrmCheckOut
         Me.dgv.RowTemplate.DefaultCellStyle.ForeColor = System.Drawing.Color.Black
         Me.dgv.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.White
         Me.dgv.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
-        Me.dgv.RowTemplate.Height = 24
+        Me.dgv.RowTemplate.Height = 26
         Me.dgv.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgv.Size = New System.Drawing.Size(778, 299)

@@ -134,7 +134,7 @@ Public Class FrmCheckOut
             End Select
         End If
 
-        OldDoneButtonType = NewDoneButtonType
+        DoneButtonType = NewDoneButtonType
 
     End Sub
     Dim TotalPrice As Decimal = 0
@@ -744,14 +744,18 @@ Public Class FrmCheckOut
             Case States.WaitingSIPcheckin
                 'did it go okay?
                 NetElapsed += tmrMain.Interval
-                ' A check-in timeout is logged as "Timed Out" and the screen returns to waiting
-                ' for an item.
+                ' The reply, or a timeout logged as "Timed Out", returns the screen to waiting for
+                ' an item.
                 If NetElapsed > NetTimeLimit Then
                     NetElapsed = 0
                     frmDatabase.Responselog = "Timed Out"
                     frmDatabase.Logsip2(False)
                     MyState = States.WaitingItem0
                 End If
+                If Not frmNet.SIPreplyReady Then Exit Select
+                frmNet.SIPreplyReady = False
+                frmDatabase.Logsip2(False)
+                MyState = States.WaitingItem0
 
             Case States.Inactive
 
@@ -1357,9 +1361,9 @@ Public Class FrmCheckOut
         grpCheckOut.Text = Language.Mess(21) + " " + dgv.RowCount.ToString
         DisplayAmtDue()
 
-        ' On matching units, the first DVD itype plays the unlock reminder. CaseOpenerNeeded
+        ' At this library, the first DVD itype plays the unlock reminder. CaseOpenerNeeded
         ' limits it to once per patron.
-        If sip.item.item.currentitem.itype.ToUpper = "DVD" And Master.UnitName.ToUpper.Contains("RENLARA") AndAlso Not Patron.CaseOpenerNeeded Then
+        If sip.item.item.currentitem.itype.ToUpper = "DVD" And Master.Library = Master.Libraries.RenlaRa AndAlso Not Patron.CaseOpenerNeeded Then
             Patron.CaseOpenerNeeded = True
             System.Windows.Forms.Application.DoEvents()
             Language.Sound(Language.LangID, "066_remind_unlock")
@@ -1398,7 +1402,7 @@ Public Class FrmCheckOut
                 btnDoneNew.TextSmall = "Pay"
             Else
                 PaymentRequired = False
-                btnDoneNew.Text = "Done"
+                btnDoneNew.TextBig = "Done"
                 btnDoneNew.TextSmall = ""
 
             End If
@@ -1644,7 +1648,7 @@ Public Class FrmCheckOut
         donestring = "Done"
         donestring = Language.Mess(49)
         If donestring = "" Then donestring = "Done"
-        btnDoneNew.Text = donestring
+        btnDoneNew.TextBig = donestring
 
         cardstring = Language.Mess(70)
         If cardstring = "" Then cardstring = "View My Account"

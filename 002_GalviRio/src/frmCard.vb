@@ -259,7 +259,7 @@ Public Class frmCard
 
 
         ' Patrons of this library system may only sign in with a card prefixed by 2114300
-        If Master.UnitName.ToUpper.Contains("DALNETRA") AndAlso Not Entry.StartsWith("2114300") Then
+        If Master.Library = Master.Libraries.Dalnetra AndAlso Not Entry.StartsWith("2114300") Then
             DisplayError(Errors.Account)
             MyState = States.c01_ScanCard
             Sound(LangID, "008_error")
@@ -915,7 +915,7 @@ Public Class frmCard
                         ' for some reason
                         ' look for offline patrons ?
                         ' no record of patron, or going way too long
-                        If Options.Offline = Options.ILStypes.None Then
+                        If Options.Offline = Options.OfflineTypes.InformUser Then
                             ' nothing to do--drop out????
                             NetElapsed = 0
                             MyState = States.c01_ScanCard 'doCardSIPIsSupposedToStartOver
@@ -1327,11 +1327,8 @@ PasswordOK:
         Else
             lblKeyEcho.Text = Entry
         End If
-        ' display the ID being entered
-        ' as we don't know if this is a patron ID, any selection of language
-        ' has to end the entry process
-        If frmOffline.Offline Then
-            Entry = ""
+        ' display the ID being entered; while offline with nothing typed yet, say so
+        If frmOffline.Offline AndAlso Entry = "" Then
             lblKeyEcho.Text = "Connecting please wait..."
         End If
     End Sub

@@ -23,12 +23,11 @@ Public Class frmFines
         tmrTimeout.Enabled = True
         txtTotal.Text = Format(Patron.FeeAmount, "$0.00")
         ' Checkout goes on only when the options allow fines up to the limit. From a checkout in
-        ' progress the fees are paid at Done with the items, so only Exit is offered there.
+        ' progress Exit resumes it, so Continue is not offered there; Pay is offered either way.
         Dim FinesAllowed As Boolean = Opt.Patron.Options.FineAllowed = Opt.Patron.Options.FineAllowedTypes.Limited _
             And Patron.FeeAmount <= Opt.Patron.Options.FineLimit
         btnContinue.Visible = FinesAllowed And Not CheckingOut
         lblPleaseSee.Visible = Not FinesAllowed And Not CheckingOut
-        btnPay.Visible = Not CheckingOut
         dgv.Rows.Clear()
         grpDetails.Visible = Opt.Patron.Options.FineDetails
         If Opt.Patron.Options.FineDetails Then
