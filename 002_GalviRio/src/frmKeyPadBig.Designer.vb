@@ -25,6 +25,7 @@ Partial Class frmKeyPadBig
         'PinSmallv21
         '
         Me.PinSmallv21.BackColor = System.Drawing.Color.White
+        Me.PinSmallv21.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PinSmallv21.Location = New System.Drawing.Point(0, 0)
         Me.PinSmallv21.Name = "PinSmallv21"
         Me.PinSmallv21.Size = New System.Drawing.Size(380, 415)
