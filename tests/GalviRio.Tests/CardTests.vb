@@ -48,14 +48,19 @@ Friend Module Kiosk
     Function StartCardScreen() As Process
         Dim port = FreePort()
         Dim server = StartStandIn("Sip2Server", port, FreePort().ToString())
-        Settings(port)
-        Leave()
-        If Forms.FrmNetSip2.tmrSIP.Enabled Then Forms.FrmNetSip2.Reset() Else Forms.FrmNetSip2.Start(False)
-        Forms.frmCard.Start()
-        Pump(Function() False, 1)
-        Forms.frmNet.SipServerHello()
-        Assert.True(Pump(Function() Forms.frmNet.SIPreplyReady AndAlso Not Forms.FrmOffline.Offline))
-        Return server
+        Try
+            Settings(port)
+            Leave()
+            If Forms.FrmNetSip2.tmrSIP.Enabled Then Forms.FrmNetSip2.Reset() Else Forms.FrmNetSip2.Start(False)
+            Forms.frmCard.Start()
+            Pump(Function() False, 1)
+            Forms.frmNet.SipServerHello()
+            Assert.True(Pump(Function() Forms.frmNet.SIPreplyReady AndAlso Not Forms.FrmOffline.Offline))
+            Return server
+        Catch
+            StopStandIn(server)
+            Throw
+        End Try
     End Function
 
     ''' <summary>Back to the card screen the way each screen leaves, so no screen ticks on.</summary>
