@@ -1,6 +1,7 @@
 ' Stand-in for UsbLibrary's UsbHidPort, the HID reader of the MagTek card swiper, which needs the
 ' Windows HID API. No device arrives by itself; a run or a test hands a card report to
-' FeedReport, and the form's own handlers parse it as they would a real swipe.
+' FeedReport of a port in Registered (the ports a form registered its window with), and the form's
+' own handlers parse it as they would a real swipe.
 Imports System.ComponentModel
 
 Namespace Global.UsbLibrary
@@ -28,7 +29,10 @@ Namespace Global.UsbLibrary
             If container IsNot Nothing Then container.Add(Me)
         End Sub
 
+        Public Shared ReadOnly Registered As New List(Of UsbHidPort)
+
         Public Sub RegisterHandle(handle As IntPtr)
+            If Not Registered.Contains(Me) Then Registered.Add(Me)
         End Sub
 
         Public Sub ParseMessages(ByRef m As System.Windows.Forms.Message)

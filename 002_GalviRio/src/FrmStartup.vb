@@ -82,7 +82,13 @@ Public Class FrmStartup
         Me.Hide()
 
     End Sub
+    ''' <summary>
+    ''' The first installed printer with "Label" in its name, else "" (no due-date labels).
+    ''' </summary>
     Function FindLabelPrinter() As String
+        For Each p As String In Drawing.Printing.PrinterSettings.InstalledPrinters
+            If p.ToUpper.Contains("LABEL") Then Return p
+        Next
         Return ""
     End Function
 

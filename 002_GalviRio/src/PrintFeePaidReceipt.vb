@@ -18,7 +18,11 @@ Module PrintFeePaidReceipt
 	Dim ItemsCheckedOut As Integer = 0
 
 	Sub PrintReceipt()
-		PrintReceipt_NewThread()
+		Try
+			PrintReceipt_NewThread()
+		Catch ex As Exception
+			MessageBox.Show(ex.Message)
+		End Try
 	End Sub
 
 	Sub PrintReceipt_NewThread(
@@ -507,7 +511,7 @@ Module PrintFeePaidReceipt
 		Try
 			Dim AddressFrom As Net.Mail.MailAddress = Nothing
 			AddressFrom = New Net.Mail.MailAddress(Opt.EmailUserName)
-			Dim addressto As New Net.Mail.MailAddress(Opt.EmailTestDest)
+			Dim addressto As New Net.Mail.MailAddress(Patron.Email)
 
 			Dim addresscc As Net.Mail.MailAddress
 
@@ -516,7 +520,7 @@ Module PrintFeePaidReceipt
 			If Opt.EmailBcc <> "" Then
 				' An address that MailAddress rejects skips the Bcc and the message is still sent.
 				Try
-					addresscc = New Net.Mail.MailAddress(Opt.DiagReportCopyEmail)
+					addresscc = New Net.Mail.MailAddress(Opt.EmailBcc)
 					msg.Bcc.Add(addresscc)
 				Catch ex As Exception
 

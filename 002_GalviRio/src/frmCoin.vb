@@ -146,6 +146,8 @@ Partial Public Class frmCoin
 
         If CoinMode = CoinModes.Jamex Then
             FrmCoinJamex.Debit(amt)
+        ElseIf CoinMode = CoinModes.ACS Then
+            frmCoinACS.Debit(amt, MediaFee, Donation)
         End If
 
         WaitForDebit = 10
@@ -224,12 +226,20 @@ Partial Public Class frmCoin
     Private Sub TmrMain_Tick(sender As Object, e As EventArgs) Handles tmrMain.Tick
         If Not Opt.Payment.CoinEnabled Then Exit Sub
 
-        Static DonateTminus5 As Boolean = False
-
-        If Not DonateTminus5 Then
-            DonateTminus5 = True
-            DonateTminus5 = False
+        ' The ACS driver starts once; the mode follows the acceptor that answers.
+        Static Started As Boolean = False
+        If Not Started Then
+            Started = True
+            frmCoinACS.Init()
         End If
+        If frmCoinACS.Online Then
+            CoinMode = CoinModes.ACS
+        ElseIf FrmCoinJamex.Online Then
+            CoinMode = CoinModes.Jamex
+        Else
+            CoinMode = CoinModes.None
+        End If
+        lblDevice.Text = CoinMode.ToString()
     End Sub
 
     Public Sub Log(ByVal a As String)

@@ -82,6 +82,7 @@ Public Class frmInnovative
     Public Sub LookupPatronType(PatronBarcode As String)
 
         lblStatus.Text = "Searching..."
+        Status = "searching"
         Timer1.Enabled = True
         ' Cleared first so a type from an earlier card is not read while this lookup is pending.
         Patrontype = ""
@@ -98,10 +99,12 @@ Public Class frmInnovative
 
     ''' <summary>
     ''' Runs when the search started in LookupPatronType finishes. Only the first field tagged "47"
-    ''' decides: "20" gives "staff", any other value "patron"; with no such field Patrontype stays
-    ''' "".
+    ''' decides: "20" gives "staff", any other value "patron"; with no such field, or when the
+    ''' search failed, Patrontype stays "".
     ''' </summary>
     Private Sub LookupPatron_completed(ByVal sender As Object, ByVal e As SierraWeb.searchPatronsCompletedEventArgs)
+        Status = "done"
+        If e.Error IsNot Nothing Then Exit Sub
         patron = e.Result
         For i As Integer = 1 To patron.patronFields.Length - 1
             If patron.patronFields(i).fieldTag = "47" Then

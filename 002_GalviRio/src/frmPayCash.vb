@@ -15,6 +15,7 @@ Public Class FrmPayCash
     Public TestPayment As Boolean = False
     Public TestPartialPayment As Boolean = False
     Public TestPartialPaymentAmount As Decimal = 0
+    Private TestDeposited As Decimal = 0 ' what FrmTestCard's payment buttons stand for, as coins held
     Private tmrUpdateBusy As Boolean = False
     Private TotalPayment As Decimal = 0
     Private VideoPlayAgain As Boolean = False
@@ -73,8 +74,8 @@ Public Class FrmPayCash
     End Sub
     Public Sub UserExit()
         ' ----------------- user exit - refund all
-        If frmCoin("paycash 1") <> 0 Then ' refund all
-            Dim RefundAmount As Decimal = frmCoin("paycash 2")
+        If frmCoin("paycash 1") + TestDeposited <> 0 Then ' refund all
+            Dim RefundAmount As Decimal = frmCoin("paycash 2") + TestDeposited
             If frmCoin.Debit(CDec(frmCoin("paycash 3")), MediaFeeTotal, False) Then
                 flagPrintReceipt = True
                 RecordPayment("Cash Paid", RefundAmount)
@@ -240,6 +241,8 @@ Public Class FrmPayCash
         TimeElapsed = 0
         tmrTimeout.Enabled = True
         tmrUpdateBusy = False
+        TestDeposited = 0
+        PaidSoFar = 0
         Player.Ctlcontrols.play()
         tmrUpdate.Enabled = True
         tmrVideoRepeat.Enabled = True
@@ -277,9 +280,14 @@ Public Class FrmPayCash
         Else
             btnCheckOut.Visible = False
         End If
-        If frmCoin.Online Then
+        ' Foney Payment deposits the full amount due, Partial Payment its amount once.
+        If TestPayment Then TestDeposited = AmountDue
+        If TestPartialPayment Then TestDeposited += TestPartialPaymentAmount
+        TestPayment = False
+        TestPartialPayment = False
+        If frmCoin.Online Or TestDeposited > 0 Then
             lblStatus.Text = "Online"
-            PaidSoFar = CDbl(frmCoin("paycash update")) ' PaidSoFar = paid amount not needed amount
+            PaidSoFar = CDbl(frmCoin("paycash update")) + TestDeposited ' PaidSoFar = paid amount not needed amount
             txtDeposited.Text = Format((PaidSoFar), "$ 0.00")
             txtDeposited.Refresh()
             If PaidSoFar > 0 Then flagPrintReceipt = True
@@ -291,7 +299,7 @@ Public Class FrmPayCash
             If StillNeeded <= 0 And AmountDue > 0 Then
                 ' fees are paid up, do we need to refund?
                 ' now debit the difference
-                If Not frmCoin.Debit(AmountDue, MediaFeeTotal, False) Then Return
+                If Not frmCoin.Debit(AmountDue, MediaFeeTotal, False) Then tmrUpdateBusy = False : Return
                 Patron.Hasfees = False
                 ' RecordPayment reads AmountDue for its Total line, so it must run before
                 ' AmountDue is cleared.
@@ -483,6 +491,7 @@ Public Class FrmPayCash
             Sound(LangID, "056_see_desk")
             frmDatabase.Logsip2(True)
             Done_Part2(True)
+            Exit Sub
         End If
         If Not frmNet.SIPreplyReady Then Exit Sub
         frmNet.SIPreplyReady = False
@@ -494,7 +503,7 @@ Public Class FrmPayCash
             Sound(LangID, "056_see_desk")
         End If
         frmDatabase.Logsip2(False)
-        Done_Part2()
+        Done_Part2(NinetySix)
     End Sub
 
     Private Sub ChkPayMediaFeesOnly_CheckedChanged(sender As Object, e As EventArgs) Handles chkPayMediaFeesOnly.CheckedChanged

@@ -46,6 +46,10 @@ Public Class frmPayDonateCardPinpad
         If CommandSent = False And TimeElapsed > 0 Then
             CommandSent = True
             frmTechNetepay.EMVsale()
+        ElseIf CommandSent And frmTechNetepay.CurrentState <> frmTechNetepay.States.Ready Then
+            ' The sale's result (approved or declined) ends the screen.
+            GotoFormCard()
+            Exit Sub
         End If
         TimeElapsed += tmrTimeout.Interval / 1000
     End Sub

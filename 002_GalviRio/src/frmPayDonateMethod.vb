@@ -14,7 +14,11 @@ Public Class frmPayDonateMethod
     End Sub
 
     Private Sub btnPayWithCash_Click(sender As Object, e As EventArgs) Handles btnPayWithCash.Click
-
+        tmrTimeout.Enabled = False
+        frmDonationNew.Init()
+        frmDonationNew.Show()
+        Me.Hide()
+        frmDonationNew.Show()
     End Sub
     Public Sub GotoFormCard()
         'goto form Card

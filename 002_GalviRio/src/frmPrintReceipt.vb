@@ -22,6 +22,7 @@ Partial Public Class frmPrintReceipt
     End Sub
     Private Sub btnEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmail.Click
         PrintFeePaidReceipt.EmailReceipt()
+        btnNo_Click(sender, e)
     End Sub
     Private Sub btnNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNo.Click
         ReceiptRequested = False
@@ -85,7 +86,7 @@ Partial Public Class frmPrintReceipt
     End Sub
     Private Sub frmPrintReceipt_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Label1.Text = Language.Mess(45)
-        btnYesPaper.Text = Language.Mess(46)
+        If Not btnEmail.Visible Then btnYesPaper.Text = Language.Mess(46)
         btnNo.Text = Language.Mess(47)
     End Sub
     Private Sub tmrTimeout_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrTimeout.Tick
@@ -108,5 +109,7 @@ Partial Public Class frmPrintReceipt
         End Select
     End Sub
     Private Sub btnPaperPlusEmail_Click(sender As Object, e As EventArgs) Handles btnPaperPlusEmail.Click
+        PrintFeePaidReceipt.EmailReceipt()
+        btnYes_Click(sender, e)
     End Sub
 End Class

@@ -57,6 +57,7 @@ Public Class frmTechNetepay
     ''' Failed and Good last until this is called; afterwards MyState is Ready.
     ''' </summary>
     Public Function CurrentState() As States
+        CurrentState = MyState
         Select Case MyState
             Case States.Failed
                 MyState = States.Ready
@@ -94,8 +95,10 @@ Public Class frmTechNetepay
         ' counts as failed.
         If Not CheckResponse(result, {"Success", "Approved"}) Then
             lblStatus.Text = "Failed"
+            MyState = States.Failed
         Else
             lblStatus.Text = "Good"
+            MyState = States.Good
             Try
                 ' A response without PrintData throws inside printReceipt; the catch means no
                 ' receipt is shown.

@@ -1,0 +1,314 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports GalviRio.sip.item.item
+
+''' <summary>What the payment, donation and receipt tests share: the library, a card read, the settings.</summary>
+Friend Module PayTestHost
+    Friend ReadOnly F As GalviRio.My.MyProject.MyForms = GalviRio.My.MyProject.Forms
+
+    ''' <summary>The SIP2/PatronIO stand-in with its own data, the kiosk linked to it and every payment option off.</summary>
+    Friend Function StartLibrary(Optional ByRef patronIoPort As Integer = 0) As Process
+        Dim port = FreePort()
+        patronIoPort = FreePort()
+        Dim server = StartStandIn("Sip2Server", port, patronIoPort.ToString())
+        GalviRio.Opt.Options.IPaddress = "127.0.0.1"
+        GalviRio.Opt.Options.Port = port
+        GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.SIP2
+        GalviRio.Opt.Options.ReceiptOption = GalviRio.Opt.Options.ReceiptOptions.UserDecides
+        GalviRio.Opt.Options.ReceiptEmailOption = GalviRio.Opt.Options.ReceiptEmailOptions.No
+        GalviRio.Opt.Patron.Options.FineEnabled = True
+        GalviRio.Opt.Patron.Options.PasswordRequired = False
+        GalviRio.Opt.Payment.CoinEnabled = False
+        GalviRio.Opt.Payment.CreditCardEnabled = False
+        GalviRio.Opt.MediaFees.Enabled = False
+        GalviRio.Opt.CaseOpener.AfterPayment = False
+        GalviRio.Opt.CaseOpener.DuringCheckOut = False
+        GalviRio.Opt.CaseOpener.Always = False
+        F.FrmNetSip2.Start(False)
+        ' The hello answered first (as frmNet sends it), so its reply is not taken for the patron's.
+        F.frmNet.SIPsend("9900302.00")
+        Pump(Function() F.frmNet.SIPreplyReady, 10)
+        F.frmNet.SIPreplyReady = False
+        F.frmNet.FirstLoginSent = True
+        ShowNoScreen()
+        Return server
+    End Function
+
+    ''' <summary>Hides the screens a previous test left open.</summary>
+    Friend Sub ShowNoScreen()
+        For Each s In Application.OpenForms.Cast(Of Form)().ToList()
+            s.Hide()
+        Next
+    End Sub
+
+    ''' <summary>A card read on the card screen, as the scanner hands it to frmNet.</summary>
+    Friend Sub CardRead(barcode As String)
+        F.frmCard.Start()
+        F.frmCard.Show()
+        F.frmNet.InsertBarcode(barcode)
+    End Sub
+
+    Friend Function PdfCount() As Integer
+        Dim dir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Return If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Length, 0)
+    End Function
+
+    Friend Function ReceiptHas(title As String) As Boolean
+        Return currentitemlist.Any(Function(i) i.title = title)
+    End Function
+End Module
+
+''' <summary>
+''' Paying fines (FrmPayCash with FrmTestCard's test payments, SIP2 37 or the PatronIO web service),
+''' the minimum payment, donations by coin and by card, media-fee prices and the card swiper.
+''' </summary>
+Public Class PaymentTests
+
+    <Fact>
+    Public Sub Foney_payment_pays_the_fees_in_full_and_the_server_clears_them()
+        Dim server = StartLibrary()
+        Try
+            Dim pdfs = PdfCount()
+            CardRead("21000000000003")
+            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            F.frmFines.btnPay.PerformClick()
+            F.FrmTestCard.Show()
+            F.FrmTestCard.btnFoneyPayment.PerformClick()
+            Assert.True(Pump(Function() F.FrmCheckOut.Visible, 15))
+            Assert.True(Pump(Function() PdfCount() > pdfs, 20))
+            F.FrmCheckOut.Hide()
+            CardRead("21000000000003")
+            Assert.True(Pump(Function() F.FrmCheckOut.Visible, 15))
+            Assert.Equal(0D, GalviRio.modGlobals.Patron.FeeAmount)
+        Finally
+            F.FrmTestCard.Hide()
+            StopStandIn(server)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Partial_payment_then_Exit_pays_that_amount_and_returns_to_the_card_screen()
+        Dim server = StartLibrary()
+        Try
+            CardRead("21000000000003")
+            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            F.frmFines.btnPay.PerformClick()
+            F.FrmTestCard.Show()
+            F.FrmTestCard.btnPartialPayment.PerformClick()
+            Assert.True(Pump(Function() F.FrmPayCash.txtDeposited.Text = "$ 1.00", 5))
+            F.FrmPayCash.btnExit.PerformClick()
+            Assert.True(Pump(Function() F.frmCard.Visible, 15))
+            CardRead("21000000000003")
+            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            Assert.Equal(11.5D, GalviRio.modGlobals.Patron.FeeAmount)
+        Finally
+            F.FrmTestCard.Hide()
+            StopStandIn(server)
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("38Y20261215    120000AOMain|AA21000000000003|", True)>
+    <InlineData("96", False)>
+    Public Sub Fee_paid_reply_is_applied_unless_it_is_a_96(reply As String, applied As Boolean)
+        ' A circulation server that answers every request with this reply.
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim t As New Threading.Thread(
+            Sub()
+                Try
+                    Using c = listener.AcceptTcpClient(), s = c.GetStream()
+                        Dim b(0) As Byte, answer = Text.Encoding.ASCII.GetBytes(reply & vbCr)
+                        While s.Read(b, 0, 1) = 1
+                            If b(0) = 13 Then s.Write(answer, 0, answer.Length)
+                        End While
+                    End Using
+                Catch ex As Exception
+                End Try
+            End Sub) With {.IsBackground = True}
+        t.Start()
+        Try
+            GalviRio.Opt.Options.IPaddress = "127.0.0.1"
+            GalviRio.Opt.Options.Port = CType(listener.LocalEndpoint, IPEndPoint).Port
+            GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.SIP2
+            GalviRio.Opt.MediaFees.Enabled = False
+            F.FrmNetSip2.Start(False)
+            ShowNoScreen()
+            currentitemlist.Clear()
+            F.FrmPayCash.Start(5D, 0D)
+            F.FrmPayCash.flagCameFromCheckout = True
+            F.FrmPayCash.TestPayment = True
+            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.FrmPayCash.Visible, 15))
+            Assert.Equal(applied, ReceiptHas("Applied to account"))
+            Assert.Equal(Not applied, ReceiptHas("ERROR PATRON FINE PAYMENT"))
+        Finally
+            listener.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Sierra_pays_through_the_PatronIO_web_service()
+        Dim patronIo As Integer
+        Dim server = StartLibrary(patronIo)
+        Try
+            GalviRio.My.MySettings.Default("GalviRio_com_iii_escon_PatronIOService") = "http://127.0.0.1:" & patronIo & "/iii/patronio/services/PatronIO"
+            GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.Sierra
+            CardRead("21000000000003")
+            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            F.frmFines.btnPay.PerformClick()
+            F.FrmPayCash.TestPartialPayment = True
+            F.FrmPayCash.TestPartialPaymentAmount = 2.5D
+            Assert.True(Pump(Function() F.FrmPayCash.txtDeposited.Text = "$ 2.50", 5))
+            F.FrmPayCash.btnExit.PerformClick()
+            Assert.True(Pump(Function() F.frmCard.Visible, 15))
+            Assert.True(ReceiptHas("Applied to account"))
+            CardRead("21000000000003")
+            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            Assert.Equal(10D, GalviRio.modGlobals.Patron.FeeAmount)
+        Finally
+            StopStandIn(server)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Patron_type_lookup_finds_staff_and_survives_an_unknown_patron()
+        Dim patronIo As Integer
+        Dim server = StartLibrary(patronIo)
+        Try
+            GalviRio.My.MySettings.Default("GalviRio_com_iii_escon_PatronIOService") = "http://127.0.0.1:" & patronIo & "/iii/patronio/services/PatronIO"
+            F.frmInnovative = Nothing
+            F.frmInnovative.Start(False)
+            F.frmInnovative.LookupPatronType("21000000000006")
+            Assert.True(Pump(Function() F.frmInnovative.Patrontype = "staff", 10))
+            F.frmInnovative.LookupPatronType("29999999999999")
+            Assert.True(Pump(Function() F.frmInnovative.lblStatus.Text.StartsWith("done"), 10))
+            Assert.Equal("", F.frmInnovative.Patrontype)
+        Finally
+            F.frmInnovative = Nothing
+            StopStandIn(server)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Exit_below_the_minimum_asks_first_then_leaves_only_on_Exit_Anyway()
+        GalviRio.Opt.MediaFees.Enabled = True
+        ShowNoScreen()
+        currentitemlist.Clear()
+        currentitemlist.Add(New Sip2item With {.id = "31000000000004", .title = "Night Train", .price = "2.00"})
+        F.FrmPayCash.Start(0D, 2D)
+        Dim answer As String = ""
+        Dim clicker As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler clicker.Tick, Sub()
+                                     Dim d = Application.OpenForms.OfType(Of GalviRio.frmMinimumPayment)().FirstOrDefault()
+                                     If d Is Nothing Then Return
+                                     If answer = "Return" Then d.btnReturn.PerformClick() Else d.Button1.PerformClick()
+                                 End Sub
+        Try
+            answer = "Return"
+            F.FrmPayCash.btnExit.PerformClick()
+            Assert.True(F.FrmPayCash.Visible)
+            Assert.True(F.FrmPayCash.tmrTimeout.Enabled)
+            answer = "Exit Anyway"
+            F.FrmPayCash.btnExit.PerformClick()
+            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.FrmPayCash.Visible, 10))
+        Finally
+            clicker.Dispose()
+            GalviRio.Opt.MediaFees.Enabled = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Coin_donation_from_the_Donate_button_ends_on_the_card_screen()
+        GalviRio.Opt.Payment.CoinEnabled = True
+        GalviRio.Opt.Payment.CreditCardEnabled = True
+        ShowNoScreen()
+        Try
+            F.frmCard.Start()
+            F.frmCard.Show()
+            F.frmCard.GotoFrmDonation()
+            F.frmPayDonateMethod.btnPayWithCash.PerformClick()
+            Assert.True(F.frmDonationNew.Visible)
+            F.frmDonationNew.btnDone.PerformClick()
+            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.frmDonationNew.Visible, 5))
+        Finally
+            GalviRio.Opt.Payment.CoinEnabled = False
+            GalviRio.Opt.Payment.CreditCardEnabled = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Card_donation_declined_by_the_pinpad_ends_on_the_card_screen()
+        GalviRio.Opt.Payment.CoinEnabled = True
+        GalviRio.Opt.Payment.CreditCardEnabled = True
+        ShowNoScreen()
+        Try
+            F.frmCard.Start()
+            F.frmCard.Show()
+            F.frmCard.GotoFrmDonation()
+            F.frmPayDonateMethod.btnPayByCard.PerformClick()
+            F.frmPayDonateCardAmount.btnOneCent.PerformClick()
+            Assert.True(F.frmPayDonateCardPinpad.Visible)
+            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.frmPayDonateCardPinpad.Visible, 5))
+            Assert.Equal("Failed", F.frmTechNetepay.lblStatus.Text)
+        Finally
+            GalviRio.Opt.Payment.CoinEnabled = False
+            GalviRio.Opt.Payment.CreditCardEnabled = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Media_fee_is_the_first_matching_rule_and_is_waived_for_staff_and_renewals()
+        GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.SIP2
+        GalviRio.Opt.MediaFees.Enabled = True
+        GalviRio.Opt.MediaFees.Fees.Clear()
+        GalviRio.Opt.MediaFees.Fees.Add(New GalviRio.Opt.MediaFees.MediaFee With {.Lookin = "TITLE", .Find = "Other", .Price = "9.00"})
+        GalviRio.Opt.MediaFees.Fees.Add(New GalviRio.Opt.MediaFees.MediaFee With {.Lookin = "I-TYPE", .Find = "dvd ", .Price = "1.50"})
+        GalviRio.Opt.MediaFees.Fees.Add(New GalviRio.Opt.MediaFees.MediaFee With {.Lookin = "MEDIATYPE", .Find = "006", .Price = "3.00"})
+        Dim reply = "121NNY20261215    120000AOMain|AA21000000000001|AB31000000000004|AJNight Train|AH20261222|CK006|CHLoancode=DVD~|"
+        Try
+            GalviRio.modGlobals.Patron.ClearAll()
+            F.frmInnovative.Patrontype = ""
+            Dim item As New Sip2item
+            item.Loadfromcheckout(reply)
+            Assert.Equal("1.50", item.price)
+            Assert.True(GalviRio.modGlobals.Patron.CaseOpenerNeeded)
+            item.Loadfromcheckout(reply & "AFRenewed|")
+            Assert.Equal("NC", item.price)
+            F.frmInnovative.Patrontype = "staff"
+            item.Loadfromcheckout(reply)
+            Assert.Equal("NC", item.price)
+            GalviRio.Opt.MediaFees.Enabled = False
+            item.Loadfromcheckout(reply)
+            Assert.Equal("", item.price)
+        Finally
+            F.frmInnovative.Patrontype = ""
+            GalviRio.Opt.MediaFees.Enabled = False
+            GalviRio.Opt.MediaFees.Fees.Clear()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Magstripe_swipe_gives_number_name_and_expiry()
+        Dim track1 = "%B4111111111111111^DOE/JOHN^" & Format(Now.AddYears(1), "yy") & "12101?"
+        Dim track2 = ";4111111111111111=" & Format(Now.AddYears(1), "yy") & "12101?"
+        Dim report(337) As Byte
+        report(4) = CByte(track1.Length)
+        report(5) = CByte(track2.Length)
+        Text.Encoding.ASCII.GetBytes(track1).CopyTo(report, 8)
+        Text.Encoding.ASCII.GetBytes(track2).CopyTo(report, 118)
+        Dim m = F.frmCreditCardMagtek
+        m.Start(False)
+        m._Dataready = False
+        UsbLibrary.UsbHidPort.Registered.First(Function(u) u.ProductId = 2).FeedReport(report)
+        Assert.True(Pump(Function() m._Dataready, 5))
+        Assert.Equal("4111111111111111", m._CardNumber)
+        Assert.Equal("**** **** **** 1111", m._CardNumberMasked)
+        Assert.Equal("JOHN", m._FirstName)
+        Assert.Equal("DOE", m._LastName)
+        Assert.Equal("12", m._ExpMonth)
+        Assert.False(m._Expired)
+        ' A card stays good through its expiry month.
+        Assert.False(m.TestExpired(Format(Now, "yy"), Format(Now, "MM")))
+        Assert.True(m.TestExpired(Format(Now.AddMonths(-1), "yy"), Format(Now.AddMonths(-1), "MM")))
+    End Sub
+End Class
