@@ -110,6 +110,8 @@ Module modEmailDiags
 
             Server.DeliveryMethod = SmtpDeliveryMethod.Network
             Server.Send(emessage)
+            ' Releases the attached files, or GalviRio.ini stays locked against the next save.
+            emessage.Dispose()
         Catch ex As SmtpException
             Dim innerMsg As String = ""
             If ex.InnerException IsNot Nothing Then innerMsg = ex.InnerException.Message

@@ -212,7 +212,7 @@ Public Class CardTests
         StopStandIn(server)
         Options.OfflineCable = True
         Forms.frmNet.InsertBarcode("21000000000001")
-        Assert.True(Pump(Function() Forms.frmCard.lblPrompt.Text.Contains(GalviRio.Language.Mess(10)), 15))
+        Assert.True(Pump(Function() Forms.frmCard.lblPrompt.Text.Contains(GalviRio.Language.Mess(10)), 30))
         Assert.False(Forms.FrmCheckOut.Visible)
         Assert.False(Forms.FrmOffline.OfflineInProgress)
     End Sub

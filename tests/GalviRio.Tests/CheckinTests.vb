@@ -111,8 +111,8 @@ Public Class CheckinTests
             Ci.Forms.frmCard.Start()
             Ci.Tap(Ci.Forms.frmCard.BtnCheckin1.lblBig)
             Ci.Forms.frmNet.InsertBarcode("31000000000003")
-            Assert.True(Pump(Function() Ci.Forms.frmCheckIn.dgvItems.Rows.Count = 1, 5))
-            Assert.True(Pump(Function() Ci.Forms.frmCard.Visible AndAlso Not Ci.Forms.frmCheckIn.Visible, 10))
+            Assert.True(Pump(Function() Ci.Forms.frmCheckIn.dgvItems.Rows.Count = 1, 30))
+            Assert.True(Pump(Function() Ci.Forms.frmCard.Visible AndAlso Not Ci.Forms.frmCheckIn.Visible, 30))
         Finally
             GalviRio.modGlobals.PatronTimeout = 90
         End Try

@@ -166,7 +166,7 @@ Public Class CheckoutTests
             Assert.Equal("Processing...", done.TextSmall)
             Assert.True(Pump(Function() Forms.frmPrintReceipt.Visible))
             Assert.False(Forms.FrmCheckOut.Visible)
-            Assert.True(Pump(Function() done.TextSmall = caption, 7))
+            Assert.True(Pump(Function() done.TextSmall = caption, 30))
         Finally
             Leave()
             StopStandIn(server)

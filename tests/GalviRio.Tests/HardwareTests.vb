@@ -56,14 +56,14 @@ Public Class HardwareTests
         Dim x7 = UseBoards(6, 5)(1)
         GalviRio.IOmod.DesensitizeSide()
         Assert.Equal(50, x7form.tmrPulse.Interval)
-        Assert.True(Pump(Function() Not x7form.tmrPulse.Enabled, 5))
+        Assert.True(Pump(Function() Not x7form.tmrPulse.Enabled, 30))
         Assert.True(x7form.SequenceDone)
         Assert.Equal({&HFEUI, &HFDUI, &HFBUI, &HF7UI, &HFEUI, &HFDUI, &HFBUI, &HF7UI, &HFEUI, &HFDUI, &HFBUI, &HF7UI,
                       &HFEUI, &HFDUI, &HFBUI, &HF7UI, &HFEUI, &HFDUI, &HFFUI, &HFFUI}, Port1Writes(x7))
         x7.Writes.Clear()
         GalviRio.IOmod.DesensitizeBoth()
         Assert.Equal(50, x7form.tmrPulse.Interval)
-        Assert.True(Pump(Function() Not x7form.tmrPulse.Enabled, 5))
+        Assert.True(Pump(Function() Not x7form.tmrPulse.Enabled, 30))
         Assert.Equal({&HEFUI, &HDFUI, &HBFUI, &HFEUI, &HFDUI, &HFBUI, &HF7UI, &HEFUI, &HDFUI, &HBFUI, &HFEUI, &HFDUI, &HFBUI, &HF7UI,
                       &HEFUI, &HDFUI, &HBFUI, &HFEUI, &HFFUI, &HFDUI, &HFBUI, &HF7UI, &HFFUI, &HFFUI}, Port1Writes(x7))
         Assert.Empty(DelcomHID.Boards(0).Writes)

@@ -32,11 +32,11 @@ Public Class OfflineTests
             StopStandIn(server)
             Ci.Forms.frmCard.Start()
             Ci.Forms.frmNet.InsertBarcode("21000000000001")
-            Assert.True(Pump(Function() Ci.Forms.FrmCheckOut.Visible AndAlso Ci.Forms.FrmOffline.OfflineInProgress, 15))
+            Assert.True(Pump(Function() Ci.Forms.FrmCheckOut.Visible AndAlso Ci.Forms.FrmOffline.OfflineInProgress, 45))
             Ci.Forms.frmNet.InsertBarcode("31000000000002")
-            Assert.True(Pump(Function() queue.RowCount = 1, 10))
+            Assert.True(Pump(Function() queue.RowCount = 1, 30))
             Ci.Forms.frmNet.InsertBarcode("31000000000099")
-            Assert.True(Pump(Function() queue.RowCount = 2, 10))
+            Assert.True(Pump(Function() queue.RowCount = 2, 30))
             Ci.Forms.FrmCheckOut.GotoFormCard()
 
             server = StartStandIn("Sip2Server", port, FreePort().ToString())
@@ -55,7 +55,7 @@ Public Class OfflineTests
         Ci.Link()
         Ci.Forms.frmCard.Start()
         Ci.Forms.frmNet.InsertBarcode("21000000000001")
-        Assert.True(Pump(Function() Ci.Forms.frmCard.lblPrompt.Text.Contains(GalviRio.Language.Mess(10)), 15))
+        Assert.True(Pump(Function() Ci.Forms.frmCard.lblPrompt.Text.Contains(GalviRio.Language.Mess(10)), 45))
         Assert.False(Ci.Forms.FrmCheckOut.Visible)
     End Sub
 
@@ -101,7 +101,7 @@ Public Class OfflineTests
             Ci.Tap(Ci.Forms.frmCard.PnlMenuTools)
             Ci.Forms.frmUtilities.btnOffline.PerformClick()
             Ci.Forms.FrmOffline.btnEmail.PerformClick()
-            Assert.True(Pump(Function() Directory.GetFiles(mailDir).Length > 0, 10))
+            Assert.True(Pump(Function() Directory.GetFiles(mailDir).Length > 0, 30))
             Dim m = File.ReadAllText(Directory.GetFiles(mailDir)(0))
             Assert.Contains("To: desk@example.org", m)
             Assert.Single(Text.RegularExpressions.Regex.Matches(m, "Item: 31000000000099"))

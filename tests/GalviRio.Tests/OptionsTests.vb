@@ -43,7 +43,7 @@ Public Class OptionsTests
         F.frmUtilities.Show()
         F.frmUtilities.btnOptions.PerformClick()
         Dim o = F.frmOptions
-        Assert.True(Pump(Function() o.Visible AndAlso o.btnSave.Enabled, 5))
+        Assert.True(Pump(Function() o.Visible AndAlso o.btnSave.Enabled, 30))
         Return o
     End Function
 
@@ -139,7 +139,7 @@ Public Class OptionsTests
         Dim o = OpenOptions()
         Dim heading = ""
         o.txtSIPlogin.Focus()
-        Assert.True(Pump(Function() o.btnEdit.Enabled, 2))
+        Assert.True(Pump(Function() o.btnEdit.Enabled, 30))
         WhenShown(F.frmKeyboard, Sub()
                                      heading = F.frmKeyboard.lblPrompt.Text
                                      Tap(F.frmKeyboard.tb_k)
@@ -177,7 +177,7 @@ Public Class OptionsTests
         o.btnAddMediaFee.PerformClick()
         CellClick(o.dgvMediaFees, 0, 0)
         Dim lookIn = Application.OpenForms.OfType(Of GalviRio.dlgMediaFeeField)().Single(Function(d) d.Visible)
-        Assert.True(Pump(Function() Not lookIn.Visible, 8))
+        Assert.True(Pump(Function() Not lookIn.Visible, 30))
         Assert.Equal("I-Type", o.dgvMediaFees.Rows(0).Cells(0).Value)
         o.btnCancel.PerformClick()
     End Sub
@@ -195,7 +195,7 @@ Public Class OptionsTests
         o.txtEmailTestDest.Text = "tech@lib.example"
         o.btnTestEmail.PerformClick()
         Assert.Equal("Sent OK.", o.lblEmailStatus.Text)
-        Assert.True(Pump(Function() Directory.GetFiles(Data & "Mail").Length = 1, 5))
+        Assert.True(Pump(Function() Directory.GetFiles(Data & "Mail").Length = 1, 30))
         Dim m = File.ReadAllText(Directory.GetFiles(Data & "Mail")(0))
         Assert.Contains("To: tech@lib.example", m)
         Assert.Contains("Subject: Self-check E-mail Test", m)

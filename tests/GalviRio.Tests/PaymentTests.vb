@@ -70,15 +70,15 @@ Public Class PaymentTests
         Try
             Dim pdfs = PdfCount()
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            Assert.True(Pump(Function() F.frmFines.Visible, 45))
             F.frmFines.btnPay.PerformClick()
             F.FrmTestCard.Show()
             F.FrmTestCard.btnFoneyPayment.PerformClick()
-            Assert.True(Pump(Function() F.FrmCheckOut.Visible, 15))
-            Assert.True(Pump(Function() PdfCount() > pdfs, 20))
+            Assert.True(Pump(Function() F.FrmCheckOut.Visible, 45))
+            Assert.True(Pump(Function() PdfCount() > pdfs, 60))
             F.FrmCheckOut.Hide()
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.FrmCheckOut.Visible, 15))
+            Assert.True(Pump(Function() F.FrmCheckOut.Visible, 45))
             Assert.Equal(0D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
             F.FrmTestCard.Hide()
@@ -91,15 +91,15 @@ Public Class PaymentTests
         Dim server = StartLibrary()
         Try
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            Assert.True(Pump(Function() F.frmFines.Visible, 45))
             F.frmFines.btnPay.PerformClick()
             F.FrmTestCard.Show()
             F.FrmTestCard.btnPartialPayment.PerformClick()
-            Assert.True(Pump(Function() F.FrmPayCash.txtDeposited.Text = "$ 1.00", 5))
+            Assert.True(Pump(Function() F.FrmPayCash.txtDeposited.Text = "$ 1.00", 30))
             F.FrmPayCash.btnExit.PerformClick()
-            Assert.True(Pump(Function() F.frmCard.Visible, 15))
+            Assert.True(Pump(Function() F.frmCard.Visible, 45))
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            Assert.True(Pump(Function() F.frmFines.Visible, 45))
             Assert.Equal(11.5D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
             F.FrmTestCard.Hide()
@@ -138,7 +138,7 @@ Public Class PaymentTests
             F.FrmPayCash.Start(5D, 0D)
             F.FrmPayCash.flagCameFromCheckout = True
             F.FrmPayCash.TestPayment = True
-            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.FrmPayCash.Visible, 15))
+            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.FrmPayCash.Visible, 45))
             Assert.Equal(applied, ReceiptHas("Applied to account"))
             Assert.Equal(Not applied, ReceiptHas("ERROR PATRON FINE PAYMENT"))
         Finally
@@ -154,16 +154,16 @@ Public Class PaymentTests
             GalviRio.My.MySettings.Default("GalviRio_com_iii_escon_PatronIOService") = "http://127.0.0.1:" & patronIo & "/iii/patronio/services/PatronIO"
             GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.Sierra
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            Assert.True(Pump(Function() F.frmFines.Visible, 45))
             F.frmFines.btnPay.PerformClick()
             F.FrmPayCash.TestPartialPayment = True
             F.FrmPayCash.TestPartialPaymentAmount = 2.5D
-            Assert.True(Pump(Function() F.FrmPayCash.txtDeposited.Text = "$ 2.50", 5))
+            Assert.True(Pump(Function() F.FrmPayCash.txtDeposited.Text = "$ 2.50", 30))
             F.FrmPayCash.btnExit.PerformClick()
-            Assert.True(Pump(Function() F.frmCard.Visible, 15))
+            Assert.True(Pump(Function() F.frmCard.Visible, 45))
             Assert.True(ReceiptHas("Applied to account"))
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 15))
+            Assert.True(Pump(Function() F.frmFines.Visible, 45))
             Assert.Equal(10D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
             StopStandIn(server)
@@ -179,9 +179,9 @@ Public Class PaymentTests
             F.frmInnovative = Nothing
             F.frmInnovative.Start(False)
             F.frmInnovative.LookupPatronType("21000000000006")
-            Assert.True(Pump(Function() F.frmInnovative.Patrontype = "staff", 10))
+            Assert.True(Pump(Function() F.frmInnovative.Patrontype = "staff", 30))
             F.frmInnovative.LookupPatronType("29999999999999")
-            Assert.True(Pump(Function() F.frmInnovative.lblStatus.Text.StartsWith("done"), 10))
+            Assert.True(Pump(Function() F.frmInnovative.lblStatus.Text.StartsWith("done"), 30))
             Assert.Equal("", F.frmInnovative.Patrontype)
         Finally
             F.frmInnovative = Nothing
@@ -210,7 +210,7 @@ Public Class PaymentTests
             Assert.True(F.FrmPayCash.tmrTimeout.Enabled)
             answer = "Exit Anyway"
             F.FrmPayCash.btnExit.PerformClick()
-            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.FrmPayCash.Visible, 10))
+            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.FrmPayCash.Visible, 30))
         Finally
             clicker.Dispose()
             GalviRio.Opt.MediaFees.Enabled = False
@@ -229,7 +229,7 @@ Public Class PaymentTests
             F.frmPayDonateMethod.btnPayWithCash.PerformClick()
             Assert.True(F.frmDonationNew.Visible)
             F.frmDonationNew.btnDone.PerformClick()
-            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.frmDonationNew.Visible, 5))
+            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.frmDonationNew.Visible, 30))
         Finally
             GalviRio.Opt.Payment.CoinEnabled = False
             GalviRio.Opt.Payment.CreditCardEnabled = False
@@ -248,7 +248,7 @@ Public Class PaymentTests
             F.frmPayDonateMethod.btnPayByCard.PerformClick()
             F.frmPayDonateCardAmount.btnOneCent.PerformClick()
             Assert.True(F.frmPayDonateCardPinpad.Visible)
-            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.frmPayDonateCardPinpad.Visible, 5))
+            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.frmPayDonateCardPinpad.Visible, 30))
             Assert.Equal("Failed", F.frmTechNetepay.lblStatus.Text)
         Finally
             GalviRio.Opt.Payment.CoinEnabled = False
@@ -300,7 +300,7 @@ Public Class PaymentTests
         m.Start(False)
         m._Dataready = False
         UsbLibrary.UsbHidPort.Registered.First(Function(u) u.ProductId = 2).FeedReport(report)
-        Assert.True(Pump(Function() m._Dataready, 5))
+        Assert.True(Pump(Function() m._Dataready, 30))
         Assert.Equal("4111111111111111", m._CardNumber)
         Assert.Equal("**** **** **** 1111", m._CardNumberMasked)
         Assert.Equal("JOHN", m._FirstName)

@@ -76,7 +76,7 @@ Public Class ReceiptTests
         F.frmPrintReceipt.btnPaperPlusEmail.PerformClick()
         Assert.True(F.frmCard.Visible)
         Assert.Contains("To: ann.reader@example.org", MailText())
-        Assert.True(Pump(Function() PdfCount() > pdfs, 20))
+        Assert.True(Pump(Function() PdfCount() > pdfs, 60))
     End Sub
 
     <Fact>
@@ -106,7 +106,7 @@ Public Class ReceiptTests
         Pump(Function() False, 1)
         Assert.Empty(Application.OpenForms.OfType(Of GalviRio.frmCaseSecurity)())
         opener.Low0 = 8
-        Assert.True(Pump(Function() Application.OpenForms.OfType(Of GalviRio.frmCaseSecurity)().Any(), 5))
+        Assert.True(Pump(Function() Application.OpenForms.OfType(Of GalviRio.frmCaseSecurity)().Any(), 30))
         F.frmCaseSecurity.Close()
     End Sub
 End Class

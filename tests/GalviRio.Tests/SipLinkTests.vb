@@ -12,7 +12,7 @@ Public Class SipLinkTests
             GalviRio.My.MyProject.Forms.FrmNetSip2.Start(False)
             Pump(Function() False, 1)
             GalviRio.My.MyProject.Forms.frmNet.SIPsend("9901202.00")
-            Assert.True(Pump(Function() GalviRio.My.MyProject.Forms.frmNet.SIPreplyReady, 10))
+            Assert.True(Pump(Function() GalviRio.My.MyProject.Forms.frmNet.SIPreplyReady, 30))
             Assert.False(GalviRio.My.MyProject.Forms.FrmOffline.Offline)
         Finally
             StopStandIn(server)

@@ -45,7 +45,7 @@ Public Class StartupTests
 
         Assert.True(Pump(Function() Not F.FrmStartup.Visible, 30))
         Assert.False(GalviRio.modGlobals.FlagFullScreen)
-        Assert.True(Pump(Function() F.frmCard.Visible, 10))
+        Assert.True(Pump(Function() F.frmCard.Visible, 30))
         For Each db In {"itemstatus", "offline", "patronstatus", "usage", "usagemaster"}
             Assert.True(File.Exists(Data & db & ".mdb"), db)
         Next

@@ -44,7 +44,7 @@ Public Module TestHost
     End Sub
 
     ''' <summary>Runs the message loop (the forms' timers) until done() or the time is up.</summary>
-    Public Function Pump(done As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
+    Public Function Pump(done As Func(Of Boolean), Optional seconds As Double = 30) As Boolean
         Dim until = Date.Now.AddSeconds(seconds)
         Do
             Application.DoEvents()

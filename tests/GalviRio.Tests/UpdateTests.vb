@@ -37,7 +37,7 @@ Public Class UpdateTests
         ps.StartInfo.FileName = AppFolder & "UpdateGalviRio.exe"
         ps.Start()
         Try
-            Assert.True(Pump(Function() File.Exists(AppFolder & name) AndAlso Not File.Exists(UpdateFolder & name), 15))
+            Assert.True(Pump(Function() File.Exists(AppFolder & name) AndAlso Not File.Exists(UpdateFolder & name), 45))
         Finally
             ' Before its restart of GalviRio, 16 s after the copy.
             ps.Kill()

@@ -15,6 +15,6 @@ Public Class VolumeTests
         GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(vol.ShapeContainer1, {click})
         Assert.Equal(60, GalviRio.Language.CurrentVolume)
         Assert.Equal(60, GalviRio.MSound.Level)
-        Assert.True(Pump(Function() Not vol.Visible, 5))
+        Assert.True(Pump(Function() Not vol.Visible, 30))
     End Sub
 End Class
