@@ -18,12 +18,19 @@ Public Module TestHost
         Return port
     End Function
 
-    ''' <summary>Starts a stand-in from stubs/&lt;name&gt;/bin/Debug with mono and waits for its port.</summary>
+    Private ReadOnly Started As New List(Of Process)
+
+    ''' <summary>
+    ''' Starts a stand-in from stubs/&lt;name&gt;/bin/Debug with mono and waits for its port. Whatever a
+    ''' test leaves running is stopped when the tests end.
+    ''' </summary>
     Public Function StartStandIn(name As String, port As Integer, ParamArray args As String()) As Process
+        If Started.Count = 0 Then AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Started.ForEach(AddressOf StopStandIn)
         Dim exe = Path.Combine(RepoRoot, "stubs", name, "bin", "Debug", name & ".exe")
         Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & port & " " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Dim p = Process.Start(psi)
+        Started.Add(p)
         p.BeginOutputReadLine()
         p.BeginErrorReadLine()
         Dim until = Date.Now.AddSeconds(15)
@@ -36,6 +43,7 @@ Public Module TestHost
                 Threading.Thread.Sleep(100)
             End Try
         Loop While Date.Now < until
+        StopStandIn(p)
         Throw New TimeoutException(name & " did not start")
     End Function
 
