@@ -7,12 +7,6 @@ Imports PatronOptions = GalviRio.Opt.Patron.Options
 ''' SIP2 stand-in, taps on the screens' controls and the answers to their modal dialogs.
 ''' </summary>
 Friend Module Kiosk
-    Public ReadOnly Property Forms As GalviRio.My.MyProject.MyForms
-        Get
-            Return GalviRio.My.MyProject.Forms
-        End Get
-    End Property
-
     ''' <summary>The settings Options.Load gives a GalviRio.ini with only the server in it.</summary>
     Sub Settings(port As Integer)
         GalviRio.modGlobals.DataFolder = "\GalviRio\"
@@ -69,10 +63,6 @@ Friend Module Kiosk
         If Forms.frmPrintReceipt.Visible Then Forms.frmPrintReceipt.btnNo.PerformClick()
         If Forms.frmHoldsReady.Visible Then Forms.frmHoldsReady.GotoFormCard()
         If Forms.FrmCheckOut.Visible Then Forms.FrmCheckOut.GotoFormCard()
-    End Sub
-
-    Sub Tap(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Taps the controls once the modal dialog shows (a tick after, when its Shown has run).</summary>

@@ -6,12 +6,6 @@ Imports GalviRio.Opt
 ''' the kiosk linked to the SIP2 stand-in, taps on the screens' controls and the PDF printer.
 ''' </summary>
 Friend NotInheritable Class Ci
-    Public Shared ReadOnly Property Forms As GalviRio.My.MyProject.MyForms
-        Get
-            Return GalviRio.My.MyProject.Forms
-        End Get
-    End Property
-
     ''' <summary>A GalviRio.ini with only the server in it, the check-in button on the card screen.</summary>
     Public Shared Sub Settings(port As Integer)
         GalviRio.modGlobals.DataFolder = "\GalviRio\"
@@ -47,10 +41,6 @@ Friend NotInheritable Class Ci
         Return server
     End Function
 
-    Public Shared Sub Tap(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>PDFs the CUPS PDF printer wrote since the time.</summary>
     Public Shared Function PdfsSince(t As Date) As Integer
         Dim dir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
@@ -69,18 +59,18 @@ Public Class CheckinTests
         Dim server = Ci.StartServer(FreePort())
         Try
             Dim start = Date.Now.AddSeconds(-1)
-            Ci.Forms.frmCard.Start()
-            Ci.Tap(Ci.Forms.frmCard.BtnCheckin1.lblBig)
-            Assert.True(Ci.Forms.frmCheckIn.Visible)
-            Ci.Forms.frmNet.InsertBarcode("31000000000008")
-            Dim g = Ci.Forms.frmCheckIn.dgvItems
+            Forms.frmCard.Start()
+            Tap(Forms.frmCard.BtnCheckin1.lblBig)
+            Assert.True(Forms.frmCheckIn.Visible)
+            Forms.frmNet.InsertBarcode("31000000000008")
+            Dim g = Forms.frmCheckIn.dgvItems
             Assert.True(Pump(Function() g.Rows.Count = 1 AndAlso CStr(g.Rows(0).Cells("clmStatus").Value) = "Done"))
             Assert.Equal("The Long Winter", g.Rows(0).Cells("clmTitle").Value)
             Assert.Equal("Hold shelf", g.Rows(0).Cells("clmLocation").Value)
             Assert.StartsWith("HOLD: Ben Holdsworth (", CStr(g.Rows(0).Cells("clmMessage").Value))
             Assert.True(Pump(Function() Ci.PdfsSince(start) > 0, 30))
         Finally
-            Ci.Forms.frmCheckIn.GotoFormCard()
+            Forms.frmCheckIn.GotoFormCard()
             StopStandIn(server)
         End Try
     End Sub
@@ -89,16 +79,16 @@ Public Class CheckinTests
     Public Sub Done_and_Yes_prints_the_checkin_receipt_and_goes_back_to_the_card_screen()
         Ci.Settings(FreePort())
         Dim start = Date.Now.AddSeconds(-1)
-        Ci.Forms.frmCard.Start()
-        Ci.Tap(Ci.Forms.frmCard.BtnCheckin1.lblBig)
+        Forms.frmCard.Start()
+        Tap(Forms.frmCard.BtnCheckin1.lblBig)
         GalviRio.modGlobals.ReceiptItemTitle(0) = "The Quiet River"
         GalviRio.modGlobals.ReceiptItemID(0) = "31000000000001"
         GalviRio.modGlobals.ReceiptItemType(0) = "Adult Fiction"
         GalviRio.modGlobals.ReceiptItemCount = 1
-        Ci.Forms.frmCheckIn.btnDone.PerformClick()
-        Assert.True(Ci.Forms.frmPrintCheckInReceipt.Visible)
-        Ci.Forms.frmPrintCheckInReceipt.btnYes.PerformClick()
-        Assert.True(Ci.Forms.frmCard.Visible)
+        Forms.frmCheckIn.btnDone.PerformClick()
+        Assert.True(Forms.frmPrintCheckInReceipt.Visible)
+        Forms.frmPrintCheckInReceipt.btnYes.PerformClick()
+        Assert.True(Forms.frmCard.Visible)
         Assert.True(Pump(Function() Ci.PdfsSince(start) > 0, 30))
     End Sub
 
@@ -108,11 +98,11 @@ Public Class CheckinTests
         Ci.Link()
         GalviRio.modGlobals.PatronTimeout = 2
         Try
-            Ci.Forms.frmCard.Start()
-            Ci.Tap(Ci.Forms.frmCard.BtnCheckin1.lblBig)
-            Ci.Forms.frmNet.InsertBarcode("31000000000003")
-            Assert.True(Pump(Function() Ci.Forms.frmCheckIn.dgvItems.Rows.Count = 1, 30))
-            Assert.True(Pump(Function() Ci.Forms.frmCard.Visible AndAlso Not Ci.Forms.frmCheckIn.Visible, 30))
+            Forms.frmCard.Start()
+            Tap(Forms.frmCard.BtnCheckin1.lblBig)
+            Forms.frmNet.InsertBarcode("31000000000003")
+            Assert.True(Pump(Function() Forms.frmCheckIn.dgvItems.Rows.Count = 1, 30))
+            Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.frmCheckIn.Visible, 30))
         Finally
             GalviRio.modGlobals.PatronTimeout = 90
         End Try

@@ -16,15 +16,15 @@ Public Class LanguageTests
         Ci.Settings(FreePort())
         GalviRio.Opt.Patron.Options.CheckInButtonMain = False
         FirstRunCopy()
-        Ci.Forms.frmCard.Start()
-        Ci.Tap(Ci.Forms.frmCard.btnOtherLang.lblBig)
-        Assert.True(Ci.Forms.frmLanguage.Visible)
-        Ci.Tap(Ci.Forms.frmLanguage.LangButton3.lblBig)
-        Assert.True(Ci.Forms.frmCard.Visible)
+        Forms.frmCard.Start()
+        Tap(Forms.frmCard.btnOtherLang.lblBig)
+        Assert.True(Forms.frmLanguage.Visible)
+        Tap(Forms.frmLanguage.LangButton3.lblBig)
+        Assert.True(Forms.frmCard.Visible)
         Pump(Function() False, 3)
         Assert.Equal("SP", GalviRio.Language.LangID)
         Assert.Equal("¡Bienvenido a la estación de autopréstamo!", GalviRio.Language.Mess(2))
-        Assert.Equal(GalviRio.Language.Mess(2), Ci.Forms.frmCard.lblPrompt.Text)
+        Assert.Equal(GalviRio.Language.Mess(2), Forms.frmCard.lblPrompt.Text)
     End Sub
 
     <Fact>

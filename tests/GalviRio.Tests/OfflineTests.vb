@@ -27,17 +27,17 @@ Public Class OfflineTests
         Try
             Options.Offline = Options.OfflineTypes.AllowCheckout
             File.Delete("/GalviRio/offline.mdb")
-            Ci.Forms.FrmOffline.Start(False)
-            Dim queue = Ci.Forms.FrmOffline.dgv
+            Forms.FrmOffline.Start(False)
+            Dim queue = Forms.FrmOffline.dgv
             StopStandIn(server)
-            Ci.Forms.frmCard.Start()
-            Ci.Forms.frmNet.InsertBarcode("21000000000001")
-            Assert.True(Pump(Function() Ci.Forms.FrmCheckOut.Visible AndAlso Ci.Forms.FrmOffline.OfflineInProgress, 45))
-            Ci.Forms.frmNet.InsertBarcode("31000000000002")
+            Forms.frmCard.Start()
+            Forms.frmNet.InsertBarcode("21000000000001")
+            Assert.True(Pump(Function() Forms.FrmCheckOut.Visible AndAlso Forms.FrmOffline.OfflineInProgress, 45))
+            Forms.frmNet.InsertBarcode("31000000000002")
             Assert.True(Pump(Function() queue.RowCount = 1, 30))
-            Ci.Forms.frmNet.InsertBarcode("31000000000099")
+            Forms.frmNet.InsertBarcode("31000000000099")
             Assert.True(Pump(Function() queue.RowCount = 2, 30))
-            Ci.Forms.FrmCheckOut.GotoFormCard()
+            Forms.FrmCheckOut.GotoFormCard()
 
             server = StartStandIn("Sip2Server", port, FreePort().ToString())
             ' The known item is taken and leaves the queue; the unknown one is refused: Blocked.
@@ -53,16 +53,16 @@ Public Class OfflineTests
     Public Sub Tell_the_patron_shows_the_network_error_instead_of_an_offline_checkout()
         Ci.Settings(FreePort())
         Ci.Link()
-        Ci.Forms.frmCard.Start()
-        Ci.Forms.frmNet.InsertBarcode("21000000000001")
-        Assert.True(Pump(Function() Ci.Forms.frmCard.lblPrompt.Text.Contains(GalviRio.Language.Mess(10)), 45))
-        Assert.False(Ci.Forms.FrmCheckOut.Visible)
+        Forms.frmCard.Start()
+        Forms.frmNet.InsertBarcode("21000000000001")
+        Assert.True(Pump(Function() Forms.frmCard.lblPrompt.Text.Contains(GalviRio.Language.Mess(10)), 45))
+        Assert.False(Forms.FrmCheckOut.Visible)
     End Sub
 
     <Fact>
     Public Sub Patronstatus_refuses_barred_and_blocked_patrons_as_the_options_say_and_ids_that_are_no_patrons()
         Ci.Settings(FreePort())
-        Ci.Forms.FrmOffline.Start(False)
+        Forms.FrmOffline.Start(False)
         Sql("patronstatus.mdb", "delete from Patron where PatronID like ?", "2100000000000%")
         Sql("patronstatus.mdb", "insert into Patron (PatronID, Status) values (?, ?)", "21000000000005", "BARRED")
         Sql("patronstatus.mdb", "insert into Patron (PatronID, Status) values (?, ?)", "21000000000004", "Blocked")
@@ -70,7 +70,7 @@ Public Class OfflineTests
         Options.OfflineBarred = True
         Options.OfflineBlocked = True
         Options.OfflineDelinquent = False
-        Dim offline = Ci.Forms.FrmOffline
+        Dim offline = Forms.FrmOffline
         Assert.False(offline.AllowOffline("21000000000005"))
         Assert.False(offline.AllowOffline("21000000000004"))
         Assert.True(offline.AllowOffline("21000000000003"))
@@ -91,21 +91,21 @@ Public Class OfflineTests
             Options.OfflineEmail = "desk@example.org"
             Options.SecurityDisabled = True
             File.Delete("/GalviRio/offline.mdb")
-            Ci.Forms.FrmOffline.Start(False)
+            Forms.FrmOffline.Start(False)
             Sql("offline.mdb", "insert into Transactions (ItemID, PatronID, TimeOfCheckout, DueDate, SentToILS) values (?, ?, ?, ?, ?)",
                 "31000000000099", "21000000000001", Now.ToString(), "Unavailable*", "Blocked")
             ' Utilities, Offline, Done; then Utilities, Offline again.
-            Ci.Tap(Ci.Forms.frmCard.PnlMenuTools)
-            Ci.Forms.frmUtilities.btnOffline.PerformClick()
-            Ci.Forms.FrmOffline.btnDone.PerformClick()
-            Ci.Tap(Ci.Forms.frmCard.PnlMenuTools)
-            Ci.Forms.frmUtilities.btnOffline.PerformClick()
-            Ci.Forms.FrmOffline.btnEmail.PerformClick()
+            Tap(Forms.frmCard.PnlMenuTools)
+            Forms.frmUtilities.btnOffline.PerformClick()
+            Forms.FrmOffline.btnDone.PerformClick()
+            Tap(Forms.frmCard.PnlMenuTools)
+            Forms.frmUtilities.btnOffline.PerformClick()
+            Forms.FrmOffline.btnEmail.PerformClick()
             Assert.True(Pump(Function() Directory.GetFiles(mailDir).Length > 0, 30))
             Dim m = File.ReadAllText(Directory.GetFiles(mailDir)(0))
             Assert.Contains("To: desk@example.org", m)
             Assert.Single(Text.RegularExpressions.Regex.Matches(m, "Item: 31000000000099"))
-            Ci.Forms.FrmOffline.btnDone.PerformClick()
+            Forms.FrmOffline.btnDone.PerformClick()
         Finally
             StopStandIn(mail)
             Directory.Delete(mailDir, True)

@@ -47,11 +47,6 @@ Public Class OptionsTests
         Return o
     End Function
 
-    ''' <summary>Clicks a label or key the way a tap does.</summary>
-    Private Shared Sub Tap(c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Answers a dialog the program is about to show modally, once it is on screen.</summary>
     Private Shared Sub WhenShown(f As Form, answer As Action)
         Dim t As New Timer With {.Interval = 100}

@@ -25,7 +25,7 @@ Public Class TcpServerTests
         GalviRio.Opt.Options.ServerPort = port
         GalviRio.Opt.Options.ServerEnabled = True
         Try
-            Ci.Forms.frmTCPserver.Start()
+            Forms.frmTCPserver.Start()
             Dim c As TcpClient = Nothing
             Assert.True(Pump(Function()
                                  Try

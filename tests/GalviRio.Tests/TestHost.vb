@@ -51,6 +51,18 @@ Public Module TestHost
         If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill()
     End Sub
 
+    ''' <summary>The program's default form instances (My.Forms) on the test's thread.</summary>
+    Friend ReadOnly Property Forms As GalviRio.My.MyProject.MyForms
+        Get
+            Return GalviRio.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Clicks a label, key or button the way a tap does.</summary>
+    Public Sub Tap(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Runs the message loop (the forms' timers) until done() or the time is up.</summary>
     Public Function Pump(done As Func(Of Boolean), Optional seconds As Double = 30) As Boolean
         Dim until = Date.Now.AddSeconds(seconds)
