@@ -30,5 +30,5 @@ cd "$bin"
 # The stand-ins stay up while GalviRio or the updater runs (a restart or an update starts a new one).
 run='mono GalviRio.exe; while pgrep -f "^[^ ]*mono[^ ]* .*GalviRio[.]exe" >/dev/null; do sleep 2; done'
 if [ -n "${DISPLAY:-}" ]; then bash -c "$run"; exit; fi
-xvfb-run -a "$@" bash -c "{ command -v openbox >/dev/null && openbox & } ; $run"
+xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" "$@" bash -c "{ command -v openbox >/dev/null && openbox & } ; $run"
 

@@ -76,11 +76,12 @@ Public Class PaymentTests
             F.FrmTestCard.btnFoneyPayment.PerformClick()
             Assert.True(Pump(Function() F.FrmCheckOut.Visible, 45))
             Assert.True(Pump(Function() PdfCount() > pdfs, 60))
-            F.FrmCheckOut.Hide()
+            F.FrmCheckOut.GotoFormCard()
             CardRead("21000000000003")
             Assert.True(Pump(Function() F.FrmCheckOut.Visible, 45))
             Assert.Equal(0D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
+            Leave()
             F.FrmTestCard.Hide()
             StopStandIn(server)
         End Try
@@ -102,6 +103,7 @@ Public Class PaymentTests
             Assert.True(Pump(Function() F.frmFines.Visible, 45))
             Assert.Equal(11.5D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
+            Leave()
             F.FrmTestCard.Hide()
             StopStandIn(server)
         End Try
@@ -166,6 +168,7 @@ Public Class PaymentTests
             Assert.True(Pump(Function() F.frmFines.Visible, 45))
             Assert.Equal(10D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
+            Leave()
             StopStandIn(server)
         End Try
     End Sub

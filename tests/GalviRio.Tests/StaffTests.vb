@@ -144,7 +144,9 @@ End Class
 ''' </summary>
 Public Module StaffHost
     Public Sub UseDataFolder()
-        GalviRio.My.MyProject.Forms.FrmStartup.SetFolders()
+        Using startup As New GalviRio.FrmStartup
+            startup.SetFolders()
+        End Using
         AppFolder = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         ComputerID = "HDUnknown"
         Opt.Options.AutomaticUpdates = False
