@@ -3,7 +3,7 @@ Imports GalviRio.Opt
 
 ''' <summary>
 ''' What the check-in, offline, language and TCP server tests share: the settings of a plain run,
-''' the kiosk linked to the SIP2 stand-in, taps on the screens' controls and the PDF printer.
+''' the kiosk linked to the SIP2 stand-in and the PDF printer.
 ''' </summary>
 Friend NotInheritable Class Ci
     ''' <summary>A GalviRio.ini with only the server in it, the check-in button on the card screen.</summary>

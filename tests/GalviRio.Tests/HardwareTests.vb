@@ -9,7 +9,7 @@ Public Class HardwareTests
     Implements IDisposable
 
     ''' <summary>Plugs in boards 1, 2, 3 with these roles and lets FrmDelcom scan them.</summary>
-    Private Shared Function UseBoards(ParamArray roles As UInteger()) As List(Of DelcomHID.Board)
+    Friend Shared Function UseBoards(ParamArray roles As UInteger()) As List(Of DelcomHID.Board)
         DelcomHID.Boards.Clear()
         For Each r In roles
             DelcomHID.Boards.Add(New DelcomHID.Board With {.Role = r})

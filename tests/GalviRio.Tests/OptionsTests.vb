@@ -11,12 +11,6 @@ Public Class OptionsTests
     Private ReadOnly Data As String = Path.Combine(Path.GetTempPath(), "opts-" & Guid.NewGuid().ToString("N")) & "/"
     Private Mail As Process
 
-    Private Shared ReadOnly Property F As GalviRio.My.MyProject.MyForms
-        Get
-            Return GalviRio.My.MyProject.Forms
-        End Get
-    End Property
-
     Public Sub New()
         Directory.CreateDirectory(Data)
         GalviRio.modGlobals.DataFolder = Data
@@ -39,10 +33,10 @@ Public Class OptionsTests
 
     ''' <summary>Utilities → Options, as staff open it from the card screen; Save lights up.</summary>
     Private Shared Function OpenOptions() As GalviRio.frmOptions
-        F.frmUtilities.Start()
-        F.frmUtilities.Show()
-        F.frmUtilities.btnOptions.PerformClick()
-        Dim o = F.frmOptions
+        Forms.frmUtilities.Start()
+        Forms.frmUtilities.Show()
+        Forms.frmUtilities.btnOptions.PerformClick()
+        Dim o = Forms.frmOptions
         Assert.True(Pump(Function() o.Visible AndAlso o.btnSave.Enabled, 30))
         Return o
     End Function
@@ -79,10 +73,10 @@ Public Class OptionsTests
         o.chkCaseOpenerAfterPayment.Checked = True
         o.btnSave.PerformClick()
         Assert.True(o.IsDisposed)
-        Assert.True(F.frmCard.Visible)
+        Assert.True(Forms.frmCard.Visible)
 
         Restart()
-        o = F.frmOptions
+        o = Forms.frmOptions
         o.Show()
         Assert.Equal("127.0.0.2", o.txtAddress.Text)
         Assert.True(o.rbilsKoha.Checked)
@@ -135,10 +129,10 @@ Public Class OptionsTests
         Dim heading = ""
         o.txtSIPlogin.Focus()
         Assert.True(Pump(Function() o.btnEdit.Enabled, 30))
-        WhenShown(F.frmKeyboard, Sub()
-                                     heading = F.frmKeyboard.lblPrompt.Text
-                                     Tap(F.frmKeyboard.tb_k)
-                                     Tap(F.frmKeyboard.tb_enter)
+        WhenShown(Forms.frmKeyboard, Sub()
+                                     heading = Forms.frmKeyboard.lblPrompt.Text
+                                     Tap(Forms.frmKeyboard.tb_k)
+                                     Tap(Forms.frmKeyboard.tb_enter)
                                  End Sub)
         o.btnEdit.PerformClick()
         Assert.Equal(o.txtSIPlogin.Tag, heading)
@@ -147,10 +141,10 @@ Public Class OptionsTests
         o.TabControl1.SelectedTab = o.Security
         o.txtSecurityUtil.Focus()
         Pump(Function() False, 0.5)
-        WhenShown(F.frmKeyPadBig, Sub()
-                                      heading = F.frmKeyPadBig.Text
-                                      Tap(F.frmKeyPadBig.PinSmallv21.lbl_4)
-                                      Tap(F.frmKeyPadBig.PinSmallv21.lblEnter)
+        WhenShown(Forms.frmKeyPadBig, Sub()
+                                      heading = Forms.frmKeyPadBig.Text
+                                      Tap(Forms.frmKeyPadBig.PinSmallv21.lbl_4)
+                                      Tap(Forms.frmKeyPadBig.PinSmallv21.lblEnter)
                                   End Sub)
         o.btnEditPassword.PerformClick()
         Assert.Equal(o.txtSecurityUtil.Tag, heading)
@@ -203,14 +197,14 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub Saving_a_changed_SIP2_address_reconnects_and_an_unchanged_one_does_not()
-        F.FrmNetSip2.txtLog.Clear()
+        Forms.FrmNetSip2.txtLog.Clear()
         OpenOptions().btnSave.PerformClick()
-        Assert.DoesNotContain("Event: Reset", F.FrmNetSip2.txtLog.Text)
+        Assert.DoesNotContain("Event: Reset", Forms.FrmNetSip2.txtLog.Text)
 
         Dim o = OpenOptions()
         o.txtAddress.Text = "127.0.0.3"
         o.btnSave.PerformClick()
-        Assert.Contains("Event: Reset", F.FrmNetSip2.txtLog.Text)
+        Assert.Contains("Event: Reset", Forms.FrmNetSip2.txtLog.Text)
         Assert.Equal("127.0.0.3", Options.IPaddress)
     End Sub
 End Class

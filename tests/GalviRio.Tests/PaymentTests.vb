@@ -4,8 +4,6 @@ Imports GalviRio.sip.item.item
 
 ''' <summary>What the payment, donation and receipt tests share: the library, a card read, the settings.</summary>
 Friend Module PayTestHost
-    Friend ReadOnly F As GalviRio.My.MyProject.MyForms = GalviRio.My.MyProject.Forms
-
     ''' <summary>The SIP2/PatronIO stand-in with its own data, the kiosk linked to it and every payment option off.</summary>
     Friend Function StartLibrary(Optional ByRef patronIoPort As Integer = 0) As Process
         Dim port = FreePort()
@@ -24,12 +22,12 @@ Friend Module PayTestHost
         GalviRio.Opt.CaseOpener.AfterPayment = False
         GalviRio.Opt.CaseOpener.DuringCheckOut = False
         GalviRio.Opt.CaseOpener.Always = False
-        F.FrmNetSip2.Start(False)
+        Forms.FrmNetSip2.Start(False)
         ' The hello answered first (as frmNet sends it), so its reply is not taken for the patron's.
-        F.frmNet.SIPsend("9900302.00")
-        Pump(Function() F.frmNet.SIPreplyReady, 10)
-        F.frmNet.SIPreplyReady = False
-        F.frmNet.FirstLoginSent = True
+        Forms.frmNet.SIPsend("9900302.00")
+        Pump(Function() Forms.frmNet.SIPreplyReady, 10)
+        Forms.frmNet.SIPreplyReady = False
+        Forms.frmNet.FirstLoginSent = True
         ShowNoScreen()
         Return server
     End Function
@@ -43,15 +41,10 @@ Friend Module PayTestHost
 
     ''' <summary>A card read on the card screen, as the scanner hands it to frmNet.</summary>
     Friend Sub CardRead(barcode As String)
-        F.frmCard.Start()
-        F.frmCard.Show()
-        F.frmNet.InsertBarcode(barcode)
+        Forms.frmCard.Start()
+        Forms.frmCard.Show()
+        Forms.frmNet.InsertBarcode(barcode)
     End Sub
-
-    Friend Function PdfCount() As Integer
-        Dim dir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Return If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Length, 0)
-    End Function
 
     Friend Function ReceiptHas(title As String) As Boolean
         Return currentitemlist.Any(Function(i) i.title = title)
@@ -68,21 +61,21 @@ Public Class PaymentTests
     Public Sub Foney_payment_pays_the_fees_in_full_and_the_server_clears_them()
         Dim server = StartLibrary()
         Try
-            Dim pdfs = PdfCount()
+            Dim start = Date.Now.AddSeconds(-1)
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 45))
-            F.frmFines.btnPay.PerformClick()
-            F.FrmTestCard.Show()
-            F.FrmTestCard.btnFoneyPayment.PerformClick()
-            Assert.True(Pump(Function() F.FrmCheckOut.Visible, 45))
-            Assert.True(Pump(Function() PdfCount() > pdfs, 60))
-            F.FrmCheckOut.GotoFormCard()
+            Assert.True(Pump(Function() Forms.frmFines.Visible, 45))
+            Forms.frmFines.btnPay.PerformClick()
+            Forms.FrmTestCard.Show()
+            Forms.FrmTestCard.btnFoneyPayment.PerformClick()
+            Assert.True(Pump(Function() Forms.FrmCheckOut.Visible, 45))
+            Assert.True(Pump(Function() Ci.PdfsSince(start) > 0, 60))
+            Forms.FrmCheckOut.GotoFormCard()
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.FrmCheckOut.Visible, 45))
+            Assert.True(Pump(Function() Forms.FrmCheckOut.Visible, 45))
             Assert.Equal(0D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
             Leave()
-            F.FrmTestCard.Hide()
+            Forms.FrmTestCard.Hide()
             StopStandIn(server)
         End Try
     End Sub
@@ -92,19 +85,19 @@ Public Class PaymentTests
         Dim server = StartLibrary()
         Try
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 45))
-            F.frmFines.btnPay.PerformClick()
-            F.FrmTestCard.Show()
-            F.FrmTestCard.btnPartialPayment.PerformClick()
-            Assert.True(Pump(Function() F.FrmPayCash.txtDeposited.Text = "$ 1.00", 30))
-            F.FrmPayCash.btnExit.PerformClick()
-            Assert.True(Pump(Function() F.frmCard.Visible, 45))
+            Assert.True(Pump(Function() Forms.frmFines.Visible, 45))
+            Forms.frmFines.btnPay.PerformClick()
+            Forms.FrmTestCard.Show()
+            Forms.FrmTestCard.btnPartialPayment.PerformClick()
+            Assert.True(Pump(Function() Forms.FrmPayCash.txtDeposited.Text = "$ 1.00", 30))
+            Forms.FrmPayCash.btnExit.PerformClick()
+            Assert.True(Pump(Function() Forms.frmCard.Visible, 45))
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 45))
+            Assert.True(Pump(Function() Forms.frmFines.Visible, 45))
             Assert.Equal(11.5D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
             Leave()
-            F.FrmTestCard.Hide()
+            Forms.FrmTestCard.Hide()
             StopStandIn(server)
         End Try
     End Sub
@@ -134,13 +127,13 @@ Public Class PaymentTests
             GalviRio.Opt.Options.Port = CType(listener.LocalEndpoint, IPEndPoint).Port
             GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.SIP2
             GalviRio.Opt.MediaFees.Enabled = False
-            F.FrmNetSip2.Start(False)
+            Forms.FrmNetSip2.Start(False)
             ShowNoScreen()
             currentitemlist.Clear()
-            F.FrmPayCash.Start(5D, 0D)
-            F.FrmPayCash.flagCameFromCheckout = True
-            F.FrmPayCash.TestPayment = True
-            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.FrmPayCash.Visible, 45))
+            Forms.FrmPayCash.Start(5D, 0D)
+            Forms.FrmPayCash.flagCameFromCheckout = True
+            Forms.FrmPayCash.TestPayment = True
+            Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.FrmPayCash.Visible, 45))
             Assert.Equal(applied, ReceiptHas("Applied to account"))
             Assert.Equal(Not applied, ReceiptHas("ERROR PATRON FINE PAYMENT"))
         Finally
@@ -156,16 +149,16 @@ Public Class PaymentTests
             GalviRio.My.MySettings.Default("GalviRio_com_iii_escon_PatronIOService") = "http://127.0.0.1:" & patronIo & "/iii/patronio/services/PatronIO"
             GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.Sierra
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 45))
-            F.frmFines.btnPay.PerformClick()
-            F.FrmPayCash.TestPartialPayment = True
-            F.FrmPayCash.TestPartialPaymentAmount = 2.5D
-            Assert.True(Pump(Function() F.FrmPayCash.txtDeposited.Text = "$ 2.50", 30))
-            F.FrmPayCash.btnExit.PerformClick()
-            Assert.True(Pump(Function() F.frmCard.Visible, 45))
+            Assert.True(Pump(Function() Forms.frmFines.Visible, 45))
+            Forms.frmFines.btnPay.PerformClick()
+            Forms.FrmPayCash.TestPartialPayment = True
+            Forms.FrmPayCash.TestPartialPaymentAmount = 2.5D
+            Assert.True(Pump(Function() Forms.FrmPayCash.txtDeposited.Text = "$ 2.50", 30))
+            Forms.FrmPayCash.btnExit.PerformClick()
+            Assert.True(Pump(Function() Forms.frmCard.Visible, 45))
             Assert.True(ReceiptHas("Applied to account"))
             CardRead("21000000000003")
-            Assert.True(Pump(Function() F.frmFines.Visible, 45))
+            Assert.True(Pump(Function() Forms.frmFines.Visible, 45))
             Assert.Equal(10D, GalviRio.modGlobals.Patron.FeeAmount)
         Finally
             Leave()
@@ -179,15 +172,15 @@ Public Class PaymentTests
         Dim server = StartLibrary(patronIo)
         Try
             GalviRio.My.MySettings.Default("GalviRio_com_iii_escon_PatronIOService") = "http://127.0.0.1:" & patronIo & "/iii/patronio/services/PatronIO"
-            F.frmInnovative = Nothing
-            F.frmInnovative.Start(False)
-            F.frmInnovative.LookupPatronType("21000000000006")
-            Assert.True(Pump(Function() F.frmInnovative.Patrontype = "staff", 30))
-            F.frmInnovative.LookupPatronType("29999999999999")
-            Assert.True(Pump(Function() F.frmInnovative.lblStatus.Text.StartsWith("done"), 30))
-            Assert.Equal("", F.frmInnovative.Patrontype)
+            Forms.frmInnovative = Nothing
+            Forms.frmInnovative.Start(False)
+            Forms.frmInnovative.LookupPatronType("21000000000006")
+            Assert.True(Pump(Function() Forms.frmInnovative.Patrontype = "staff", 30))
+            Forms.frmInnovative.LookupPatronType("29999999999999")
+            Assert.True(Pump(Function() Forms.frmInnovative.lblStatus.Text.StartsWith("done"), 30))
+            Assert.Equal("", Forms.frmInnovative.Patrontype)
         Finally
-            F.frmInnovative = Nothing
+            Forms.frmInnovative = Nothing
             StopStandIn(server)
         End Try
     End Sub
@@ -198,7 +191,7 @@ Public Class PaymentTests
         ShowNoScreen()
         currentitemlist.Clear()
         currentitemlist.Add(New Sip2item With {.id = "31000000000004", .title = "Night Train", .price = "2.00"})
-        F.FrmPayCash.Start(0D, 2D)
+        Forms.FrmPayCash.Start(0D, 2D)
         Dim answer As String = ""
         Dim clicker As New Timer With {.Interval = 200, .Enabled = True}
         AddHandler clicker.Tick, Sub()
@@ -208,12 +201,12 @@ Public Class PaymentTests
                                  End Sub
         Try
             answer = "Return"
-            F.FrmPayCash.btnExit.PerformClick()
-            Assert.True(F.FrmPayCash.Visible)
-            Assert.True(F.FrmPayCash.tmrTimeout.Enabled)
+            Forms.FrmPayCash.btnExit.PerformClick()
+            Assert.True(Forms.FrmPayCash.Visible)
+            Assert.True(Forms.FrmPayCash.tmrTimeout.Enabled)
             answer = "Exit Anyway"
-            F.FrmPayCash.btnExit.PerformClick()
-            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.FrmPayCash.Visible, 30))
+            Forms.FrmPayCash.btnExit.PerformClick()
+            Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.FrmPayCash.Visible, 30))
         Finally
             clicker.Dispose()
             GalviRio.Opt.MediaFees.Enabled = False
@@ -226,13 +219,13 @@ Public Class PaymentTests
         GalviRio.Opt.Payment.CreditCardEnabled = True
         ShowNoScreen()
         Try
-            F.frmCard.Start()
-            F.frmCard.Show()
-            F.frmCard.GotoFrmDonation()
-            F.frmPayDonateMethod.btnPayWithCash.PerformClick()
-            Assert.True(F.frmDonationNew.Visible)
-            F.frmDonationNew.btnDone.PerformClick()
-            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.frmDonationNew.Visible, 30))
+            Forms.frmCard.Start()
+            Forms.frmCard.Show()
+            Forms.frmCard.GotoFrmDonation()
+            Forms.frmPayDonateMethod.btnPayWithCash.PerformClick()
+            Assert.True(Forms.frmDonationNew.Visible)
+            Forms.frmDonationNew.btnDone.PerformClick()
+            Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.frmDonationNew.Visible, 30))
         Finally
             GalviRio.Opt.Payment.CoinEnabled = False
             GalviRio.Opt.Payment.CreditCardEnabled = False
@@ -245,14 +238,14 @@ Public Class PaymentTests
         GalviRio.Opt.Payment.CreditCardEnabled = True
         ShowNoScreen()
         Try
-            F.frmCard.Start()
-            F.frmCard.Show()
-            F.frmCard.GotoFrmDonation()
-            F.frmPayDonateMethod.btnPayByCard.PerformClick()
-            F.frmPayDonateCardAmount.btnOneCent.PerformClick()
-            Assert.True(F.frmPayDonateCardPinpad.Visible)
-            Assert.True(Pump(Function() F.frmCard.Visible AndAlso Not F.frmPayDonateCardPinpad.Visible, 30))
-            Assert.Equal("Failed", F.frmTechNetepay.lblStatus.Text)
+            Forms.frmCard.Start()
+            Forms.frmCard.Show()
+            Forms.frmCard.GotoFrmDonation()
+            Forms.frmPayDonateMethod.btnPayByCard.PerformClick()
+            Forms.frmPayDonateCardAmount.btnOneCent.PerformClick()
+            Assert.True(Forms.frmPayDonateCardPinpad.Visible)
+            Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.frmPayDonateCardPinpad.Visible, 30))
+            Assert.Equal("Failed", Forms.frmTechNetepay.lblStatus.Text)
         Finally
             GalviRio.Opt.Payment.CoinEnabled = False
             GalviRio.Opt.Payment.CreditCardEnabled = False
@@ -270,21 +263,21 @@ Public Class PaymentTests
         Dim reply = "121NNY20261215    120000AOMain|AA21000000000001|AB31000000000004|AJNight Train|AH20261222|CK006|CHLoancode=DVD~|"
         Try
             GalviRio.modGlobals.Patron.ClearAll()
-            F.frmInnovative.Patrontype = ""
+            Forms.frmInnovative.Patrontype = ""
             Dim item As New Sip2item
             item.Loadfromcheckout(reply)
             Assert.Equal("1.50", item.price)
             Assert.True(GalviRio.modGlobals.Patron.CaseOpenerNeeded)
             item.Loadfromcheckout(reply & "AFRenewed|")
             Assert.Equal("NC", item.price)
-            F.frmInnovative.Patrontype = "staff"
+            Forms.frmInnovative.Patrontype = "staff"
             item.Loadfromcheckout(reply)
             Assert.Equal("NC", item.price)
             GalviRio.Opt.MediaFees.Enabled = False
             item.Loadfromcheckout(reply)
             Assert.Equal("", item.price)
         Finally
-            F.frmInnovative.Patrontype = ""
+            Forms.frmInnovative.Patrontype = ""
             GalviRio.Opt.MediaFees.Enabled = False
             GalviRio.Opt.MediaFees.Fees.Clear()
         End Try
@@ -299,7 +292,7 @@ Public Class PaymentTests
         report(5) = CByte(track2.Length)
         Text.Encoding.ASCII.GetBytes(track1).CopyTo(report, 8)
         Text.Encoding.ASCII.GetBytes(track2).CopyTo(report, 118)
-        Dim m = F.frmCreditCardMagtek
+        Dim m = Forms.frmCreditCardMagtek
         m.Start(False)
         m._Dataready = False
         UsbLibrary.UsbHidPort.Registered.First(Function(u) u.ProductId = 2).FeedReport(report)

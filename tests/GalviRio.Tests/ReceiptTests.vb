@@ -29,8 +29,8 @@ Public Class ReceiptTests
         GalviRio.modGlobals.Patron.Email = "ann.reader@example.org"
         currentitemlist.Clear()
         currentitemlist.Add(New Sip2item With {.id = "31000000000002", .title = "Garden Birds of the West", .duedate = "01/05/2027"})
-        F.frmPrintReceipt.Start()
-        F.frmPrintReceipt.Show()
+        Forms.frmPrintReceipt.Start()
+        Forms.frmPrintReceipt.Show()
         Pump(Function() False, 0.5)
     End Sub
 
@@ -39,30 +39,21 @@ Public Class ReceiptTests
         Return String.Join("", Directory.GetFiles(MailDir).Select(Function(m) File.ReadAllText(m)))
     End Function
 
-    Private Shared Function UseBoards(ParamArray roles As UInteger()) As List(Of DelcomHID.Board)
-        DelcomHID.Boards.Clear()
-        For Each r In roles
-            DelcomHID.Boards.Add(New DelcomHID.Board With {.Role = r})
-        Next
-        F.FrmDelcom.Start()
-        Return DelcomHID.Boards
-    End Function
-
     Public Sub Dispose() Implements IDisposable.Dispose
         StopStandIn(Mail)
         If Directory.Exists(MailDir) Then Directory.Delete(MailDir, True)
         DelcomHID.Boards.Clear()
-        F.FrmDelcom = Nothing
+        Forms.FrmDelcom = Nothing
         GalviRio.Opt.CaseOpener.AfterPayment = False
     End Sub
 
     <Fact>
     Public Sub Email_receipt_goes_to_the_patron_and_the_screen_leaves_at_once()
         CheckedOutWithEmail()
-        Assert.Equal("Paper", F.frmPrintReceipt.btnYesPaper.Text)
-        F.frmPrintReceipt.btnEmail.PerformClick()
-        Assert.True(F.frmCard.Visible)
-        Assert.False(F.frmPrintReceipt.Visible)
+        Assert.Equal("Paper", Forms.frmPrintReceipt.btnYesPaper.Text)
+        Forms.frmPrintReceipt.btnEmail.PerformClick()
+        Assert.True(Forms.frmCard.Visible)
+        Assert.False(Forms.frmPrintReceipt.Visible)
         Dim m = MailText()
         Assert.Contains("To: ann.reader@example.org", m)
         Assert.Contains("desk@example.org", m)
@@ -72,41 +63,41 @@ Public Class ReceiptTests
     <Fact>
     Public Sub Paper_and_email_prints_and_mails()
         CheckedOutWithEmail()
-        Dim pdfs = PdfCount()
-        F.frmPrintReceipt.btnPaperPlusEmail.PerformClick()
-        Assert.True(F.frmCard.Visible)
+        Dim start = Date.Now.AddSeconds(-1)
+        Forms.frmPrintReceipt.btnPaperPlusEmail.PerformClick()
+        Assert.True(Forms.frmCard.Visible)
         Assert.Contains("To: ann.reader@example.org", MailText())
-        Assert.True(Pump(Function() PdfCount() > pdfs, 60))
+        Assert.True(Pump(Function() Ci.PdfsSince(start) > 0, 60))
     End Sub
 
     <Fact>
     Public Sub Case_opener_unlocks_after_checkout_and_locks_again_on_Exit()
-        Dim opener = UseBoards(6, 7)(1)
+        Dim opener = HardwareTests.UseBoards(6, 7)(1)
         GalviRio.Opt.CaseOpener.AfterPayment = True
         GalviRio.Opt.Options.ReceiptEmailOption = GalviRio.Opt.Options.ReceiptEmailOptions.No
         ShowNoScreen()
         GalviRio.modGlobals.Patron.ClearAll()
         GalviRio.modGlobals.Patron.CaseOpenerNeeded = True
-        F.frmPrintReceipt.Start()
-        F.frmPrintReceipt.Show()
-        F.frmPrintReceipt.btnNo.PerformClick()
-        Assert.True(F.frmCaseOpener.Visible)
+        Forms.frmPrintReceipt.Start()
+        Forms.frmPrintReceipt.Show()
+        Forms.frmPrintReceipt.btnNo.PerformClick()
+        Assert.True(Forms.frmCaseOpener.Visible)
         Assert.Equal(1UI, opener.Port1)
-        F.frmCaseOpener.btnExit.PerformClick()
-        Assert.True(F.frmCard.Visible)
+        Forms.frmCaseOpener.btnExit.PerformClick()
+        Assert.True(Forms.frmCard.Visible)
         Assert.Equal(2UI, opener.Port1)
     End Sub
 
     <Fact>
     Public Sub A_case_put_in_the_opener_while_locked_sounds_the_alert()
-        Dim opener = UseBoards(6, 7)(1)
+        Dim opener = HardwareTests.UseBoards(6, 7)(1)
         GalviRio.Opt.CaseOpener.AfterPayment = True
-        F.frmCard.Start()
-        F.frmCard.Show()
+        Forms.frmCard.Start()
+        Forms.frmCard.Show()
         Pump(Function() False, 1)
         Assert.Empty(Application.OpenForms.OfType(Of GalviRio.frmCaseSecurity)())
         opener.Low0 = 8
         Assert.True(Pump(Function() Application.OpenForms.OfType(Of GalviRio.frmCaseSecurity)().Any(), 30))
-        F.frmCaseSecurity.Close()
+        Forms.frmCaseSecurity.Close()
     End Sub
 End Class

@@ -5,13 +5,12 @@
 Public Class RfidTests
     <Fact>
     Public Sub Inventory_with_no_reader_fails_and_the_patron_card_poll_idles()
-        Dim f = GalviRio.My.MyProject.Forms
-        Assert.Equal(-1, f.frmRFID.GetInventory())
-        Assert.Equal(GalviRio.frmRFID.Stati.Failed, f.frmRFID.Status)
-        f.FrmRFIDpoll.SetMode(GalviRio.FrmRFIDpoll.Modes.PatronCard)
+        Assert.Equal(-1, Forms.frmRFID.GetInventory())
+        Assert.Equal(GalviRio.frmRFID.Stati.Failed, Forms.frmRFID.Status)
+        Forms.FrmRFIDpoll.SetMode(GalviRio.FrmRFIDpoll.Modes.PatronCard)
         Pump(Function() False, 1)
-        Assert.Equal(GalviRio.frmRFID.Stati.Failed, f.frmRFID.Status)
-        f.FrmRFIDpoll.SetMode(GalviRio.FrmRFIDpoll.Modes.Off)
+        Assert.Equal(GalviRio.frmRFID.Stati.Failed, Forms.frmRFID.Status)
+        Forms.FrmRFIDpoll.SetMode(GalviRio.FrmRFIDpoll.Modes.Off)
         Pump(Function() False, 0.5)
     End Sub
 

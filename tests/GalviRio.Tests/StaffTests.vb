@@ -6,30 +6,24 @@ Imports GalviRio
 ''' mail and web log, the delinquent-patron import, the SIP2 emulator, and the rules they rest on.
 ''' </summary>
 Public Class StaffTests
-    Private ReadOnly Property f As GalviRio.My.MyProject.MyForms
-        Get
-            Return GalviRio.My.MyProject.Forms
-        End Get
-    End Property
-
     <Fact>
     Public Sub Checkouts_and_a_payment_logged_by_frmDatabase_are_counted_by_Statistics()
         UseDataFolder()
         Dim coin = Opt.Payment.CoinEnabled
         Opt.Payment.CoinEnabled = True
-        f.FrmStatistics.Start()
+        Forms.FrmStatistics.Start()
         Dim before = Report()
         Dim patron = "2199" & Date.Now.Ticks
-        With f.frmDatabase
+        With Forms.frmDatabase
             .TransType = "CheckOut" : .PatronID = patron : .MediaType = "3" : .Okay = True
             .ItemID = "31000000000001" : .Logsip2()
             .ItemID = "31000000000002" : .Logsip2()
             .Pay.Clear() : .Pay.PatronID = patron : .Pay.Amount = "5.00" : .Pay.MediaFee = "2.00"
             .LogPayment()
         End With
-        f.FrmStatistics.Showit()
+        Forms.FrmStatistics.Showit()
         Dim after = Report()
-        f.FrmStatistics.Hide()
+        Forms.FrmStatistics.Hide()
         Opt.Payment.CoinEnabled = coin
         Dim cd = " " & FrmStatistics.MediaTypeToString("3")
         Assert.Equal(Val(before("Patrons Served:")) + 1, Val(after("Patrons Served:")))
@@ -53,15 +47,15 @@ Public Class StaffTests
             GalviRio.My.Settings("SmtpHost") = "127.0.0.1"
             GalviRio.My.Settings("SmtpPortDiags") = smtpPort
             GalviRio.My.Settings("GalviRio_com_galvirio_www_galvirio") = "http://127.0.0.1:" & webPort & "/service.asmx"
-            f.frmWebservice = Nothing
-            f.FrmDiags.Start(False)
-            Assert.True(Pump(Function() f.FrmDiags.btnEmailRpt.Enabled))
-            f.FrmDiags.btnEmailRpt.PerformClick()
+            Forms.frmWebservice = Nothing
+            Forms.FrmDiags.Start(False)
+            Assert.True(Pump(Function() Forms.FrmDiags.btnEmailRpt.Enabled))
+            Forms.FrmDiags.btnEmailRpt.PerformClick()
             Assert.True(Pump(Function() Directory.GetFiles(folder, "*.eml").Length = 1))
             Assert.Contains("filename=GalviRio.ini", File.ReadAllText(Directory.GetFiles(folder, "*.eml")(0)))
             Assert.True(Pump(Function() File.Exists(weblog) AndAlso File.ReadAllText(weblog).Contains(vbTab & "diags" & vbTab)))
         Finally
-            f.FrmDiags.Hide()
+            Forms.FrmDiags.Hide()
             StopStandIn(smtp)
             StopStandIn(web)
         End Try
@@ -79,8 +73,8 @@ Public Class StaffTests
             Dim import As New frmImport
             import.start()
             Assert.True(Pump(Function() import.percent >= 100))
-            Assert.Equal("BLOCKED", f.FrmOffline.GetPatronStatus(id & "1"))
-            Assert.Equal("OK", f.FrmOffline.GetPatronStatus(id & "2"))
+            Assert.Equal("BLOCKED", Forms.FrmOffline.GetPatronStatus(id & "1"))
+            Assert.Equal("OK", Forms.FrmOffline.GetPatronStatus(id & "2"))
         Finally
             Opt.Options.OfflineUseDelinq = False
             File.Delete("C:/delinquent/delinq.")
@@ -96,16 +90,16 @@ Public Class StaffTests
         Try
             Opt.Options.IPaddress = "127.0.0.1"
             Opt.Options.Port = port
-            f.FrmNetSip2.Start(False)
+            Forms.FrmNetSip2.Start(False)
             Pump(Function() False, 1)
             AB = "31000000000003"
-            AddHandler f.dlgItemInfo.Shown, Sub() f.dlgItemInfo.OK_Button.PerformClick()
-            f.frmEmulator.Show()
-            f.frmEmulator.btnItemInfo.PerformClick()
-            Assert.True(Pump(Function() f.FrmNetSip2.txtLog.Text.Contains("RX:18")))
-            Assert.Contains("AB31000000000003|", f.FrmNetSip2.txtLog.Text)
+            AddHandler Forms.dlgItemInfo.Shown, Sub() Forms.dlgItemInfo.OK_Button.PerformClick()
+            Forms.frmEmulator.Show()
+            Forms.frmEmulator.btnItemInfo.PerformClick()
+            Assert.True(Pump(Function() Forms.FrmNetSip2.txtLog.Text.Contains("RX:18")))
+            Assert.Contains("AB31000000000003|", Forms.FrmNetSip2.txtLog.Text)
         Finally
-            f.frmEmulator.Hide()
+            Forms.frmEmulator.Hide()
             StopStandIn(server)
         End Try
     End Sub
@@ -131,7 +125,7 @@ Public Class StaffTests
     ''' <summary>The report's rows by their label (the last row wins).</summary>
     Private Function Report() As Dictionary(Of String, String)
         Dim d As New Dictionary(Of String, String)
-        For Each i As ListViewItem In f.FrmStatistics.lvRpt.Items
+        For Each i As ListViewItem In Forms.FrmStatistics.lvRpt.Items
             d(i.Text) = i.SubItems(1).Text
         Next
         Return d

@@ -8,12 +8,6 @@ Public Class StartupTests
     Private Const Data As String = "/GalviRio/"
     Private Sip As Process
 
-    Private Shared ReadOnly Property F As GalviRio.My.MyProject.MyForms
-        Get
-            Return GalviRio.My.MyProject.Forms
-        End Get
-    End Property
-
     ''' <summary>Settings of an installed kiosk (first run done) with its SIP2 server on this machine.</summary>
     Private Sub Installed(startupFullscreen As Boolean)
         Dim port = FreePort()
@@ -27,7 +21,7 @@ Public Class StartupTests
     Public Sub Dispose() Implements IDisposable.Dispose
         RemoveHandler Application.ThreadException, AddressOf GalviRio.modErrors.HandleExp
         RemoveHandler AppDomain.CurrentDomain.UnhandledException, AddressOf GalviRio.modErrors.HandleAppDomainExp
-        F.FrmStartup = Nothing
+        Forms.FrmStartup = Nothing
         StopStandIn(Sip)
     End Sub
 
@@ -37,15 +31,15 @@ Public Class StartupTests
         For Each db In {"itemstatus", "offline", "patronstatus", "usage", "usagemaster"}
             File.Delete(Data & db & ".mdb")
         Next
-        F.FrmStartup.Show()
+        Forms.FrmStartup.Show()
         Assert.Equal("Unregistered", GalviRio.Master.UnitName)
         Assert.Equal("HDUnknown", GalviRio.modGlobals.ComputerID)
         Assert.Equal("127.0.0.1", GalviRio.Opt.Options.IPaddress)
-        Assert.True(F.FrmStartup.btnOptions.Enabled)
+        Assert.True(Forms.FrmStartup.btnOptions.Enabled)
 
-        Assert.True(Pump(Function() Not F.FrmStartup.Visible, 30))
+        Assert.True(Pump(Function() Not Forms.FrmStartup.Visible, 30))
         Assert.False(GalviRio.modGlobals.FlagFullScreen)
-        Assert.True(Pump(Function() F.frmCard.Visible, 30))
+        Assert.True(Pump(Function() Forms.frmCard.Visible, 30))
         For Each db In {"itemstatus", "offline", "patronstatus", "usage", "usagemaster"}
             Assert.True(File.Exists(Data & db & ".mdb"), db)
         Next
@@ -54,16 +48,16 @@ Public Class StartupTests
     <Fact>
     Public Sub Options_from_the_start_screen_stops_the_countdown_and_Cancel_leaves_the_settings_untouched()
         Installed(True)
-        F.FrmStartup.Show()
+        Forms.FrmStartup.Show()
         Dim before = File.ReadAllBytes(Data & "GalviRio.ini")
-        F.FrmStartup.btnOptions.PerformClick()
-        Dim o = F.frmOptions
+        Forms.FrmStartup.btnOptions.PerformClick()
+        Dim o = Forms.frmOptions
         Assert.True(o.Visible)
-        Assert.False(F.FrmStartup.tmrAutoStart.Enabled)
+        Assert.False(Forms.FrmStartup.tmrAutoStart.Enabled)
         o.txtAddress.Text = "127.0.0.9"
         o.btnCancel.PerformClick()
         Assert.True(o.IsDisposed)
-        Assert.True(F.FrmStartup.Visible)
+        Assert.True(Forms.FrmStartup.Visible)
         Assert.Equal(before, File.ReadAllBytes(Data & "GalviRio.ini"))
     End Sub
 
