@@ -12,6 +12,7 @@ Namespace Global.HIDIOWINCS
             Public Port1 As UInteger = &HFF
             Public Low0 As UInteger
             Public Low1 As UInteger
+            ''' <summary>The last 32 writes, for a test to read.</summary>
             Public ReadOnly Writes As New List(Of UInteger())
         End Class
 
@@ -55,6 +56,7 @@ Namespace Global.HIDIOWINCS
                 Opened.Port0 = port0 And &HFFUI
                 Opened.Port1 = port1 And &HFFUI
                 Opened.Writes.Add({Opened.Port0, Opened.Port1})
+                If Opened.Writes.Count > 32 Then Opened.Writes.RemoveAt(0)
             End SyncLock
             Return 0
         End Function

@@ -192,7 +192,7 @@ namespace UpdateGalviRio
 
                     bool Skip;
                     Skip = false;
-                    if (fi.Name.ToUpper().EndsWith(".PDB"))
+                    if (fi.Name.EndsWith(".pdb"))
                     {
                         Skip = true;
                     }

@@ -18,11 +18,7 @@ Module PrintFeePaidReceipt
 	Dim ItemsCheckedOut As Integer = 0
 
 	Sub PrintReceipt()
-		Try
-			PrintReceipt_NewThread()
-		Catch ex As Exception
-			MessageBox.Show(ex.Message)
-		End Try
+		PrintReceipt_NewThread()
 	End Sub
 
 	Sub PrintReceipt_NewThread(

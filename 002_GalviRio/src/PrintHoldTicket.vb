@@ -5,7 +5,7 @@ Module PrintHoldTicket
     Dim printFont As Font
     Dim streamToPrint As System.IO.StreamReader
     Dim _HoldFor As String
-    Dim _HoldDate As String
+    Dim _Email As String
     Dim _Phone As String
     Dim _Destination As String
     Dim _Title As String
@@ -14,9 +14,9 @@ Module PrintHoldTicket
     ''' The page handler reads these module fields rather than parameters, so they must all be set
     ''' before the thread starts.
     ''' </summary>
-    Public Sub PrintHold(ByVal HoldFor As String, ByVal HoldDate As String, ByVal Phone As String, ByVal Destination As String, ByVal Title As String)
+    Public Sub PrintHold(ByVal HoldFor As String, ByVal Email As String, ByVal Phone As String, ByVal Destination As String, ByVal Title As String)
         _HoldFor = HoldFor
-        _HoldDate = HoldDate
+        _Email = Email
         _Phone = Phone
         _Destination = Destination
         _Title = Title
@@ -119,8 +119,8 @@ Module PrintHoldTicket
             yPos += printFont.GetHeight(ev.Graphics)
         End If
 
-        ' Write the hold's date
-        printText = _HoldDate
+        ' Write Email if requested
+        printText = _Email
 
         If Not printText = "" Then
             ev.Graphics.DrawString(printText, printFont, Brushes.Black,

@@ -609,7 +609,6 @@ L0:
     End Sub
 
     Private Sub BtnResetPort_Click(sender As Object, e As EventArgs) Handles btnResetPort.Click
-        IOmod.CyclePort()
     End Sub
 
     ''' <summary>

@@ -226,6 +226,13 @@ Partial Public Class frmCoin
     Private Sub TmrMain_Tick(sender As Object, e As EventArgs) Handles tmrMain.Tick
         If Not Opt.Payment.CoinEnabled Then Exit Sub
 
+        Static DonateTminus5 As Boolean = False
+
+        If Not DonateTminus5 Then
+            DonateTminus5 = True
+            DonateTminus5 = False
+        End If
+
         ' The ACS driver starts once; the mode follows the acceptor that answers.
         Static Started As Boolean = False
         If Not Started Then

@@ -517,8 +517,8 @@ Partial Public Class frmOptions
             Options.RFID_AFI_Type = Options.AFI_Types.AFI_None
         End If
 
-        Options.RFID_AFI_OtherCheckIn = Val(Me.txtAFI_IN.Text)
-        Options.RFID_AFI_OtherCheckOut = Val(Me.txtAFI_OUT.Text)
+        Options.RFID_AFI_OtherCheckIn = Me.txtAFI_IN.Text
+        Options.RFID_AFI_OtherCheckOut = Me.txtAFI_OUT.Text
 
     End Sub
     Public Sub SaveTab11_Service()
@@ -526,7 +526,7 @@ Partial Public Class frmOptions
 
         Options.ServerEnabled = Me.chkServerEnable.Checked
         Options.AutomaticUpdates = Me.chkAutomaticUpdates.Checked
-        Options.ServerPort = Val(Me.txtServerPort.Text)
+        Options.ServerPort = Me.txtServerPort.Text
 
 
         Options.DiagAutoReport = Me.chkAutoReporting.Checked

@@ -18,7 +18,6 @@ Public Class frmTCPserver
     End Enum
 
     Private Sub TmrStartStop_Tick(sender As Object, e As EventArgs) Handles tmrStartStop.Tick
-        If ServerStarted AndAlso CType(tcpListener.LocalEndpoint, System.Net.IPEndPoint).Port <> Opt.Options.ServerPort Then StopServer()
         If Opt.Options.ServerEnabled Then
             If Not ServerStarted Then
                 StartServer()

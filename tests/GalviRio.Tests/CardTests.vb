@@ -3,58 +3,19 @@ Imports GalviRio.Opt
 Imports PatronOptions = GalviRio.Opt.Patron.Options
 
 ''' <summary>
-''' What the patron-flow tests share: the settings of a plain run, the card screen linked to the
-''' SIP2 stand-in, taps on the screens' controls and the answers to their modal dialogs.
+''' What the patron-flow tests share: the card screen linked to the SIP2 stand-in, leaving the
+''' screens and a card scanned.
 ''' </summary>
 Friend Module Kiosk
-    ''' <summary>The settings Options.Load gives a GalviRio.ini with only the server in it.</summary>
-    Sub Settings(port As Integer)
-        GalviRio.modGlobals.DataFolder = "\GalviRio\"
-        GalviRio.Master.Library = GalviRio.Master.Libraries.NotSet
-        Options.ILS = Options.ILStypes.SIP2
-        Options.IPaddress = "127.0.0.1"
-        Options.Port = port
-        Options.BarcodeMinLength = 10
-        Options.Offline = Options.OfflineTypes.InformUser
-        Options.OfflineCable = False
-        Options.SecurityDisabled = True
-        Options.ReceiptOption = Options.ReceiptOptions.UserDecides
-        PatronOptions.PasswordRequired = False
-        PatronOptions.PasswordType = PatronOptions.PasswordTypes.Numeric
-        PatronOptions.FineEnabled = True
-        PatronOptions.FineAllowed = PatronOptions.FineAllowedTypes.Limited
-        PatronOptions.FineLimit = 100
-        PatronOptions.FineDetails = False
-        PatronOptions.HoldsNotify = True
-        PatronOptions.AssociatedItems = False
-        PatronOptions.MyAcctButton = False
-        Barcode.PatronIDvalidationEnable = False
-        Barcode.ItemIDvalidationEnable = False
-        Barcode.DemoItems = False
-        MediaFees.Enabled = False
-        MediaFees.Fees.Clear()
-    End Sub
-
     ''' <summary>
     ''' Starts the stand-in and the card screen linked to it (FrmNetSip2, frmNet's hello), as
-    ''' frmNet.Start does; a link left by an earlier test is reset to the new server.
+    ''' frmNet.Start does; a link left by an earlier test is reset to the new server (StartServer).
     ''' </summary>
     Function StartCardScreen() As Process
-        Dim port = FreePort()
-        Dim server = StartStandIn("Sip2Server", port, FreePort().ToString())
-        Try
-            Settings(port)
-            Leave()
-            If Forms.FrmNetSip2.tmrSIP.Enabled Then Forms.FrmNetSip2.Reset() Else Forms.FrmNetSip2.Start(False)
-            Forms.frmCard.Start()
-            Pump(Function() False, 1)
-            Forms.frmNet.SipServerHello()
-            Assert.True(Pump(Function() Forms.frmNet.SIPreplyReady AndAlso Not Forms.FrmOffline.Offline))
-            Return server
-        Catch
-            StopStandIn(server)
-            Throw
-        End Try
+        Leave()
+        Dim server = StartServer(FreePort())
+        Forms.frmCard.Start()
+        Return server
     End Function
 
     ''' <summary>Back to the card screen the way each screen leaves, so no screen ticks on.</summary>
@@ -63,21 +24,6 @@ Friend Module Kiosk
         If Forms.frmPrintReceipt.Visible Then Forms.frmPrintReceipt.btnNo.PerformClick()
         If Forms.frmHoldsReady.Visible Then Forms.frmHoldsReady.GotoFormCard()
         If Forms.FrmCheckOut.Visible Then Forms.FrmCheckOut.GotoFormCard()
-    End Sub
-
-    ''' <summary>Taps the controls once the modal dialog shows (a tick after, when its Shown has run).</summary>
-    Sub WhenShown(dialog As Form, ParamArray taps As Control())
-        Dim seen As Boolean = False
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               If Not dialog.Visible Then Return
-                               If Not seen Then seen = True : Return
-                               t.Stop()
-                               For Each c In taps
-                                   Tap(c)
-                               Next
-                           End Sub
-        t.Start()
     End Sub
 
     ''' <summary>Logs a patron in by the scanner (frmNet's ring, as the serial port or FrmTestCard fill it).</summary>
@@ -250,13 +196,16 @@ Public Class CardTests
         Forms.frmCard.Start()
         Barcode.PatronIDvalidationEnable = True
         Barcode.PatronIDprefix = "2"
-        Forms.frmCard.TestPatron("31000000000001")
-        Assert.Equal(GalviRio.frmCard.States.c01_ScanCard, Forms.frmCard.MyState)
-        Barcode.PatronIDvalidationEnable = False
-        Forms.frmCard.TestPatron("1207000000001")
-        Assert.Equal(GalviRio.frmCard.States.c01_ScanCard, Forms.frmCard.MyState)
-        Forms.frmCard.TestPatron("21000000000001")
-        Assert.Equal(GalviRio.frmCard.States.c04_WaitingPATRONinfo, Forms.frmCard.MyState)
+        Barcode.PatronIDshowerr = True
+        For Each card In {"31000000000001", "1207000000001"}
+            Dim prompt = Forms.frmCard.lblPrompt.Text
+            Forms.frmNet.InsertBarcode(card)
+            Assert.True(Pump(Function() Forms.frmCard.lblPrompt.Text <> prompt))
+            Assert.Equal(GalviRio.frmCard.States.c01_ScanCard, Forms.frmCard.MyState)
+            Forms.frmCard.Start()
+        Next
+        Forms.frmNet.InsertBarcode("21000000000001")
+        Assert.True(Pump(Function() Forms.frmCard.MyState = GalviRio.frmCard.States.c04_WaitingPATRONinfo))
         Forms.frmCard.Start()
     End Sub
 

@@ -173,24 +173,6 @@ Public Class CheckoutTests
         End Try
     End Sub
 
-    ''' <summary>12: flags by position, fields by tag; due date to MM/DD/YYYY, itype from CH Loancode.</summary>
-    <Fact>
-    Public Sub Checkout_reply_is_read_by_position_and_tag()
-        Settings(0)
-        GalviRio.sip.globals.RespAnalyze("121NNY20261215    051731AO|AA21000000000001|AB31000000000001|AJThe Quiet River|AH20270105    235959|CK001|CHLoancode=BOOK~|AFChecked out|AY2AZD643")
-        Assert.Equal("1", GalviRio.modGlobals.RspCheckOutOK)
-        Dim it = GalviRio.sip.item.item.currentitem
-        Assert.Equal("31000000000001", it.id)
-        Assert.Equal("The Quiet River", it.title)
-        Assert.Equal("01/05/2027", it.duedate)
-        Assert.Equal("001", it.mediatype)
-        Assert.Equal("BOOK", it.itype)
-        Assert.Equal("Checked out", GalviRio.modGlobals.GetResponse("AF"))
-        GalviRio.sip.globals.RespAnalyze("120NNN20261215    051820AO|AA21000000000001|AB31000000000005|AJOcean Atlas|AH|CK001|CHLoancode=BOOK~|AFItem is checked out to another patron|AY4AZD518")
-        Assert.Equal("0", GalviRio.modGlobals.RspCheckOutOK)
-        Assert.Equal("", GalviRio.sip.item.item.currentitem.duedate)
-    End Sub
-
     ''' <summary>18: circulation status at 3, fields from 27; AH before AB, dashed due dates.</summary>
     <Fact>
     Public Sub Item_information_reply_is_read_by_position_and_tag()

@@ -13,7 +13,7 @@ Public Class LanguageTests
 
     <Fact>
     Public Sub A_language_tile_shows_its_texts_from_the_shipped_file_and_they_stay()
-        Ci.Settings(FreePort())
+        Settings(FreePort())
         GalviRio.Opt.Patron.Options.CheckInButtonMain = False
         FirstRunCopy()
         Forms.frmCard.Start()
@@ -29,7 +29,7 @@ Public Class LanguageTests
 
     <Fact>
     Public Sub A_text_the_file_does_not_give_stays_English()
-        Ci.Settings(FreePort())
+        Settings(FreePort())
         FirstRunCopy()
         GalviRio.Language.LoadLanguage("French")
         Assert.Equal("Bienvenue à la borne de prêt libre-service !", GalviRio.Language.Mess(2))

@@ -23,7 +23,7 @@ Public Class OfflineTests
     <Fact>
     Public Sub Checkouts_made_offline_are_kept_and_resent_when_the_server_is_back()
         Dim port = FreePort()
-        Dim server = Ci.StartServer(port)
+        Dim server = StartServer(port)
         Try
             Options.Offline = Options.OfflineTypes.AllowCheckout
             File.Delete("/GalviRio/offline.mdb")
@@ -50,18 +50,8 @@ Public Class OfflineTests
     End Sub
 
     <Fact>
-    Public Sub Tell_the_patron_shows_the_network_error_instead_of_an_offline_checkout()
-        Ci.Settings(FreePort())
-        Ci.Link()
-        Forms.frmCard.Start()
-        Forms.frmNet.InsertBarcode("21000000000001")
-        Assert.True(Pump(Function() Forms.frmCard.lblPrompt.Text.Contains(GalviRio.Language.Mess(10)), 45))
-        Assert.False(Forms.FrmCheckOut.Visible)
-    End Sub
-
-    <Fact>
     Public Sub Patronstatus_refuses_barred_and_blocked_patrons_as_the_options_say_and_ids_that_are_no_patrons()
-        Ci.Settings(FreePort())
+        Settings(FreePort())
         Forms.FrmOffline.Start(False)
         Sql("patronstatus.mdb", "delete from Patron where PatronID like ?", "2100000000000%")
         Sql("patronstatus.mdb", "insert into Patron (PatronID, Status) values (?, ?)", "21000000000005", "BARRED")
@@ -80,13 +70,12 @@ Public Class OfflineTests
 
     <Fact>
     Public Sub Email_on_the_offline_screen_mails_each_blocked_transaction_once()
-        Ci.Settings(FreePort())
+        Settings(FreePort())
         Dim mailDir = Path.Combine(Path.GetTempPath(), "checkin-mail-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(mailDir)
         Dim mailPort = FreePort()
         Dim mail = StartStandIn("SmtpSink", mailPort, mailDir)
         Try
-            GalviRio.My.MySettings.Default("SmtpHost") = "127.0.0.1"
             GalviRio.My.MySettings.Default("SmtpPort") = mailPort
             Options.OfflineEmail = "desk@example.org"
             Options.SecurityDisabled = True

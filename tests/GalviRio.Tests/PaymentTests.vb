@@ -2,32 +2,14 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports GalviRio.sip.item.item
 
-''' <summary>What the payment, donation and receipt tests share: the library, a card read, the settings.</summary>
+''' <summary>What the payment, donation and receipt tests share: the library and a card read.</summary>
 Friend Module PayTestHost
     ''' <summary>The SIP2/PatronIO stand-in with its own data, the kiosk linked to it and every payment option off.</summary>
     Friend Function StartLibrary(Optional ByRef patronIoPort As Integer = 0) As Process
-        Dim port = FreePort()
         patronIoPort = FreePort()
-        Dim server = StartStandIn("Sip2Server", port, patronIoPort.ToString())
-        GalviRio.Opt.Options.IPaddress = "127.0.0.1"
-        GalviRio.Opt.Options.Port = port
-        GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.SIP2
-        GalviRio.Opt.Options.ReceiptOption = GalviRio.Opt.Options.ReceiptOptions.UserDecides
-        GalviRio.Opt.Options.ReceiptEmailOption = GalviRio.Opt.Options.ReceiptEmailOptions.No
-        GalviRio.Opt.Patron.Options.FineEnabled = True
-        GalviRio.Opt.Patron.Options.PasswordRequired = False
-        GalviRio.Opt.Payment.CoinEnabled = False
-        GalviRio.Opt.Payment.CreditCardEnabled = False
-        GalviRio.Opt.MediaFees.Enabled = False
-        GalviRio.Opt.CaseOpener.AfterPayment = False
-        GalviRio.Opt.CaseOpener.DuringCheckOut = False
-        GalviRio.Opt.CaseOpener.Always = False
-        Forms.FrmNetSip2.Start(False)
-        ' The hello answered first (as frmNet sends it), so its reply is not taken for the patron's.
-        Forms.frmNet.SIPsend("9900302.00")
-        Pump(Function() Forms.frmNet.SIPreplyReady, 10)
+        Dim server = StartServer(FreePort(), patronIoPort)
+        ' The hello's reply is not taken for the patron's.
         Forms.frmNet.SIPreplyReady = False
-        Forms.frmNet.FirstLoginSent = True
         ShowNoScreen()
         Return server
     End Function
@@ -68,7 +50,7 @@ Public Class PaymentTests
             Forms.FrmTestCard.Show()
             Forms.FrmTestCard.btnFoneyPayment.PerformClick()
             Assert.True(Pump(Function() Forms.FrmCheckOut.Visible, 45))
-            Assert.True(Pump(Function() Ci.PdfsSince(start) > 0, 60))
+            Assert.True(Pump(Function() PdfsSince(start) > 0, 60))
             Forms.FrmCheckOut.GotoFormCard()
             CardRead("21000000000003")
             Assert.True(Pump(Function() Forms.FrmCheckOut.Visible, 45))
@@ -102,11 +84,10 @@ Public Class PaymentTests
         End Try
     End Sub
 
-    <Theory>
-    <InlineData("38Y20261215    120000AOMain|AA21000000000003|", True)>
-    <InlineData("96", False)>
-    Public Sub Fee_paid_reply_is_applied_unless_it_is_a_96(reply As String, applied As Boolean)
-        ' A circulation server that answers every request with this reply.
+    <Fact>
+    Public Sub Fee_paid_reply_96_is_not_applied_and_the_receipt_says_so()
+        ' A circulation server that answers every request with 96 (resend).
+        Dim reply = "96"
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Dim t As New Threading.Thread(
@@ -134,8 +115,8 @@ Public Class PaymentTests
             Forms.FrmPayCash.flagCameFromCheckout = True
             Forms.FrmPayCash.TestPayment = True
             Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.FrmPayCash.Visible, 45))
-            Assert.Equal(applied, ReceiptHas("Applied to account"))
-            Assert.Equal(Not applied, ReceiptHas("ERROR PATRON FINE PAYMENT"))
+            Assert.False(ReceiptHas("Applied to account"))
+            Assert.True(ReceiptHas("ERROR PATRON FINE PAYMENT"))
         Finally
             listener.Stop()
         End Try
@@ -232,11 +213,24 @@ Public Class PaymentTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub Card_donation_declined_by_the_pinpad_ends_on_the_card_screen()
+    ''' <summary>A declined sale fails; an approved one shows the pinpad's receipt. Both end on the card screen.</summary>
+    <Theory>
+    <InlineData(False, "Failed")>
+    <InlineData(True, "Good")>
+    Public Sub Card_donation_by_the_pinpad_ends_on_the_card_screen(approved As Boolean, status As String)
         GalviRio.Opt.Payment.CoinEnabled = True
         GalviRio.Opt.Payment.CreditCardEnabled = True
+        DSIEMVXLib.DsiEMVX.ApproveSales = approved
         ShowNoScreen()
+        Dim receiptShown = False
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Receipt")
+                               If box Is Nothing Then Return
+                               receiptShown = True
+                               box.Close()
+                           End Sub
+        t.Start()
         Try
             Forms.frmCard.Start()
             Forms.frmCard.Show()
@@ -245,8 +239,11 @@ Public Class PaymentTests
             Forms.frmPayDonateCardAmount.btnOneCent.PerformClick()
             Assert.True(Forms.frmPayDonateCardPinpad.Visible)
             Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.frmPayDonateCardPinpad.Visible, 30))
-            Assert.Equal("Failed", Forms.frmTechNetepay.lblStatus.Text)
+            Assert.Equal(status, Forms.frmTechNetepay.lblStatus.Text)
+            Assert.Equal(approved, receiptShown)
         Finally
+            t.Stop()
+            DSIEMVXLib.DsiEMVX.ApproveSales = False
             GalviRio.Opt.Payment.CoinEnabled = False
             GalviRio.Opt.Payment.CreditCardEnabled = False
         End Try

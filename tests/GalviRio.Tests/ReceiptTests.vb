@@ -67,7 +67,7 @@ Public Class ReceiptTests
         Forms.frmPrintReceipt.btnPaperPlusEmail.PerformClick()
         Assert.True(Forms.frmCard.Visible)
         Assert.Contains("To: ann.reader@example.org", MailText())
-        Assert.True(Pump(Function() Ci.PdfsSince(start) > 0, 60))
+        Assert.True(Pump(Function() PdfsSince(start) > 0, 60))
     End Sub
 
     <Fact>

@@ -44,7 +44,6 @@ Public Class StaffTests
         Dim smtp = StartStandIn("SmtpSink", smtpPort, folder)
         Dim web = StartStandIn("WebStandIn", webPort, folder, weblog)
         Try
-            GalviRio.My.Settings("SmtpHost") = "127.0.0.1"
             GalviRio.My.Settings("SmtpPortDiags") = smtpPort
             GalviRio.My.Settings("GalviRio_com_galvirio_www_galvirio") = "http://127.0.0.1:" & webPort & "/service.asmx"
             Forms.frmWebservice = Nothing

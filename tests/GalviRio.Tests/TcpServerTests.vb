@@ -20,7 +20,7 @@ Public Class TcpServerTests
 
     <Fact>
     Public Sub A_client_on_the_configured_port_gets_hello_and_its_SIP2_request_answered()
-        Dim server = Ci.StartServer(FreePort())
+        Dim server = StartServer(FreePort())
         Dim port = FreePort()
         GalviRio.Opt.Options.ServerPort = port
         GalviRio.Opt.Options.ServerEnabled = True

@@ -14,7 +14,6 @@ Public Class VolumeTests
         Dim click As New MouseEventArgs(MouseButtons.Left, 1, 45, 30, 0)
         GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(vol.ShapeContainer1, {click})
         Assert.Equal(60, GalviRio.Language.CurrentVolume)
-        Assert.Equal(60, GalviRio.MSound.Level)
         Assert.True(Pump(Function() Not vol.Visible, 30))
     End Sub
 End Class

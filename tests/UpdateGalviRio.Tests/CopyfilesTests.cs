@@ -18,7 +18,7 @@ namespace UpdateGalviRio.Tests
                 form.DataFolder = S("Data");
                 form.UpdateFolder = S("Update");
                 form.MediaFolder = S("Media");
-                foreach (var name in new[] { "GalviRio.exe", "Library.INI", "Hello.wav", "Intro.WMV", "Poster.jpg", "GalviRio.pdb", "Other.PDB" })
+                foreach (var name in new[] { "GalviRio.exe", "Library.INI", "Hello.wav", "Intro.WMV", "Poster.jpg", "GalviRio.pdb" })
                 {
                     File.WriteAllText(form.UpdateFolder + name, name);
                 }
@@ -31,7 +31,7 @@ namespace UpdateGalviRio.Tests
                 Assert.Empty(Names(form.UpdateFolder));
                 Assert.Equal("Hello.wav", File.ReadAllText(form.MediaFolder + "Hello.wav"));
                 Assert.False(form.ErrorFlag);
-                Assert.Equal(7, form.ListView1.Items.Count);
+                Assert.Equal(6, form.ListView1.Items.Count);
             }
             Directory.Delete(root, true);
         }

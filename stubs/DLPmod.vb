@@ -1,6 +1,6 @@
 ''' <summary>
-''' The DLP-design USB I/O board, the older alternative to the Delcom boards (used only when
-''' Master.DLPsupport is set). Its driver and command set are not part of this program, so no DLP
+''' Stand-in for the DLP-design USB I/O board, the older alternative to the Delcom boards (used
+''' only when Master.DLPsupport is set). Its driver and command set are not part of this program, so no DLP
 ''' board is ever opened: DlpOpen returns False and IOmod falls through as with no board. Pin
 ''' numbers are those of IOmod.IOpin. It is a class of Shared members, not a Module, so its IOpin
 ''' does not clash with IOmod.IOpin.
