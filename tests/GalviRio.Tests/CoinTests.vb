@@ -30,7 +30,7 @@ Public Class CoinTests
             Assert.True(Pump(Function() Forms.frmCoin.Online))
             Tap(Forms.FrmCheckOut.btnDoneNew.lblBig)
             Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.FrmCheckOut.Visible, 45))
-            Assert.True(Pump(Function() Ci.PdfsSince(start) > 0, 60))
+            Assert.True(Pump(Function() PdfsSince(start) > 0, 60))
             Assert.Equal(0.0, Forms.frmCoin("test"))
             ' The server took the 37: 2.00 of the 12.50 paid.
             Forms.frmNet.BarcodeAllowDupe(10)

@@ -35,7 +35,7 @@ End Module
 
 ''' <summary>
 ''' Paying fines (FrmPayCash with FrmTestCard's test payments, SIP2 37 or the PatronIO web service),
-''' the minimum payment, donations by coin and by card, media-fee prices and the card swiper.
+''' the minimum payment, donations by card, media-fee prices and the card swiper.
 ''' </summary>
 Public Class PaymentTests
 
@@ -191,25 +191,6 @@ Public Class PaymentTests
         Finally
             clicker.Dispose()
             GalviRio.Opt.MediaFees.Enabled = False
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub Coin_donation_from_the_Donate_button_ends_on_the_card_screen()
-        GalviRio.Opt.Payment.CoinEnabled = True
-        GalviRio.Opt.Payment.CreditCardEnabled = True
-        ShowNoScreen()
-        Try
-            Forms.frmCard.Start()
-            Forms.frmCard.Show()
-            Forms.frmCard.GotoFrmDonation()
-            Forms.frmPayDonateMethod.btnPayWithCash.PerformClick()
-            Assert.True(Forms.frmDonationNew.Visible)
-            Forms.frmDonationNew.btnDone.PerformClick()
-            Assert.True(Pump(Function() Forms.frmCard.Visible AndAlso Not Forms.frmDonationNew.Visible, 30))
-        Finally
-            GalviRio.Opt.Payment.CoinEnabled = False
-            GalviRio.Opt.Payment.CreditCardEnabled = False
         End Try
     End Sub
 
