@@ -67,11 +67,11 @@ Module modFEUSB
     Public Declare Function FEUSB_GetDeviceList Lib "FEUSB.DLL" (ByVal iNext As Integer) As Integer
     Public Declare Function FEUSB_GetDeviceHnd Lib "FEUSB.DLL" (ByVal dwDeviceID As Integer) As Integer
     Public Declare Function FEUSB_GetDevicePara Lib "FEUSB.DLL" (ByVal iDeviceHnd As Integer, ByRef cParaID As String, ByRef cValue As String) As Integer
-    Public Declare Function FEUSB_SetDevicePara Lib "FEUSB.DLL" (ByVal iDeviceHnd As Integer, ByRef cParaID As String, ByRef cValue As String) As Integer
+    Public Declare Function FEUSB_SetDevicePara Lib "FEUSB.DLL" (ByVal iDeviceHnd As Integer, ByVal cParaID As String, ByVal cValue As String) As Integer
 
     Public Declare Function FEUSB_Transceive Lib "FEUSB.DLL" (ByVal iDevHnd As Integer, ByRef cInterface As String, ByVal iDir As Integer, ByRef cSendData As String, ByVal iSendLen As Integer, ByRef cRecData As String, ByVal iRecLen As Integer) As Integer
-    Public Declare Function FEUSB_Transmit Lib "FEUSB.DLL" (ByVal iDevHnd As Integer, ByRef cInterface As String, ByRef cSendData As String, ByVal iSendLen As Integer) As Integer
-    Public Declare Function FEUSB_Receive Lib "FEUSB.DLL" (ByVal iDevHnd As Integer, ByRef cInterface As String, ByRef cRecData As String, ByVal iRecLen As Integer) As Integer
+    Public Declare Function FEUSB_Transmit Lib "FEUSB.DLL" (ByVal iDevHnd As Integer, ByVal cInterface As String, ByVal cSendData() As Byte, ByVal iSendLen As Integer) As Integer
+    Public Declare Function FEUSB_Receive Lib "FEUSB.DLL" (ByVal iDevHnd As Integer, ByVal cInterface As String, ByVal cRecData() As Byte, ByVal iRecLen As Integer) As Integer
 
 
     Public Function GetVer() As String
@@ -112,22 +112,23 @@ Module modFEUSB
     End Function
 
     Public Function Transmit(cmd As String) As Integer
-        ' The length is counted in characters of cmd, and Declare passes the String as ANSI, one
-        ' byte per character.
+        ' The length is counted in characters of cmd, and each character goes as one byte, its Asc
+        ' code.
         Try
-            Return FEUSB_Transmit(iDevHnd, FEUSB_INTERFACE_OBID_RCI_V2, cmd, Len(cmd))
+            Return FEUSB_Transmit(iDevHnd, FEUSB_INTERFACE_OBID_RCI_V2, cmd.Select(Function(c) CByte(Asc(c))).ToArray(), Len(cmd))
         Catch ex As DllNotFoundException
             Return -1
         End Try
     End Function
 
     Public Function Receive() As String
-        ' Preallocated to 2000 characters because the driver fills a fixed-length buffer; a reply
-        ' longer than that cannot fit.
-        Dim s As String = Space(2000)
+        ' Preallocated to 2000 bytes because the driver fills a fixed-length buffer; a reply
+        ' longer than that cannot fit. Each byte comes back as one character, Chr of it.
+        Dim b(1999) As Byte
+        Dim s As String
         Dim n As Integer = -1
         Try
-            n = FEUSB_Receive(iDevHnd, FEUSB_INTERFACE_OBID_RCI_V2, s, Len(s))
+            n = FEUSB_Receive(iDevHnd, FEUSB_INTERFACE_OBID_RCI_V2, b, b.Length)
         Catch ex As DllNotFoundException
         End Try
         ' A negative count is an error code, so it becomes an empty string. Otherwise only the
@@ -135,7 +136,7 @@ Module modFEUSB
         If n < 0 Then
             s = ""
         Else
-            s = Mid(s, 1, n)
+            s = String.Concat(b.Take(n).Select(Function(x) Chr(x)))
             n = n + 1 ' skip terminator
         End If
         Return s
