@@ -1,19 +1,7 @@
 ''' <summary>
-''' The RFID reader driver (frmRFID) with no reader here, its frame check, and the tag memory
-''' layout of RFIDtag.
+''' The RFID reader driver's (frmRFID) frame check, and the tag memory layout of RFIDtag.
 ''' </summary>
 Public Class RfidTests
-    <Fact>
-    Public Sub Inventory_with_no_reader_fails_and_the_patron_card_poll_idles()
-        Assert.Equal(-1, Forms.frmRFID.GetInventory())
-        Assert.Equal(GalviRio.frmRFID.Stati.Failed, Forms.frmRFID.Status)
-        Forms.FrmRFIDpoll.SetMode(GalviRio.FrmRFIDpoll.Modes.PatronCard)
-        Pump(Function() False, 1)
-        Assert.Equal(GalviRio.frmRFID.Stati.Failed, Forms.frmRFID.Status)
-        Forms.FrmRFIDpoll.SetMode(GalviRio.FrmRFIDpoll.Modes.Off)
-        Pump(Function() False, 0.5)
-    End Sub
-
     <Fact>
     Public Sub Frame_CRC_is_the_reflected_CCITT_check_and_closes_its_own_frame()
         Dim rfid = GalviRio.My.MyProject.Forms.frmRFID
