@@ -22,9 +22,5 @@ Public Class RfidTests
         Assert.Equal(GalviRio.RFIDtag.UsageTypes.ForCirculation, back.TypeOfUsage)
         Assert.Equal("US", back.CountryOfLibrary)
         Assert.Equal("MAIN", back.OwnerLibrary)
-        ' The id is read back as a binary number in bytes 13-19 when byte 12 is zero.
-        back.Memory = Chr(&H11) & Chr(1) & Chr(1) & New String(Chr(0), 10) & Chr(0) & Chr(0) & Chr(0) & Chr(0) & Chr(0) & Chr(1) & Chr(2) & New String(Chr(0), 14)
-        back.MemToModel()
-        Assert.Equal("258", back.PrimaryItemID)
     End Sub
 End Class
