@@ -1,6 +1,8 @@
 ' Stand-in for System.Management (WMI), which Mono does not implement (its Get throws
-' NotImplementedException). This machine has no WMI to ask, so every query answers no rows:
-' the program then finds no serial and names the unit "Unregistered", as its own code says.
+' NotImplementedException). It stands for this machine's firmware: when the environment variable
+' GALVIRIO_SERIAL is set, Win32_ComputerSystemProduct answers one row whose IdentifyingNumber is
+' its value (the unit's serial, from which the program picks its site); every other query, and
+' this one when it is unset, answers no rows, so the program names the unit "Unregistered".
 Namespace Global.System.Management
     Public Class ManagementException
         Inherits SystemException
@@ -11,6 +13,9 @@ Namespace Global.System.Management
 
     Public Class ManagementObject
         Private ReadOnly Properties As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        Friend Sub New(name As String, value As Object)
+            Properties(name) = value
+        End Sub
         Default Public ReadOnly Property Item(name As String) As Object
             Get
                 If Not Properties.ContainsKey(name) Then Throw New ManagementException("Not found: " & name)
@@ -27,20 +32,23 @@ Namespace Global.System.Management
     End Class
 
     Public Class ManagementObjectSearcher
-        Private ReadOnly Scope As String
         Private ReadOnly Query As String
 
         Public Sub New(queryString As String)
-            Me.New("root\CIMV2", queryString)
-        End Sub
-
-        Public Sub New(scope As String, queryString As String)
-            Me.Scope = scope
             Query = queryString
         End Sub
 
+        Public Sub New(scope As String, queryString As String)
+            Me.New(queryString)
+        End Sub
+
         Public Function [Get]() As ManagementObjectCollection
-            Return New ManagementObjectCollection(New List(Of ManagementObject))
+            Dim rows As New List(Of ManagementObject)
+            Dim serial = Environment.GetEnvironmentVariable("GALVIRIO_SERIAL")
+            If serial <> "" AndAlso Query.EndsWith(" FROM Win32_ComputerSystemProduct", StringComparison.OrdinalIgnoreCase) Then
+                rows.Add(New ManagementObject("IdentifyingNumber", serial))
+            End If
+            Return New ManagementObjectCollection(rows)
         End Function
     End Class
 End Namespace
