@@ -200,6 +200,7 @@ Public Class frmCard
         frmNet.BarcodeLaserLightOff()
         MyState = States.c07_Inactive 'doCardGotFormCheckout
         Player.Ctlcontrols.stop()
+        Options.SaveForm(Me)
         frmOverdue.Init(False)
         frmOverdue.Show()
         Me.Hide()

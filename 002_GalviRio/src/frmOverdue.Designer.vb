@@ -64,7 +64,7 @@ Partial Class frmOverdue
         '
         'grpDetails
         '
-        Me.grpDetails.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.grpDetails.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.grpDetails.BackColor = System.Drawing.Color.Transparent
         Me.grpDetails.Controls.Add(Me.dgv)
@@ -108,6 +108,7 @@ Partial Class frmOverdue
         Me.dgv.RowTemplate.DefaultCellStyle.ForeColor = System.Drawing.Color.Black
         Me.dgv.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.White
         Me.dgv.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
+        Me.dgv.RowTemplate.Height = 24
         Me.dgv.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgv.Size = New System.Drawing.Size(824, 304)

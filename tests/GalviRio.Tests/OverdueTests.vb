@@ -1,0 +1,52 @@
+Imports System.Drawing
+
+''' <summary>
+''' The overdue screen (frmOverdue) at a Pelvetra unit: the card screen sends a patron with overdue
+''' items there; it lists them (17 per item, 63 overdue and fine items) and Exit goes back.
+''' </summary>
+Public Class OverdueTests
+
+    <Fact>
+    Public Sub Overdue_items_are_listed_readably_and_Exit_goes_back_to_the_full_card_screen()
+        Dim server = StartCardScreen()
+        Dim screen = Forms.frmOverdue
+        Try
+            GalviRio.Master.Library = GalviRio.Master.Libraries.Pelvetra
+            GalviRio.Opt.Patron.Options.FineDetails = True
+            Dim card = Forms.frmCard.Bounds
+            Assert.True(ScanCard("21000000000004", screen))
+            Dim dgv = screen.dgv
+            Assert.True(Pump(Function() dgv.RowCount = 3 AndAlso Enumerable.Range(0, 3).All(Function(i) CStr(dgv.Rows(i).Cells(3).Value) <> "")))
+            Dim row = Enumerable.Range(0, 3).Single(Function(i) CStr(dgv.Rows(i).Cells(0).Value) = "31000000000008")
+            Assert.Equal("The Long Winter", dgv.Rows(row).Cells(1).Value)
+            Assert.Equal(Format(Today.AddDays(-10), "MM/dd/yy"), dgv.Rows(row).Cells(2).Value)
+            Assert.Equal("Overdue", dgv.Rows(row).Cells(3).Value)
+            Assert.Equal("$0.00", screen.txtTotal.Text)
+            ' The row's text must be drawn, not only stored.
+            Using bmp As New Bitmap(dgv.Width, dgv.Height)
+                dgv.DrawToBitmap(bmp, New Rectangle(0, 0, dgv.Width, dgv.Height))
+                Dim r = dgv.GetRowDisplayRectangle(row, False)
+                Dim dark = 0
+                For x = r.Left + 2 To r.Right - 2
+                    For y = r.Top + 1 To r.Bottom - 2
+                        If bmp.GetPixel(x, y).GetBrightness() < 0.4 Then dark += 1
+                    Next
+                Next
+                Assert.True(dark > 50, "row drawn without text")
+            End Using
+            ' On the kiosk's whole screen (maximized there; no window manager here) Exit lies clear of the list.
+            screen.Bounds = Windows.Forms.Screen.PrimaryScreen.Bounds
+            Assert.True(screen.grpDetails.Bottom <= screen.btnExit.Top)
+            Tap(screen.btnExit)
+            Assert.True(Forms.frmCard.Visible)
+            Assert.False(screen.Visible)
+            Assert.Equal(card, Forms.frmCard.Bounds)
+        Finally
+            If screen.Visible Then screen.GotoFormCard()
+            GalviRio.Master.Library = GalviRio.Master.Libraries.NotSet
+            GalviRio.Opt.Patron.Options.FineDetails = False
+            Leave()
+            StopStandIn(server)
+        End Try
+    End Sub
+End Class
