@@ -12,7 +12,7 @@ Public Class OverdueTests
         Dim screen = Forms.frmOverdue
         Try
             GalviRio.Master.Library = GalviRio.Master.Libraries.Pelvetra
-            GalviRio.Opt.Patron.Options.FineDetails = True
+            GalviRio.Opt.Patron.Options.FineDetails = True ' as Options.Load gives without a setting
             Dim card = Forms.frmCard.Bounds
             Assert.True(ScanCard("21000000000004", screen))
             Dim dgv = screen.dgv
