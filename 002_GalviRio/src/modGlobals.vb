@@ -581,6 +581,14 @@ Module modGlobals
         frm.WindowState = FormWindowState.Maximized
         frm.ControlBox = False
         frm.FormBorderStyle = FormBorderStyle.None
+        ' Under Mono a window manager forgets the maximized state of a hidden window, so each
+        ' screen would come back at its normal size when shown again: maximize it anew.
+        AddHandler frm.VisibleChanged, Sub()
+                                           If frm.Visible Then frm.BeginInvoke(Sub()
+                                                                                   frm.WindowState = FormWindowState.Normal
+                                                                                   frm.WindowState = FormWindowState.Maximized
+                                                                               End Sub)
+                                       End Sub
         ' Unlike ScreenLeft, this ignores FlagDebugMode. Each call shifts the controls again, so
         ' call it once per form.
         Dim W As Integer = PrimaryScreen.WorkingArea.Width

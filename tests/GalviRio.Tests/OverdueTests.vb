@@ -43,6 +43,9 @@ Public Class OverdueTests
             Assert.Equal(card, Forms.frmCard.Bounds)
         Finally
             If screen.Visible Then screen.GotoFormCard()
+            ' The last item read at this unit had a due date, which prices the next checkout as a
+            ' renewal; an item without one, as the next at this unit would, clears that.
+            GalviRio.sip.globals.RespAnalyze("1803000120261215    052000AB31000000000001|AY1AZ0000")
             GalviRio.Master.Library = GalviRio.Master.Libraries.NotSet
             GalviRio.Opt.Patron.Options.FineDetails = False
             Leave()

@@ -87,16 +87,13 @@ Public Class StaffTests
         Dim port = FreePort()
         Dim server = StartStandIn("Sip2Server", port, FreePort().ToString())
         Try
-            Opt.Options.IPaddress = "127.0.0.1"
-            Opt.Options.Port = port
-            Forms.FrmNetSip2.Start(False)
-            Pump(Function() False, 1)
+            Settings(port)
+            Link()
             AB = "31000000000003"
             AddHandler Forms.dlgItemInfo.Shown, Sub() Forms.dlgItemInfo.OK_Button.PerformClick()
             Forms.frmEmulator.Show()
             Forms.frmEmulator.btnItemInfo.PerformClick()
-            Assert.True(Pump(Function() Forms.FrmNetSip2.txtLog.Text.Contains("RX:18")))
-            Assert.Contains("AB31000000000003|", Forms.FrmNetSip2.txtLog.Text)
+            Assert.True(Pump(Function() Forms.FrmNetSip2.txtLog.Lines.Any(Function(l) l.Contains("RX:18") AndAlso l.Contains("AB31000000000003|"))))
         Finally
             Forms.frmEmulator.Hide()
             StopStandIn(server)
