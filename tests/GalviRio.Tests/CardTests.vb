@@ -15,6 +15,7 @@ Friend Module Kiosk
         Leave()
         Dim server = StartServer(FreePort())
         Forms.frmCard.Start()
+        Pump(Function() False, 1)
         Return server
     End Function
 
