@@ -1,4 +1,3 @@
-Imports System.Drawing
 Imports GalviRio.Opt
 Imports PatronOptions = GalviRio.Opt.Patron.Options
 
@@ -34,17 +33,7 @@ Public Class CheckoutTests
             Assert.Equal("The Quiet River", RowTitle(0))
             Assert.Equal(Format(Today.AddDays(21), "MMM dd, yyyy"), Grid.Rows(0).Cells("dDateDue").Value)
             ' The row's text must be drawn, not only stored.
-            Using bmp As New Bitmap(Grid.Width, Grid.Height)
-                Grid.DrawToBitmap(bmp, New Rectangle(0, 0, Grid.Width, Grid.Height))
-                Dim r = Grid.GetRowDisplayRectangle(0, False)
-                Dim dark = 0
-                For x = r.Left + 2 To r.Right - 2
-                    For y = r.Top + 1 To r.Bottom - 2
-                        If bmp.GetPixel(x, y).GetBrightness() < 0.4 Then dark += 1
-                    Next
-                Next
-                Assert.True(dark > 50, "row drawn without text")
-            End Using
+            Assert.True(DarkPixelsInRow(Grid, 0) > 50, "row drawn without text")
         Finally
             Leave()
             StopStandIn(server)

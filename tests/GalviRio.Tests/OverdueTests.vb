@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 ''' <summary>
 ''' The overdue screen (frmOverdue) at a Pelvetra unit: the card screen sends a patron with overdue
 ''' items there; it lists them (17 per item, 63 overdue and fine items) and Exit goes back.
@@ -23,17 +21,7 @@ Public Class OverdueTests
             Assert.Equal("Overdue", dgv.Rows(row).Cells(3).Value)
             Assert.Equal("$0.00", screen.txtTotal.Text)
             ' The row's text must be drawn, not only stored.
-            Using bmp As New Bitmap(dgv.Width, dgv.Height)
-                dgv.DrawToBitmap(bmp, New Rectangle(0, 0, dgv.Width, dgv.Height))
-                Dim r = dgv.GetRowDisplayRectangle(row, False)
-                Dim dark = 0
-                For x = r.Left + 2 To r.Right - 2
-                    For y = r.Top + 1 To r.Bottom - 2
-                        If bmp.GetPixel(x, y).GetBrightness() < 0.4 Then dark += 1
-                    Next
-                Next
-                Assert.True(dark > 50, "row drawn without text")
-            End Using
+            Assert.True(DarkPixelsInRow(dgv, row) > 50, "row drawn without text")
             ' On the kiosk's whole screen (maximized there; no window manager here) Exit lies clear of the list.
             screen.Bounds = Windows.Forms.Screen.PrimaryScreen.Bounds
             Assert.True(screen.grpDetails.Bottom <= screen.btnExit.Top)

@@ -148,6 +148,21 @@ Public Module TestHost
         Return If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Count(Function(p) File.GetLastWriteTime(p) >= t), 0)
     End Function
 
+    ''' <summary>Dark pixels the grid draws inside the row: none when its text is only stored.</summary>
+    Function DarkPixelsInRow(grid As DataGridView, row As Integer) As Integer
+        Using bmp As New Drawing.Bitmap(grid.Width, grid.Height)
+            grid.DrawToBitmap(bmp, New Drawing.Rectangle(0, 0, grid.Width, grid.Height))
+            Dim r = grid.GetRowDisplayRectangle(row, False)
+            Dim dark = 0
+            For x = r.Left + 2 To r.Right - 2
+                For y = r.Top + 1 To r.Bottom - 2
+                    If bmp.GetPixel(x, y).GetBrightness() < 0.4 Then dark += 1
+                Next
+            Next
+            Return dark
+        End Using
+    End Function
+
     ''' <summary>The program's default form instances (My.Forms) on the test's thread.</summary>
     Friend ReadOnly Property Forms As GalviRio.My.MyProject.MyForms
         Get
