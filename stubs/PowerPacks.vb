@@ -106,10 +106,25 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
             Dock = DockStyle.Fill
         End Sub
 
-        ' The shapes lie under the other controls of their parent, as drawn shapes do.
-        Protected Overrides Sub OnCreateControl()
-            MyBase.OnCreateControl()
-            SendToBack()
+        ' The shapes lie under every other control of their parent, as drawn shapes do, whatever
+        ' order the Designer adds them in: each time the parent shows or lays out its controls, the
+        ' others are raised again in their order, so the container lies last.
+        Private Restacking As Boolean
+
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If Parent Is Nothing Then Return
+            AddHandler Parent.Layout, AddressOf Restack
+            AddHandler Parent.VisibleChanged, AddressOf Restack
+        End Sub
+
+        Private Sub Restack(sender As Object, e As EventArgs)
+            If Restacking OrElse Not IsHandleCreated Then Return
+            Restacking = True
+            For Each c In Parent.Controls.Cast(Of Control)().Reverse().ToArray()
+                If c IsNot Me Then c.BringToFront()
+            Next
+            Restacking = False
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)

@@ -1,10 +1,12 @@
 /* Stand-in for FEUSB.DLL, the USB driver of the FEIG RFID reader that modFEUSB.vb calls. Built as
    libFEUSB.so beside GalviRio.exe; the <dllmap> in GalviRio.exe.config maps FEUSB.DLL to it.
    One reader, and the ISO 15693 tags on its antenna, read from the text file that GALVIRIO_TAGS
-   names (none: no tag in the field; another name: the field is read again). It answers the frames
+   names (none: no tag in the field). The file is read again whenever it changes (its modification
+   time), so writing it lays tags on the antenna or takes them off during a run. It answers the frames
    frmRFID sends, [LEN][FF][cmd...][CRC-16 lo hi], with the status in byte 4: inventory B0 01,
    RF off 6A, system info (AFI) B0 2B, write AFI B0 27, read blocks B0 23, write blocks B0 24.
-   Writes change the tag in memory for later reads. */
+   Writes change the tag in memory for later reads, until the file changes. */
+#include <sys/stat.h>
 #include <stdlib.h>
 #include <stdio.h>
 #include <string.h>
@@ -42,13 +44,18 @@ static int hexbytes(const char *s, unsigned char *out, int max) {
     return n;
 }
 
-/* Reads the tags file when GALVIRIO_TAGS names another one than the field was read from. */
+/* Reads the tags file when GALVIRIO_TAGS names another one, or the file has changed, since the
+   field was read. */
 static void read_field(void) {
     const char *name = getenv("GALVIRIO_TAGS");
-    char line[1024];
+    char line[1024], now[sizeof field];
+    struct stat st;
     if (!name) name = "";
-    if (strcmp(name, field) == 0) return;
-    snprintf(field, sizeof field, "%s", name);
+    if (*name && stat(name, &st) == 0)
+        snprintf(now, sizeof now, "%s %ld.%09ld %ld", name, (long)st.st_mtim.tv_sec, st.st_mtim.tv_nsec, (long)st.st_size);
+    else snprintf(now, sizeof now, "%s", name);
+    if (strcmp(now, field) == 0) return;
+    strcpy(field, now);
     ntags = 0;
     FILE *f = *name ? fopen(name, "r") : NULL;
     while (f && ntags < MAXTAGS && fgets(line, sizeof line, f)) {

@@ -50,9 +50,10 @@ Public Class CoinTests
             CoinsOn()
             GalviRio.Opt.Payment.CreditCardEnabled = True
             Tap(Forms.frmCoin.Button1)
-            Forms.FrmCoinJamex.Insert(1D)
+            Forms.FrmCoinJamex.Insert(0.75D)
             Assert.True(Pump(Function() Forms.frmPayDonateMethod.Visible))
             Forms.frmPayDonateMethod.btnPayWithCash.PerformClick()
+            Forms.FrmCoinJamex.Insert(0.25D)
             Assert.True(Pump(Function() Forms.frmDonationNew.txtTotal.Text = "$ 1.00"))
             Forms.frmDonationNew.btnReturnChange.PerformClick()
             Assert.True(Forms.frmCard.Visible)
