@@ -107,14 +107,15 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
         End Sub
 
         ' The shapes lie under every other control of their parent, as drawn shapes do, whatever
-        ' order the Designer adds them in: each time the parent lays out its controls (it does when
-        ' it shows), the others are raised again in their order, so the container lies last.
+        ' order the Designer adds them in: each time the parent shows or lays out its controls, the
+        ' others are raised again in their order, so the container lies last.
         Private Restacking As Boolean
 
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)
             If Parent Is Nothing Then Return
             AddHandler Parent.Layout, AddressOf Restack
+            AddHandler Parent.VisibleChanged, AddressOf Restack
         End Sub
 
         Private Sub Restack(sender As Object, e As EventArgs)
