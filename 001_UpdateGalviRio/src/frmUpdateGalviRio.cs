@@ -164,6 +164,7 @@ namespace UpdateGalviRio
             foreach (var fi in fiArr)
             {
                 var Col = new ListViewItem(fi.Name);
+                bool Copied = false;
                 try
                 {
                     var fiToDelete = new FileInfo(FromDir + fi.Name);
@@ -208,6 +209,7 @@ namespace UpdateGalviRio
                         Col.SubItems.Add("No");
                     }
 
+                    Copied = true;
                     File.Delete(FromDir + fi.Name);
                 }
                 catch (Exception ex3)
@@ -216,7 +218,10 @@ namespace UpdateGalviRio
                     Exception err = ex3;
                     try
                     {
-                        File.Delete(FromDir + fi.Name);
+                        if (Copied)
+                        {
+                            File.Delete(FromDir + fi.Name);
+                        }
                     }
                     catch (Exception ex4)
                     {

@@ -36,6 +36,24 @@ namespace UpdateGalviRio.Tests
             Directory.Delete(root, true);
         }
 
+        [Fact]
+        public void Copyfiles_KeepsAnUpdateFileThatCouldNotBeCopied()
+        {
+            string root = Path.Combine(Path.GetTempPath(), "UpdateGalviRio.Tests." + Path.GetRandomFileName());
+            using (var form = new frmUpdateGalviRio())
+            {
+                form.MainFolder = Path.Combine(root, "Missing") + Path.DirectorySeparatorChar;
+                form.UpdateFolder = Directory.CreateDirectory(Path.Combine(root, "Update")).FullName + Path.DirectorySeparatorChar;
+                File.WriteAllText(form.UpdateFolder + "GalviRio.exe", "new");
+
+                form.Copyfiles();
+
+                Assert.True(form.ErrorFlag);
+                Assert.Equal("new", File.ReadAllText(form.UpdateFolder + "GalviRio.exe"));
+            }
+            Directory.Delete(root, true);
+        }
+
         private static string[] Names(string folder) =>
             Directory.GetFiles(folder).Select(Path.GetFileName).OrderBy(n => n, StringComparer.Ordinal).ToArray();
     }
