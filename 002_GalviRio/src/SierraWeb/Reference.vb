@@ -904,4 +904,12 @@ Namespace SierraWeb
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3761.0")>  _
     Public Delegate Sub payPatronFineCompletedEventHandler(ByVal sender As Object, ByVal e As payPatronFineCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3761.0")>  _
+    Public Delegate Sub searchPatronsCompletedEventHandler(ByVal sender As Object, ByVal e As searchPatronsCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3761.0")>  _
+    Public Delegate Sub updatePatronCompletedEventHandler(ByVal sender As Object, ByVal e As updatePatronCompletedEventArgs)
 End Namespace
