@@ -5,7 +5,7 @@
 # server, e.g. -s "-screen 0 1280x1024x24". The stand-ins stop when GalviRio exits.
 set -u
 root=$(cd "$(dirname "$0")/.." && pwd)
-bin="$root/002_GalviRio/src/bin/Debug"
+bin="$root/GalviRio/src/bin/Debug"
 data=/GalviRio
 mkdir -p "$data/Mail" "$data/UpdateServer/HDUnknown"
 pgrep -x cupsd >/dev/null || cupsd
