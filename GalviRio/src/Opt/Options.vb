@@ -278,13 +278,13 @@ Module Options
         ' Enums are stored as their integer values and read back without a range check.
         ' Renumbering a member changes the meaning of existing files, and an unknown number is
         ' kept as it is.
-        ILS = ini.GetInteger("Database", "ILS", 0)
+        ILS = ini.GetInteger("Database", "ILS", ILStypes.SIP2)
         SIPlogin = ini.GetString("Database", "SIPlogin", "")
         SIPpassword = ini.GetString("Database", "SIPpassword", "")
         Institution = ini.GetString("Database", "Institution", "")
 
         'Offline
-        Offline = ini.GetInteger("Offline", "Offline", 0)
+        Offline = ini.GetInteger("Offline", "Offline", OfflineTypes.InformUser)
         OfflineCable = ini.GetBoolean("Offline", "OfflineCable", False)
         OfflineUseDelinq = ini.GetBoolean("Offline", "OfflineUseDelinq", False)
         OfflineBlocked = ini.GetBoolean("Offline", "OfflineBlocked", True)
@@ -295,13 +295,13 @@ Module Options
         'Patron Options
         Patron.Options.CanEnterID = ini.GetBoolean("Patron", "PatronCanEnterID", False)
         Patron.Options.CanEnterItem = ini.GetBoolean("Patron", "PatronCanEnterItem", False)
-        Patron.Options.ShowName = ini.GetInteger("Patron", "ShowName", 2)
+        Patron.Options.ShowName = ini.GetInteger("Patron", "ShowName", Patron.Options.ShowNames.FirstNameOnly)
         Patron.Options.PasswordRequired = ini.GetBoolean("Patron", "PasswordRequired", False)
-        Patron.Options.PasswordType = ini.GetInteger("Patron", "PasswordType", 0)
-        Patron.Options.ErrorMessageType = ini.GetInteger("Patron", "ErrorMessageType", 0)
+        Patron.Options.PasswordType = ini.GetInteger("Patron", "PasswordType", Patron.Options.PasswordTypes.Numeric)
+        Patron.Options.ErrorMessageType = ini.GetInteger("Patron", "ErrorMessageType", Patron.Options.ErrorMessageTypes.Specific)
         Patron.Options.ErrorMessageTimeout = ini.GetInteger("Patron", "ErrorMessageTimeout", 7)
         Patron.Options.FineEnabled = ini.GetBoolean("Patron", "FineEnabled", True)
-        Patron.Options.FineAllowed = ini.GetInteger("Patron", "FineAllowed", 1)
+        Patron.Options.FineAllowed = ini.GetInteger("Patron", "FineAllowed", Patron.Options.FineAllowedTypes.Limited)
         Patron.Options.FineLimit = ini.GetString("Patron", "FineLimit", "100.00")
         Patron.Options.FineDetails = ini.GetBoolean("Patron", "FineDetails", True)
         Patron.Options.AssociatedItems = ini.GetBoolean("Patron", "AssociatedItems", False)
@@ -319,10 +319,10 @@ Module Options
         'Barcode direction
         Dim skey As String = ""
         ' Only Direction000 to Direction010 are read, so slots 11 to 21 of BarcodeDirection keep
-        ' their previous value. A missing key gives 0, which is Forward.
+        ' their previous value. A missing key gives Forward.
         For i As Integer = 0 To 10
             skey = "Direction" & Format(i, "000")
-            BarcodeDirection(i) = ini.GetInteger("Barcode", skey, 0)
+            BarcodeDirection(i) = ini.GetInteger("Barcode", skey, BarcodeDirectionTypes.Forward)
         Next i
         BarcodeMinLength = ini.GetInteger("Barcode", "MinLength", 10)
 
@@ -359,8 +359,8 @@ Module Options
         ReceiptLogo = ini.GetBoolean("ReceiptCheckout", "Logo", True)
         ReceiptShowName = ini.GetBoolean("ReceiptCheckout", "ShowName", False)
         ReceiptShowCardNo = ini.GetBoolean("ReceiptCheckout", "ShowCardNo", True)
-        ReceiptOption = ini.GetInteger("ReceiptCheckout", "Option", 0)
-        ReceiptLogoPos = ini.GetInteger("ReceiptCheckout", "LogoPos", 0)
+        ReceiptOption = ini.GetInteger("ReceiptCheckout", "Option", ReceiptOptions.UserDecides)
+        ReceiptLogoPos = ini.GetInteger("ReceiptCheckout", "LogoPos", LogoPosition.Top)
         ReceiptMsgTop1 = ini.GetString("ReceiptCheckout", "MsgTop1", "")
         ReceiptMsgTop2 = ini.GetString("ReceiptCheckout", "MsgTop2", "")
         ReceiptMsgTop3 = ini.GetString("ReceiptCheckout", "MsgTop3", "")
@@ -386,8 +386,8 @@ Module Options
 
         'Receipt Printing: check-in
         ReceiptLogo_CI = ini.GetBoolean("ReceiptCheckIN", "Logo", True)
-        ReceiptOption_CI = ini.GetInteger("ReceiptCheckIN", "Option", 0)
-        ReceiptLogoPos_CI = ini.GetInteger("ReceiptCheckIN", "LogoPos", 0)
+        ReceiptOption_CI = ini.GetInteger("ReceiptCheckIN", "Option", ReceiptOptions.UserDecides)
+        ReceiptLogoPos_CI = ini.GetInteger("ReceiptCheckIN", "LogoPos", LogoPosition.Top)
         ReceiptMsgTop1_CI = ini.GetString("ReceiptCheckIN", "MsgTop1", "")
         ReceiptMsgTop2_CI = ini.GetString("ReceiptCheckIN", "MsgTop2", "")
         ReceiptMsgTop3_CI = ini.GetString("ReceiptCheckIN", "MsgTop3", "")
