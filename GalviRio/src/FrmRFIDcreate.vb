@@ -85,7 +85,6 @@ Public Class frmRFIDcreate
                 ' timer that is already running.
                 BlinkLabel = lblScanBarcode
                 BlinkStart()
-                Static oldlen As Object = 0
                 Dim s As String = frmNet.BarCodeRead
                 If s = "" Then Exit Select
                 ' A scanner read may end in ",F" or ",R". The suffix is cut off and kept as the
@@ -95,14 +94,13 @@ Public Class frmRFIDcreate
                     s = Mid(s, 1, InStr(s, ",F") - 1)
                 ElseIf InStr(s, ",R") Then
                     BarDirection = Opt.Options.BarcodeDirectionTypes.Reverse
-                    s = Mid(s, 1, InStr(s, ",R") + -1)
+                    s = Mid(s, 1, InStr(s, ",R") - 1)
                 Else
                     BarDirection = Opt.Options.BarcodeDirectionTypes.Unknown
                 End If
                 ' Reads shorter than 4 characters are ignored, and the state stays on waiting for
                 ' a barcode.
                 If Len(s) < 4 Then Exit Select
-                oldlen += 1
 
                 CurrentItemID = s
                 txtIdentifier.Text = s

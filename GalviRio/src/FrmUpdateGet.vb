@@ -502,11 +502,10 @@ Public Class FrmUpdateGet
 
     Public Sub Downloadfile(ByVal filename As String, ByVal srvdate As Date, ByVal srvsize As Long) 'download a specific file. 
         Dim newthread As New System.Threading.Thread(AddressOf Downloadfile_newthread)
-        Dim p As Object = CType(filename, Object)
         'cant send useful stuff in so dirty hack here.
         downloadoriginaldate = srvdate 'set the original date
         downloadoriginalsize = srvsize 'set the original size.
-        newthread.Start(p)
+        newthread.Start(filename)
 
     End Sub
     Public Sub Downloadfile_newthread(ByVal flnm As Object)
@@ -578,8 +577,7 @@ Public Class FrmUpdateGet
 
     Public Sub Readfolderlist() 'done one at a time.
         Dim newthread As New System.Threading.Thread(AddressOf Readfolderlist_newthread)
-        Dim i As Object = CType(5, Object)
-        newthread.Start(i)
+        newthread.Start(5)
         Exit Sub
 
 

@@ -50,9 +50,7 @@ Module PrintLabel
         Dim xPos As Single = 10.0 ' Good for Laser Printers.  Avery 8160 print too high
         Dim printText As String
 
-        Dim leftMargin As Single = ev.MarginBounds.Top
         yPos = 0.0
-        Dim rightMargin As Single = ev.MarginBounds.Width
 
 
         printFont = New Font("Arial", 10)

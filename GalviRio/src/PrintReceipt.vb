@@ -268,7 +268,7 @@ Module PrintReceipt
         ' insert the bitmap located in the MediaFolder
         If GalviRio.Opt.Options.ReceiptLogo Then
             Try
-                bmp = DirectCast(New Bitmap(bmppath), Image)
+                bmp = New Bitmap(bmppath)
                 Dim SrceRect As New Rectangle(0, 0, bmp.Width, bmp.Height)
                 Dim width As Integer = 280
                 ' For example, a 560x200 image becomes 280x100.

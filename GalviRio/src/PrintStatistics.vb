@@ -121,7 +121,7 @@ Module PrintStatistics
         ' insert the bitmap located in the MediaFolder
         If Opt.Options.ReceiptLogo Then
             Try
-                bmp = DirectCast(New Bitmap(bmppath), Image)
+                bmp = New Bitmap(bmppath)
                 Dim SrceRect As New Rectangle(0, 0, bmp.Width, bmp.Height)
                 Dim width As Integer = 280
                 Dim height As Integer = CInt(width / bmp.Width * bmp.Height)

@@ -11,9 +11,9 @@ End Class
 Partial Public Class FrmDiags
 
     Public Enum States
-        _00_Inactive = 0S
+        _00_Inactive = 0
         _01_Initialize = 1
-        _01A_WAIT = 2S
+        _01A_WAIT = 2
         _10_IO_INSTALLED = 3
     End Enum
 
@@ -24,7 +24,7 @@ Partial Public Class FrmDiags
     Dim StatMessage As String = ""
     Dim PatronTimeElapsed As Double = 0
     Dim ErrorFlag As Boolean
-    Dim timeout As Long = 0S
+    Dim timeout As Long = 0
     Dim cnt As Long
     Dim AutoReport As Boolean = False
 
@@ -125,11 +125,11 @@ TRYing:
 #End Region
 
     Private Function GetAverageCurrent() As Integer
-        Dim tot As Integer = 0S
+        Dim tot As Integer = 0
         ' Ten samples 10 ms apart block the UI thread for about 100 ms.
         For ctr As Integer = 1 To 10
             Threading.Thread.Sleep(10)
-            tot += CInt(AnalogInput(1))
+            tot += AnalogInput(1)
         Next ctr
         ' CInt rounds half to even: a total of 125 gives 12, 135 gives 14.
         Return CInt(tot / 10)
