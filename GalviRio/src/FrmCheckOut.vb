@@ -559,7 +559,6 @@ Public Class FrmCheckOut
             Case States.ColorDelay2
                 'item may have been successfully sensitized.
                 Dim AlreadyListed As Boolean = False
-                Dim listcount As Integer = sip.item.item.currentitemlist.Count
                 ' A listed item only has its row refreshed. No new row, receipt line or
                 ' currentitemlist entry is added for it.
                 If InTheList(CurrentItemID) Then
@@ -1176,10 +1175,9 @@ Public Class FrmCheckOut
 
         If ItemID.Contains("31724011081104") Or ItemID.Contains("31724011818711") Then frmNet.BarcodeAllowDupe(5)
 
-        Dim ThisExisted As Boolean = False
+        Dim RowAdded As Boolean = False
 
-        ' v < 0 means no row has this ItemID, so a row is appended and ThisExisted is set True.
-        ' Despite the name, ThisExisted is True exactly when the row is new in this call.
+        ' v < 0 means no row has this ItemID, so a row is appended and RowAdded is set True.
         If v < 0 Then
             ' Receipt arrays are filled only for new rows, at index ReceiptItemCount.
             ReceiptPatronID = PatronID
@@ -1203,12 +1201,12 @@ Public Class FrmCheckOut
             dgv.Rows.Insert(v, 1)
 
 
-            ThisExisted = True
+            RowAdded = True
         End If
         e = dgv.Rows(v)
         'All updating is done to existing lines (including the CD line because the checkout line is never added!)
 
-        If ThisExisted And Not makevisible Then
+        If RowAdded And Not makevisible Then
             e.Visible = False
 
         Else
@@ -1223,11 +1221,11 @@ Public Class FrmCheckOut
             IOmod.DesensitizeSide()
             mb = "Pulse"
 
-        ElseIf Not ThisExisted Then
+        ElseIf Not RowAdded Then
             IOmod.DesensitizeSide()
             mb = "Side"
 
-        Else 'This existed
+        Else 'row added
             ' Title tags override the media type used to pick antennas. "(CD)" and "(DVD)" give
             ' 006, "(VHS)" gives 005 and "(cassette)" gives 004.
             If InStr(Title, "(CD)") <> 0 Then
@@ -1815,7 +1813,7 @@ Public Class FrmCheckOut
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrVideoRepeat.Tick
         ' Does nothing while Inactive (0). Otherwise it restarts the muted scan video whenever it
         ' has ended or stopped and continuous play is on.
-        If MyState = 0 Then Exit Sub
+        If MyState = States.Inactive Then Exit Sub
         PlayerStateCheck()
         If VideoPlayContinuous Then
             If VideoPlayAgain Then
@@ -2023,7 +2021,6 @@ Public Class FrmCheckOut
             Exit Sub
         End If
 
-        Dim reallyx As Integer = sip.item.item.currentitemlist.Count
         ' Must run before the Goto calls, which clear the grid.
         ReloadItemList()
 

@@ -277,15 +277,15 @@ Public Class FrmDelcom
 
     End Sub
 
-    Private pp As Integer
+    Private RescanMs As Integer
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        ' pp adds up tick intervals in milliseconds. Once it passes 5000, the tick rescans the
+        ' RescanMs adds up tick intervals in milliseconds. Once it passes 5000, the tick rescans the
         ' boards instead of polling the photo-eye. With a 100 ms interval, this happens on every
         ' 51st tick.
-        pp += Timer1.Interval
-        If pp > 5000 Then
-            pp = 0
+        RescanMs += Timer1.Interval
+        If RescanMs > 5000 Then
+            RescanMs = 0
             ' The asterisks mark the label as stale until the next poll writes a result.
             lblPhotoEye.Text = "**********"
 

@@ -67,9 +67,9 @@ Public Class FrmTestCard
     Private Sub Test()
         ' An exception on this thread would end the program, so a missing sound file is passed over.
         Try
-            Using final As New SoundPlayer("C:\Windows\Media\Alarm01.wav")
-                final.load()
-                final.playsync()
+            Using player As New SoundPlayer("C:\Windows\Media\Alarm01.wav")
+                player.load()
+                player.playsync()
             End Using
         Catch ex As Exception
         End Try

@@ -161,8 +161,8 @@ Module Language
     ''' SoundIsBusy.
     ''' </summary>
     Public Sub Sound_Background(ByVal wav As String)
-        Dim SpoundThread As Threading.Thread = New Thread(AddressOf SoundNewThread)
-        SpoundThread.Start(wav)
+        Dim SoundThread As Threading.Thread = New Thread(AddressOf SoundNewThread)
+        SoundThread.Start(wav)
     End Sub
     Public Sub SoundNewThread(ByVal data As Object)
         Dim sp As SoundPlayer = New SoundPlayer(MediaFolder & data.ToString)

@@ -49,9 +49,7 @@ Module PrintHoldTicket
         Dim xPos As Single = 0.0
         Dim printText As String
 
-        Dim leftMargin As Single = ev.MarginBounds.Top
         yPos = 0.0
-        Dim rightMargin As Single = ev.MarginBounds.Width
 
         ' Are we not waiting -- we don't generally print waiting for
         If UCase(Trim(Opt.Options.Checkin_HoldMatch)) = UCase(Trim(_Destination)) Then
@@ -255,13 +253,13 @@ Module PrintHoldTicket
                 ' adjust based on receipt size 280 for 80mm
                 ' 204 for 72mm, apparently could need to be raised
 
-                Dim iFrac As Integer = 280
+                Dim iNewWidth As Integer = 280
                 Dim iNewHeight As Integer
                 ' The / operator divides as Double before the Integer conversion, so the aspect
                 ' ratio survives. For example, a 560x200 image gives (280 / 560) * 200 = 100.
-                iNewHeight = (iFrac / iImage.Width) * iImage.Height
+                iNewHeight = (iNewWidth / iImage.Width) * iImage.Height
 
-                iDestRec = New Rectangle(0, 0, iFrac, iNewHeight)
+                iDestRec = New Rectangle(0, 0, iNewWidth, iNewHeight)
 
                 ev.Graphics.DrawImage(iImage, iDestRec, iSrcRec, GraphicsUnit.Pixel)
 

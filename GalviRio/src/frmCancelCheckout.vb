@@ -120,16 +120,16 @@ Public Class frmCancelCheckout
         Select Case CurrentTask
             Case Tasks.RequestItemInfo
                 IDtoLookup = ""
-                Dim id As String
-                Dim lookupthis As String
+                Dim rowTitle As String
+                Dim rowItemID As String
                 ' A row still needs a lookup while its Title cell is empty; only the first such
                 ' row is requested per pass. The "---" written on timeout keeps a row from being
                 ' asked again.
                 For row = 0 To dgv.RowCount - 1
-                    lookupthis = dgv.Rows(row).Cells(0).Value
-                    id = dgv.Rows(row).Cells(1).Value
-                    If id = "" Then
-                        IDtoLookup = lookupthis
+                    rowItemID = dgv.Rows(row).Cells(0).Value
+                    rowTitle = dgv.Rows(row).Cells(1).Value
+                    If rowTitle = "" Then
+                        IDtoLookup = rowItemID
                         CurrIndex = row
                         Exit For
                     End If
@@ -259,12 +259,12 @@ Public Class frmCancelCheckout
             Fake = itemid
         End If
         ' SIP2 message 17 asks for item information. AB carries the item identifier.
-        Dim reply As String = "17"  'get the item information
-        reply += frmNet.SipFixDate(Now)
-        reply += "AO" + AO + delimiter
-        reply += "AB" + itemid + delimiter
-        reply += "AC" + AC + delimiter
-        frmNet.SIPsend(reply, False)
+        Dim req As String = "17"  'get the item information
+        req += frmNet.SipFixDate(Now)
+        req += "AO" + AO + delimiter
+        req += "AB" + itemid + delimiter
+        req += "AC" + AC + delimiter
+        frmNet.SIPsend(req, False)
     End Sub
 
     Sub RequestPatronOverDueInfo()

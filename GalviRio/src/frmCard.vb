@@ -468,9 +468,9 @@ Public Class frmCard
     End Sub
 
     Public Sub ShowVersion()
-        Dim FindUs As String() = Windows.Forms.Application.ProductVersion.Split(New Char() {"."c})
-        ver = FindUs(0) & "." & FindUs(1)
-        If Val(FindUs(2)) <> 0 Then ver &= "." & FindUs(2)
+        Dim VersionParts As String() = Windows.Forms.Application.ProductVersion.Split(New Char() {"."c})
+        ver = VersionParts(0) & "." & VersionParts(1)
+        If Val(VersionParts(2)) <> 0 Then ver &= "." & VersionParts(2)
         If frmOffline.Offline Then ver &= " *ol"
         lblVersion.Text = "GalviRio " + ver
     End Sub
@@ -839,17 +839,16 @@ Public Class frmCard
                     ' SIP2 reply field BL must be "Y" (valid patron). Any other value, including a
                     ' missing field, goes to the Invalid error below.
                     If GetResponse("BL") = "Y" Then
-                        Dim PatronOK As Boolean = False
+                        Dim ChargeDenied As Boolean = False
                         ' In the SIP2 patron status field, a "Y" in the first position means
-                        ' charge privileges are denied. So when PatronOK is True here, the patron
-                        ' is turned away below, not let through.
+                        ' charge privileges are denied.
                         If Mid(RspPatronStatus, 1, 1) = "Y" Then
-                            PatronOK = True
+                            ChargeDenied = True
                         End If
 
                         ' A PCEX account is always rejected, even if charging is allowed. It gets
                         ' the Account message; the other denied patrons get NoChargePrivilege.
-                        If PatronOK = True Or Patron.PCEX Then
+                        If ChargeDenied = True Or Patron.PCEX Then
                             If Patron.PCEX Then
                                 DisplayError(Errors.Account)
                             Else
@@ -861,7 +860,6 @@ Public Class frmCard
                             MyState = States.c01_ScanCard
                         Else
                             PatronName = GetResponse("AE")
-                            Dim t = Patron.Name
                             ' is one of:
                             '            Firstname M Lastname
                             '            Lastname, Firstname Middlename
@@ -1062,12 +1060,12 @@ Public Class frmCard
         InputPin(IOpin.C2_person_detector)
         If Master.Library = Master.Libraries.SynevelUnivBraridex Then
             ' check inputs
-            Static PersonDetected As Integer
+            Static PersonGoneTicks As Integer
 
             ' person gone for long time turn off
-            PersonDetected += 1
-            If PersonDetected > 30 Then
-                PersonDetected = 0
+            PersonGoneTicks += 1
+            If PersonGoneTicks > 30 Then
+                PersonGoneTicks = 0
                 OutputPin(IOpin.E0_motor_scanner_swing, False)
                 frmNet.BarcodeLaserLightOff()
             End If

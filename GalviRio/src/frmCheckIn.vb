@@ -72,11 +72,11 @@ Public Class frmCheckIn
                         Exit Sub
                     End If
                 Next
-                Dim sipsEmpty As Boolean = False
+                Dim AnyNotDone As Boolean = False
                 For row As Integer = 0 To dgvItems.Rows.Count - 1
-                    If Not CType(dgvItems.Rows(row).Tag, LviData).Done Then sipsEmpty = True
+                    If Not CType(dgvItems.Rows(row).Tag, LviData).Done Then AnyNotDone = True
                 Next
-                If sipsEmpty Then
+                If AnyNotDone Then
                     Dim somethingNew As Boolean = False
                     For row As Integer = 0 To dgvItems.Rows.Count - 1
                         ' Wait until no row was first scanned in the last 2 seconds, so a stack of
@@ -118,15 +118,15 @@ Public Class frmCheckIn
                         MyState = States.WaitingItem
                     Else
                         DisplayPrompts()
-                        Dim NewVal = CInt(Val(GetResponse("CK")))
+                        Dim MediaClass = CInt(Val(GetResponse("CK")))
                         ' CK values above 10 are treated as class 0. Val returns 0 for missing or
                         ' non-numeric text, so class 0 is also the fallback.
-                        If NewVal > 10 Then NewVal = 0
-                        Dim NewClass = Opt.Options.BarcodeDirection(NewVal)
+                        If MediaClass > 10 Then MediaClass = 0
+                        Dim ClassDirection = Opt.Options.BarcodeDirection(MediaClass)
                         ' An item is flagged upside down only when the scanner direction and the
                         ' direction from the CK class are both known and differ. A scan without a
                         ' ",F" or ",R" suffix never triggers it.
-                        If NewClass <> Opt.Options.BarcodeDirectionTypes.Unknown AndAlso NewClass <> BarDirection AndAlso BarDirection <> Opt.Options.BarcodeDirectionTypes.Unknown Then
+                        If ClassDirection <> Opt.Options.BarcodeDirectionTypes.Unknown AndAlso ClassDirection <> BarDirection AndAlso BarDirection <> Opt.Options.BarcodeDirectionTypes.Unknown Then
                             DisplayError(Errors.MaxItemsExceeded)
                             ' ListViewTitle must run before DisplayLineError. It only matches rows
                             ' whose GotInfo is still False, and DisplayLineError sets GotInfo, so

@@ -57,7 +57,7 @@ Public Class frmCoinACS
     Dim _MediaFeeTotal As Decimal = 0
     Dim _TimeToDebit As Boolean = False
     Dim _WaitForDebit As Integer = 0
-    Dim _FlagDonation_FALSE As Boolean = False
+    Dim _FlagDonation As Boolean = False
 
     Public Function Debit(ByVal amt As Decimal, ByVal MediaFee As Decimal, Optional ByVal Donation As Boolean = False) As Boolean
         Dim Success As Boolean
@@ -68,7 +68,7 @@ Public Class frmCoinACS
             ConflictPrevention_DebitStarted_ReturnDisallowed = True
         End If
         If Donation Then
-            _FlagDonation_FALSE = True
+            _FlagDonation = True
         End If
         _MediaFeeTotal = MediaFee
         _AmountToDebit = amt
@@ -155,7 +155,7 @@ Public Class frmCoinACS
         _MediaFeeTotal = 0.00
         _TimeToDebit = False
         _WaitForDebit = 0
-        _FlagDonation_FALSE = False
+        _FlagDonation = False
     End Sub
 
     Private Sub TmrMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrMain.Tick
@@ -374,17 +374,17 @@ Public Class frmCoinACS
                             If _WaitForDebit > 0 Then
                                 _WaitForDebit -= 1
                             End If
-                            Dim doubles As Double
-                            Dim doubles2 As Double
-                            Dim bval As Double
-                            bval = Rxbuf(5)
-                            doubles = Rxbuf(4)
-                            doubles2 = ((doubles * 256) + bval) / 100
+                            Dim highByte As Double
+                            Dim depositAmount As Double
+                            Dim lowByte As Double
+                            lowByte = Rxbuf(5)
+                            highByte = Rxbuf(4)
+                            depositAmount = ((highByte * 256) + lowByte) / 100
                             'Now, Let's just say we see the same value twice
-                            If AmountDepositedRaw = doubles2 Then
-                                AmountDepositedStable = doubles2
+                            If AmountDepositedRaw = depositAmount Then
+                                AmountDepositedStable = depositAmount
                             End If
-                            AmountDepositedRaw = doubles2
+                            AmountDepositedRaw = depositAmount
                             My.Forms.frmDatabase.Balance = "(Raw=" & _AmountDepositedRaw & " Stable=" & _AmountDepositedStable & " " & timestr & ")"
                         Catch ex As Exception
                             AmountDepositedRaw = 0
@@ -479,8 +479,8 @@ Public Class frmCoinACS
         Dim stri As String
         stri = SendToCoinByte(a)
         My.Forms.frmDatabase.Pay.Clear()
-        If _FlagDonation_FALSE Then
-            _FlagDonation_FALSE = False
+        If _FlagDonation Then
+            _FlagDonation = False
             My.Forms.frmDatabase.Pay.TransType = "Donation"
         End If
         My.Forms.frmDatabase.Pay.Amount = _AmountToDebit.ToString

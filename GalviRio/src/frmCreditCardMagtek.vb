@@ -200,50 +200,50 @@ Public Class frmCreditCardMagtek
 
 
             'Check for valid Track1 data
-            Dim Track1Stx As Integer
+            Dim Track1Len As Integer
             ' Byte 4 holds the track 1 length, and track 1 starts at offset 8. Lengths under 10
             ' count as a failed read.
-            Track1Stx = dataarray(4)
+            Track1Len = dataarray(4)
 
             Dim track As String
 
             track = ""
 
-            If Track1Stx < 10 Then
+            If Track1Len < 10 Then
                 ReportError("Track 1 read error")
                 Exit Sub
             Else
                 'Extract the Track1 Data
-                For pp = 0 To Track1Stx - 1
+                For pp = 0 To Track1Len - 1
                     track &= Chr(dataarray(8 + pp))
                 Next
                 ' This drops the first and last characters. A length of 20 keeps characters 2
                 ' through 19, which is 18 characters.
-                track = Mid(track, 2, Track1Stx - 2)
+                track = Mid(track, 2, Track1Len - 2)
                 _Track1data = track
 
                 txtRxData.AppendText(_Track1data & vbCrLf)
             End If
 
             'Check for valid Track2 data
-            Dim Track2Stx As Integer
+            Dim Track2Len As Integer
             ' Byte 5 holds the track 2 length, and track 2 starts at offset 118.
-            Track2Stx = dataarray(5)
+            Track2Len = dataarray(5)
 
             Dim track2 As String = ""
             Dim track2full As String = ""
 
-            If Track2Stx < 10 Then
+            If Track2Len < 10 Then
                 ReportError("Track 2 read error")
                 Exit Sub
             Else
                 'Extract the Track2 Data
-                For pp = 0 To Track2Stx - 1
+                For pp = 0 To Track2Len - 1
                     track2full &= Chr(dataarray(118 + pp))
                 Next
                 ' The patron ID gets track 2 before its first and last characters are trimmed.
                 frmNet.InsertPatronID(track2full)
-                track2 = Mid(track2full, 2, Track2Stx - 2)
+                track2 = Mid(track2full, 2, Track2Len - 2)
                 _Track2data = track2
                 txtRxData.AppendText(track2full & vbCrLf)
             End If

@@ -158,7 +158,7 @@ Public Class frmDonation
     End Sub
 
 
-    Private Sub chkPayMediaFeesOnly_CheckedChanged(sender As Object, e As EventArgs) Handles chkDonationYes.CheckedChanged
+    Private Sub ChkDonationYes_CheckedChanged(sender As Object, e As EventArgs) Handles chkDonationYes.CheckedChanged
 
         If Initializing Then Exit Sub
 

@@ -34,22 +34,22 @@ Public Class frmEvent
     Private Sub btnPageUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPageUp.Click
         If dgvEvents.RowCount = 0 Then Exit Sub
         Dim intRow As Integer
-        Dim intHght As Integer
+        Dim intPageRows As Integer
         intRow = dgvEvents.FirstDisplayedScrollingRowIndex
         ' Visible rows minus one, so one row stays in view between pages. The "/" result is a
         ' Double rounded into the Integer, e.g. 656 / 25 - 1 = 25.24 gives 25.
-        intHght = dgvEvents.Height / dgvEvents.RowTemplate.Height - 1
-        intRow -= intHght
+        intPageRows = dgvEvents.Height / dgvEvents.RowTemplate.Height - 1
+        intRow -= intPageRows
         If intRow < 0 Then intRow = 0
         dgvEvents.FirstDisplayedScrollingRowIndex = intRow
     End Sub
     Private Sub btnPageDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPageDown.Click
         If dgvEvents.RowCount = 0 Then Exit Sub
         Dim intRow As Integer
-        Dim intHght As Integer
+        Dim intPageRows As Integer
         intRow = dgvEvents.FirstDisplayedScrollingRowIndex
-        intHght = dgvEvents.Height / dgvEvents.RowTemplate.Height - 1
-        intRow += intHght
+        intPageRows = dgvEvents.Height / dgvEvents.RowTemplate.Height - 1
+        intRow += intPageRows
         ' Clamp to the last row index so the scroll target always exists.
         If intRow > (dgvEvents.Rows.Count - 1) Then intRow = dgvEvents.Rows.Count - 1
         dgvEvents.FirstDisplayedScrollingRowIndex = intRow
