@@ -189,9 +189,9 @@ Public Class frmNet
     Private Sub tmrSIP_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrSIP.Tick
 
 
-        ' A return of 0 means a reply for channel "L" is in Sip2rxbuf. The reply is analysed with
+        ' A return of Okay means a reply for channel "L" is in Sip2rxbuf. The reply is analysed with
         ' the PreservePatronInfo value saved by the last SIPsend.
-        If FrmNetSip2.GetReply("L", Sip2rxbuf) = 0 Then
+        If FrmNetSip2.GetReply("L", Sip2rxbuf) = FrmNetSip2.Stati.Okay Then
             RespAnalyze(Sip2rxbuf, _PreservePatronInfo)
             SIPreplyReady = True
             FrmOffline.Offline = False
@@ -437,7 +437,7 @@ Public Class frmNet
                 ' The duplicate scan checks every slot, including ones already read. A barcode
                 ' read less than 10 seconds ago is still a duplicate after BarCodeRead has taken
                 ' it.
-                For i = 0 To bcEnd
+                For i = bcStart To bcEnd
                     If b = BarcodeBuffer(i) Then  'find a dupe
                         If BarcodeTime(i).AddSeconds(10) > Now Then 'if dupe is within 10 seconds
                             dupe = True     'set the dupe toggle

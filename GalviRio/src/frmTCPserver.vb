@@ -119,12 +119,12 @@ Public Class frmTCPserver
                             rxbuf(index) = rxbuf(index).Substring(0, pos - 1)
                             ProcessRequest(index, rxbuf(index))
                             txtLog.AppendText("RX:" & rxbuf(index) & vbCrLf)
-                            lvConn.Items(index).SubItems(2).Text = rxbuf(index)
+                            lvConn.Items(index).SubItems(Columns.received).Text = rxbuf(index)
                             rxbuf(index) = ""
                             ' if got a request to close client then delete it then
                             ' exit loop, if we don't then the loop might try to process other
                             ' clients and generate index out of range errors
-                            If lvConn.Items(index).SubItems(1).Text = "R" Then
+                            If lvConn.Items(index).SubItems(Columns.status).Text = "R" Then
                                 lvConn.Items(index).Remove()
                                 Exit For
                             End If
@@ -147,18 +147,18 @@ Public Class frmTCPserver
         Dim status As FrmNetSip2.Stati = FrmNetSip2.Stati.Busy
         Dim reply As String = ""
         For index = 0 To count - 1
-            If lvConn.Items(index).SubItems(1).Text = "W" Then
+            If lvConn.Items(index).SubItems(Columns.status).Text = "W" Then
                 ' waiting for reply on connection[index] from SIP2, check status
                 status = FrmNetSip2.GetReply("R" & index, reply)
                 Select Case status
-                    Case 0
+                    Case FrmNetSip2.Stati.Okay
                         ' Ready, send to client
                         ReplyToClient(index, reply)
                     Case FrmNetSip2.Stati.Busy
                         '  busy, hopefully will have reply next time
                     Case FrmNetSip2.Stati.Failed
                         ' failed, unable to send message
-                        lvConn.Items(index).SubItems(1).Text = ""
+                        lvConn.Items(index).SubItems(Columns.status).Text = ""
                 End Select
             End If
         Next
@@ -173,7 +173,7 @@ Public Class frmTCPserver
                 ReplyToClient(index, reply)
             Case "BYE"
                 ' user wants to close connection
-                lvConn.Items(index).SubItems(1).Text = "R"
+                lvConn.Items(index).SubItems(Columns.status).Text = "R"
             Case Else
                 ' see if we have message for sip2
                 ' message must be > 5 length and start with a command of 2 digits
@@ -188,7 +188,7 @@ Public Class frmTCPserver
                         Else
                             ' send to SIP2
                             FrmNetSip2.SIPsend("R" & index, a)
-                            lvConn.Items(index).SubItems(1).Text = "W" ' waiting for reply from SIP2
+                            lvConn.Items(index).SubItems(Columns.status).Text = "W" ' waiting for reply from SIP2
                         End If
                     Catch ex As Exception
                     End Try
@@ -205,8 +205,8 @@ Public Class frmTCPserver
         ' code is here rather than on form caller to keep it synchronous
         ' otherwise can get collisions with timers from the form
         Try
-            lvConn.Items(index).SubItems(1).Text = ""
-            lvConn.Items(index).SubItems(3).Text = reply
+            lvConn.Items(index).SubItems(Columns.status).Text = ""
+            lvConn.Items(index).SubItems(Columns.sent).Text = reply
             If reply <> "" Then
                 Dim n As System.Net.Sockets.NetworkStream = CType(lvConn.Items(index).Tag, System.Net.Sockets.TcpClient).GetStream
                 Dim sendbytes As [Byte]() = System.Text.Encoding.ASCII.GetBytes(reply & vbCr)
