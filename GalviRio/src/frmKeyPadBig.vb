@@ -11,8 +11,7 @@ Public Class frmKeyPadBig
     ''' </summary>
     Private Sub PinSmallv21_Entered(ByVal Pin As String) Handles PinSmallv21.Entered
         Me.DialogResult = Windows.Forms.DialogResult.OK
-        Dim entry As String = Pin
-        KeyPadEntry = entry
+        KeyPadEntry = Pin
         Me.Close()
     End Sub
     ''' <summary>

@@ -42,7 +42,7 @@ Public Class FrmOffline
         AllowOffline = True
         ' The status comes from the local patronstatus database. An unknown patron gives "" and is
         ' allowed.
-        Select Case UCase(Trim(UCase(GetPatronStatus(PatronID))))
+        Select Case UCase(Trim(GetPatronStatus(PatronID)))
             Case "BARRED"
                 If Opt.Options.OfflineBarred Then AllowOffline = False
             Case "DELINQUENT"
@@ -145,9 +145,9 @@ Public Class FrmOffline
                         Case FrmNetSip2.Stati.InvalidToken
                             tmrOffwaiting = ""
                         Case FrmNetSip2.Stati.Okay
-                            Dim archive As String = ""
-                            FrmNetSip2.GetReply(tmrOffwaiting, archive)
-                            RespAnalyze(archive, False)
+                            Dim reply As String = ""
+                            FrmNetSip2.GetReply(tmrOffwaiting, reply)
+                            RespAnalyze(reply, False)
                             ' A refusal marks the row Blocked in both the grid and the database.
                             ' Send skips Blocked rows, so they are never resent but still count as
                             ' pending.
@@ -369,7 +369,7 @@ Public Class FrmOffline
             ' one short. For a 1000-byte resource, the array is 0..1000 and bytes 0..999 are
             ' written.
             Dim Bt() As Byte = New Byte(CInt(ioS.Length)) {}
-            ioS.Read(Bt, 0, CInt(Int(ioS.Length)))
+            ioS.Read(Bt, 0, CInt(ioS.Length))
             Dim st As String = DataFolder & SaveAsName
             Dim fl As New System.IO.FileStream(st, IO.FileMode.OpenOrCreate)
             Dim bw As New System.IO.BinaryWriter(fl)

@@ -234,9 +234,7 @@ Public Class frmOverdue
                 ElseIf frmNet.SIPreplyReady Then
                     frmNet.SIPreplyReady = False
                     NetElapsed = 0
-                    Dim tempstring As String = ""
-                    tempstring = GalviRio.sip.item.item.currentitem.title
-                    dgv.Rows(CurrIndex).Cells(1).Value = tempstring
+                    dgv.Rows(CurrIndex).Cells(1).Value = GalviRio.sip.item.item.currentitem.title
                     Dim duedate As String = GalviRio.sip.item.item.currentitem.duedate
                     Dim duestring As String = ""
                     Dim whendue As DateTime

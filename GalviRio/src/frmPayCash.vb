@@ -287,7 +287,7 @@ Public Class FrmPayCash
         TestPartialPayment = False
         If frmCoin.Online Or TestDeposited > 0 Then
             lblStatus.Text = "Online"
-            PaidSoFar = CDbl(frmCoin("paycash update")) + TestDeposited ' PaidSoFar = paid amount not needed amount
+            PaidSoFar = frmCoin("paycash update") + TestDeposited ' PaidSoFar = paid amount not needed amount
             txtDeposited.Text = Format((PaidSoFar), "$ 0.00")
             txtDeposited.Refresh()
             If PaidSoFar > 0 Then flagPrintReceipt = True

@@ -210,7 +210,7 @@ Public Class CardTests
         Forms.frmCard.Start()
     End Sub
 
-    ''' <summary>J-DEMO: with ILS None, 99 cards and items are answered in-process by modDemoData.</summary>
+    ''' <summary>With ILS None, 99 cards and items are answered in-process by modDemoData.</summary>
     <Fact>
     Public Sub Demo_card_and_item_are_answered_without_a_server()
         Settings(0)
