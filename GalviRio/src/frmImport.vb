@@ -44,7 +44,7 @@ Public Class frmImport
         Dim cn As OleDbConnection = Nothing
         Dim DBname As String = "patronstatus.mdb"
         Dim pathPatron As String = DataFolder & DBname
-        Dim cr As Integer = 0
+        Dim charsRead As Integer = 0
         Try
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pathPatron & ";")
             cn.Open()
@@ -68,9 +68,9 @@ Public Class frmImport
             Dim patronstatus As String = ""
             Dim ix As Integer
             While sr.Peek > -1
-                ' cr counts characters, not records, so reading 5,000 characters of a 10,000-byte
+                ' It counts characters, not records, so reading 5,000 characters of a 10,000-byte
                 ' file gives a percent of 50.
-                cr = cr + 1
+                charsRead = charsRead + 1
                 ch = sr.Read()
                 ' A line feed ends each record. A carriage return before it stays in rval, and
                 ' text after the last line feed is never imported.
@@ -85,10 +85,10 @@ Public Class frmImport
                     UpdatePatronDB(cn, idstring, patronstatus)
                     Try
                         If showprogress Then
-                            ProgressBar1.Value = cr
+                            ProgressBar1.Value = charsRead
                             ProgressBar1.Refresh()
                         End If
-                        percent = (cr / max) * 100
+                        percent = (charsRead / max) * 100
                     Catch ex As Exception
 
                     End Try

@@ -913,7 +913,7 @@ Public Class frmNet
         Static IOcheckFailureCnt As Double = 0 'this is just to count time between checks
         Static maxFailsBeforeReset As Double = 0
         Static maxFailsBeforeReport As Double = 100
-        Static prevOnline As Boolean = False
+        Static wasOffline As Boolean = False
 
         If maxFailsBeforeReport > 0 Then
             maxFailsBeforeReport -= 1
@@ -922,14 +922,14 @@ Public Class frmNet
 
         If DeviceOnline = True Then
             IOcheckFailureCnt = 0
-            If prevOnline = True Then
-                prevOnline = False
+            If wasOffline = True Then
+                wasOffline = False
                 RestoreLastOutputState()
             End If
         Else
-            ' prevOnline is True while the device is offline. RestoreLastOutputState therefore
+            ' wasOffline is True while the device is offline. RestoreLastOutputState therefore
             ' runs once, on the first online tick after an outage.
-            prevOnline = True
+            wasOffline = True
             If maxFailsBeforeReport = 0 Then
                 maxFailsBeforeReport = 100
             End If

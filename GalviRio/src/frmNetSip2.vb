@@ -267,7 +267,7 @@ Public Class FrmNetSip2
 
     End Function
 
-    Dim ap As Double
+    Dim tickCount As Double
 
     Private Sub TmrSIP_Tick(sender As System.Object, e As System.EventArgs) Handles tmrSIP.Tick
 
@@ -293,8 +293,8 @@ Public Class FrmNetSip2
             Next
         End If
 
-        ap += 1
-        lblTimer.Text = ap
+        tickCount += 1
+        lblTimer.Text = tickCount
 
         Try
             If tcpClient.Connected AndAlso networkStream.DataAvailable() Then

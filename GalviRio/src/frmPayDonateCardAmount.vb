@@ -9,7 +9,7 @@ Public Class frmPayDonateCardAmount
     ''' Handles all three amount buttons. The button caption, such as "0.02", becomes the sale
     ''' amount, so captions must stay plain amounts.
     ''' </summary>
-    Private Sub btnPayWithCash_Click(sender As Object, e As EventArgs) Handles btnOneCent.Click, btnThreeCent.Click, btnTwoCent.Click
+    Private Sub AmountButton_Click(sender As Object, e As EventArgs) Handles btnOneCent.Click, btnThreeCent.Click, btnTwoCent.Click
         frmTechNetepay.Amount = sender.text
         GotoFormPayDonateCardPinpad()
     End Sub

@@ -396,17 +396,17 @@ Public Class frmRFID
     Private Sub BtnRFoff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRFoff.Click
         RFoff()
     End Sub
-    Dim bv As Double
+    Dim tickCount As Double
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        bv += 1
-        lblTmr.Text = bv
+        tickCount += 1
+        lblTmr.Text = tickCount
 
 
         ' The interval is left at the default 100 ms, so 600 ticks clear the log about once a
         ' minute.
-        If bv > 600 Then
-            bv = 0
+        If tickCount > 600 Then
+            tickCount = 0
             txtLog.Clear()
         End If
         lblTmr.Refresh()
@@ -550,11 +550,11 @@ Public Class frmRFID
     Private SelTag As String
     Private Sub BtnSysInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSysInfo.Click
 
-        Dim tUID As String
+        Dim afiText As String
         Try
             Dim AFI As Integer = GetAFI(SelTag)
-            tUID = AFI.ToString & " (" & ToHex(Chr(AFI), "") & " Hex)"
-            txtAFI.Text = tUID
+            afiText = AFI.ToString & " (" & ToHex(Chr(AFI), "") & " Hex)"
+            txtAFI.Text = afiText
         Catch ex As Exception
             txtAFI.Text = "Err"
         End Try

@@ -253,22 +253,22 @@ Public Class frmRFIDtest
         On Error Resume Next
         Dim i As Integer
         Dim str As String
-        Dim addflag As Boolean
+        Dim alreadyListed As Boolean
         Dim deleteflag As Boolean
 
 
         lblCnt.Text = frmRFID.Count
         For n = 1 To frmRFID.Count
-            addflag = False
+            alreadyListed = False
             str = frmRFID.UID(n)
             For m = 0 To lvItems.Items.Count - 1 'add any new UIDS
                 Dim rf As RFIDtag = lvItems.Items(m).Tag
                 If str = rf.UID Then
-                    addflag = True
+                    alreadyListed = True
                     Exit For
                 End If
             Next
-            If addflag = False Then
+            If alreadyListed = False Then
                 Dim lvi As New ListViewItem
                 Dim rf = New RFIDtag
                 rf.UID = str

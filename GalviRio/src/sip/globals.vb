@@ -100,7 +100,7 @@ Module globals
                 ' These are the six 4-digit SIP2 summary counts. Characters 1-4 are hold items and
                 ' 21-24 are unavailable holds, so "0005" and "0002" give 3 ready. The fixed part
                 ' ends at 61.
-                Dim hmr As String = Mid(a, 38, 24)
+                Dim summaryCounts As String = Mid(a, 38, 24)
 
                 Try
                     If Opt.Options.ILS = Opt.Options.ILStypes.Innovative Then
@@ -108,12 +108,12 @@ Module globals
                         HoldsReady = 0
 
                     ElseIf Opt.Options.ILS = Opt.Options.ILStypes.Sierra Then
-                        HoldsReady = Val(Mid(hmr, 1, 4)) - Val(Mid(hmr, 21, 4))
+                        HoldsReady = Val(Mid(summaryCounts, 1, 4)) - Val(Mid(summaryCounts, 21, 4))
                     ElseIf Opt.Options.ILS = Opt.Options.ILStypes.Aleph500 Then
-                        HoldsReady = Val(Mid(hmr, 1, 4)) - Val(Mid(hmr, 21, 4))
+                        HoldsReady = Val(Mid(summaryCounts, 1, 4)) - Val(Mid(summaryCounts, 21, 4))
 
                     Else
-                        HoldsReady = Val(Mid(hmr, 1, 4))
+                        HoldsReady = Val(Mid(summaryCounts, 1, 4))
 
                     End If
 
