@@ -12,7 +12,7 @@ Module PrintCheckInReceipt
     ''' <summary>
     ''' Starts the print event on a new thread
     ''' </summary>
-    Public Sub bk()
+    Public Sub PrintInBackground()
         ' The print job runs on its own thread so the caller returns at once; errors are reported
         ' from that thread.
         Dim t As New Threading.Thread(AddressOf PrintCheckInReceipt_NewThread)
@@ -164,11 +164,11 @@ Module PrintCheckInReceipt
     End Sub
 
     Private Sub InsertLogo(ByVal ev As PrintPageEventArgs)
-        Dim i As String = MediaFolder & "logo.jpg"
+        Dim logoPath As String = MediaFolder & "logo.jpg"
 
         If Options.ReceiptLogo = True Then
             Try
-                Dim Pic As Image = New Bitmap(i)
+                Dim Pic As Image = New Bitmap(logoPath)
                 Dim srcRect As New Rectangle(0, 0, Pic.Width, Pic.Height)
                 Dim newwidth As Integer = 280
                 ' This keeps the aspect ratio at a fixed width of 280. For example, a 560×200

@@ -486,7 +486,7 @@ Public Class frmCheckIn
                     GotoFormReceipt()
                 Case Opt.Options.ReceiptOptions.Yes
                     Sound(LangID, "050_take")
-                    PrintCheckInReceipt.bk()
+                    PrintCheckInReceipt.PrintInBackground()
                     GotoFormCard()
                 Case Opt.Options.ReceiptOptions.No
                     GotoFormCard()

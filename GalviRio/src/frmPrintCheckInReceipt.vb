@@ -12,7 +12,7 @@ Public Class frmPrintCheckInReceipt
 
     Private Sub BtnYes_Click(sender As Object, e As EventArgs) Handles btnYes.Click
         Sound(LangID, "050_take")
-        PrintCheckInReceipt.bk()
+        PrintCheckInReceipt.PrintInBackground()
         GotoFormCard()
     End Sub
 
