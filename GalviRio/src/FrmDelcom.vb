@@ -65,9 +65,18 @@ Public Class FrmDelcom
     Private Sub BtnDelcom0WritePorts_WritePorts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelcom0WritePorts.Click
 
         ' Convert.ToByte throws FormatException or OverflowException for text that is not a whole
-        ' number from 0 to 255, and this handler does not catch it.
-        Dim port0 As UInt32 = Convert.ToByte(txtDelcom0writePort0.Text)
-        Dim port1 As UInt32 = Convert.ToByte(txtDelcom0WritePort1.Text)
+        ' number from 0 to 255. This handler catches it, shows Error and writes nothing.
+        Dim port0, port1 As UInt32
+        Try
+            port0 = Convert.ToByte(txtDelcom0writePort0.Text)
+            port1 = Convert.ToByte(txtDelcom0WritePort1.Text)
+        Catch ex As FormatException
+            txtDelcom0writePort0.Text = "Error"
+            Return
+        Catch ex As OverflowException
+            txtDelcom0writePort0.Text = "Error"
+            Return
+        End Try
 
         ' A non-zero return means the write failed. The message replaces the port0 input text.
         If (Delcom0.WritePorts(port0, port1)) > 0 Then
