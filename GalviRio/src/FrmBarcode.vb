@@ -45,6 +45,7 @@ Public Class FrmBarcode
                 Entry = ""
             Case Keys.Back
                 If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1)
+            Case Keys.NumPad0 To Keys.NumPad9 : Entry &= Chr(e.KeyValue - 48)
             Case Else
                 Entry &= frmNet.RemoveNonPrintable(Chr(e.KeyValue))
         End Select

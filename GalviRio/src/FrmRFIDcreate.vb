@@ -503,6 +503,7 @@ Public Class frmRFIDcreate
 
     Public Sub GotoFormCard()
         frmNet.BarcodeReset()
+        BlinkStop()
         ' Moves to R01_RFoff so the timer turns the reader off before the form goes idle.
         MyState = States.R01_RFoff
         frmNet.BarcodeDupesOkay = False
@@ -528,6 +529,8 @@ Public Class frmRFIDcreate
             ' Enter passes the typed text into the same barcode path the scanner uses.
             Case 13 : frmNet.InsertBarcode(Entry) : Entry = ""
             Case 8 : If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1) : txtIdentifier.Text = Entry
+            Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu ' modifier keys add nothing
+            Case Keys.NumPad0 To Keys.NumPad9 : Entry &= Chr(key - 48) : txtIdentifier.Text = Entry
             Case Else
                 'do insert
                 Entry &= Chr(key)

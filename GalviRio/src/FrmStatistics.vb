@@ -65,6 +65,8 @@ L0:
                 If Len(barcodestring) > 0 Then
                     barcodestring = Mid(barcodestring, 1, Len(barcodestring) - 1)
                 End If
+            Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu ' modifier keys add nothing
+            Case Keys.NumPad0 To Keys.NumPad9 : barcodestring &= Chr(e.KeyValue - 48)
             Case Else
                 ' Appends the key code as a character, so the A key adds "A" whatever the shift
                 ' state.

@@ -235,9 +235,11 @@ L0:
                 frmNet.InsertBarcode(Entry)
             Case 8
                 If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1)  'removing 1 character
+            Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu ' modifier keys add nothing
+            Case Keys.NumPad0 To Keys.NumPad9 : Entry &= Chr(e.KeyValue - 48)
             Case Else
                 ' Chr of the key code maps virtual-key values, so letters arrive upper case and
-                ' numpad or punctuation keys may not give their printed character.
+                ' punctuation keys may not give their printed character.
                 Entry &= Chr(e.KeyValue)   'adding one character
         End Select
         e.Handled = True

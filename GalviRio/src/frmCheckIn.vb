@@ -406,6 +406,8 @@ Public Class frmCheckIn
                 If Len(Entry) > 0 Then
                     Entry = Mid(Entry, 1, Len(Entry) - 1)
                 End If
+            Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu ' modifier keys add nothing
+            Case Keys.NumPad0 To Keys.NumPad9 : Entry &= Chr(keyCode - 48)
             Case Else
                 Entry &= Chr(keyCode)
         End Select

@@ -178,7 +178,9 @@ TRYing:
                     If Len(BarVar) > 0 Then
                         BarVar = Mid(BarVar, 1, Len(BarVar) - 1)
                     End If
-                Else
+                ElseIf KeyCode >= Keys.NumPad0 AndAlso KeyCode <= Keys.NumPad9 Then
+                    BarVar &= Chr(KeyCode - 48)
+                ElseIf KeyCode <> Keys.ShiftKey AndAlso KeyCode <> Keys.ControlKey AndAlso KeyCode <> Keys.Menu Then
                     ' ... build string.
                     BarVar &= Chr(KeyCode)
                 End If

@@ -392,6 +392,7 @@ Public Class frmOverdue
                 If Len(Entry) > 0 Then
                     Entry = Mid(Entry, 1, Len(Entry) - 1)
                 End If
+            Case Keys.NumPad0 To Keys.NumPad9 : Entry &= Chr(e.KeyValue - 48)
             Case Else
                 Dim keyChar As String
                 ' This converts the key code, not the typed character, so letters come out

@@ -480,10 +480,13 @@ Public Class frmRFIDtest
 
             Case Keys.Return
                 frmNet.InsertBarcode(Entry)
+                Entry = ""
 
             Case Keys.Back
                 If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1)
 
+            Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu ' modifier keys add nothing
+            Case Keys.NumPad0 To Keys.NumPad9 : Entry += Chr(val - 48)
             Case Else
                 ' Chr(KeyValue) turns a key code into a character, so letter keys arrive as codes
                 ' 65 to 90.
