@@ -115,7 +115,7 @@ Partial Public Class FrmRFIDpoll
                         ' the same tag be read again on every tick.
                         If mem = "" Then mem = "[none]"
                         lvItems.Items.Item(ItemNoNeeded).SubItems.Item(1).Text = mem
-                        frmNet.InsertBarcode(mem)
+                        If tmpTag.PrimaryItemID <> "" Then frmNet.InsertBarcode(mem)
                         MyState = States.R06_GetItemID
                     End If
                 End If
