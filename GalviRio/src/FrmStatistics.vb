@@ -61,6 +61,7 @@ L0:
                 End
             Case Keys.Enter
                 frmNet.InsertBarcode(barcodestring)
+                barcodestring = ""
             Case Keys.Back
                 If Len(barcodestring) > 0 Then
                     barcodestring = Mid(barcodestring, 1, Len(barcodestring) - 1)
