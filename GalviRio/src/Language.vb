@@ -64,6 +64,7 @@ Module Language
 
 
     Public Sub LoadDefault()
+        Array.Clear(Mess, 0, Mess.Length)
         Mess(1) = "Hello"
         Mess(2) = "Welcome to the Self Checkout Station!"
         Mess(3) = "Please scan your library card by placing it in the tray."
@@ -138,21 +139,21 @@ Module Language
         frmVoiceCommand.GetVoiceCommand()
         SoundToPlay = MediaFolder + LangID + "_" + wav + ".WAV"
         ' Counted before the thread starts, so SoundIsBusy is already True when this returns.
-        _SoundIsBusy += 1
+        Interlocked.Increment(_SoundIsBusy)
         Dim SoundThread As Threading.Thread
         SoundThread = New Threading.Thread(AddressOf Sound_Thread)
-        SoundThread.Start()
+        SoundThread.Start(SoundToPlay)
     End Sub
 
-    Private Sub Sound_Thread()
+    Private Sub Sound_Thread(ByVal file As Object)
         On Error Resume Next
-        Using sp As New System.Media.SoundPlayer(SoundToPlay)
+        Using sp As New System.Media.SoundPlayer(CStr(file))
             sp.load()
             sp.playsync()
         End Using
         frmVoiceCommand.GetVoiceCommand()
         ' Resume Next means this still runs after a failed play, keeping the count balanced.
-        _SoundIsBusy -= 1
+        Interlocked.Decrement(_SoundIsBusy)
     End Sub
 
 
@@ -165,8 +166,10 @@ Module Language
         SoundThread.Start(wav)
     End Sub
     Public Sub SoundNewThread(ByVal data As Object)
-        Dim sp As SoundPlayer = New SoundPlayer(MediaFolder & data.ToString)
-        sp.PlaySync()
+        On Error Resume Next
+        Using sp As SoundPlayer = New SoundPlayer(MediaFolder & data.ToString)
+            sp.PlaySync()
+        End Using
     End Sub
     Public Sub SetVolume(ByVal level As Integer)
         Dim vol As New MSound
