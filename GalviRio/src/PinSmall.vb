@@ -16,6 +16,7 @@ Public Class PinSmall
     End Sub
     Private Sub lbl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl0.Click, lbl1.Click, lbl2.Click, lbl3.Click, lbl4.Click, lbl5.Click, lbl6.Click, lbl7.Click, lbl8.Click, lbl9.Click
         ' The label caption is the digit appended, so each key's Text must stay a single digit.
+        IdleTime = 0
         entry = entry + sender.text
         sender.backcolor = HighLightColor
         TmrButtonHighlight.Start()
