@@ -94,6 +94,9 @@ Module PrintLabel
         yPos += printFont.GetHeight(ev.Graphics)
         ' Each call prints one label.
         ev.HasMorePages = False
+
+        printFont.Dispose()
+        BoldFont.Dispose()
     End Sub
 
 End Module
