@@ -23,6 +23,10 @@ Public Class RoundButton
         g.DrawEllipse(border_pen, CInt(border / 2), CInt(border / 2), Me.Width - border, Me.Height - border)
         ' Text top is Height/2 - 10, so a 50 high button gives 15.
         g.DrawString(Text, font, textBrush, border, (Me.Height / 2) - fontsize)
+        textBrush.Dispose()
+        b.Dispose()
+        font.Dispose()
+        border_pen.Dispose()
     End Sub
 
 End Class
