@@ -231,8 +231,9 @@ L0:
             Case 27 'escape
                 End
             Case 13 'CR
-                ' Entry is passed as collected so far; this handler does not clear it.
+                ' Entry is passed as collected so far, then cleared for the next scan.
                 frmNet.InsertBarcode(Entry)
+                Entry = ""
             Case 8
                 If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1)  'removing 1 character
             Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu ' modifier keys add nothing
