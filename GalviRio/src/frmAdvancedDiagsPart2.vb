@@ -45,7 +45,7 @@ Public Class frmAdvancedDiagsPart2
         c = InStr(str.ToUpper(), start)
         If c <> 0 Then
             d = InStr(c + Len(start), str.ToUpper(), fin)
-            If d = 0 Then d = Len(str)
+            If d = 0 Then d = Len(str) + 1
             s = Mid(str, c + Len(start), d - (c + Len(start)))
         End If
         find = s
