@@ -85,6 +85,7 @@ Public Class frmCancelCheckout
         Dim ndx As Integer = dgv.RowCount
         For i = 0 To Patron.ChargedItems.Count - 1
             Dim feeitem = Patron.ChargedItems(i)
+            If dgv.Rows.Cast(Of DataGridViewRow).Any(Function(row) CStr(row.Cells(0).Value) = feeitem.id) Then Continue For
             dgv.Rows.Insert(ndx, 1)
             dgv.Rows(ndx).Cells(0).Value = feeitem.id
             dgv.Rows(ndx).Cells(1).Value = feeitem.title
@@ -213,8 +214,8 @@ Public Class frmCancelCheckout
                 If frmNet.SIPreplyReady = False Then Exit Sub
                 frmNet.SIPreplyReady = False
                 NetElapsed = 0
-                ' ShowFeeItems appends Patron.ChargedItems after the existing rows and restarts
-                ' title lookups for those rows.
+                ' ShowFeeItems appends the Patron.ChargedItems not yet listed and restarts title
+                ' lookups for those rows.
                 ShowFeeItems()
                 CurrentTask = Tasks.RequestItemInfo
                 frmDatabase.Logsip2(False)
