@@ -65,7 +65,7 @@ Public Class frmCaseSecurity
         End If
 
         ' With the default 100 ms interval each tick adds 0.1, so the first tick shows ":7.9".
-        TimeElapsed += (tmrTimeout.Interval / 1000)
+        TimeElapsed = Math.Round(TimeElapsed + (tmrTimeout.Interval / 1000), 3)
         lblTimer.Text = ":" + Format(ScreenTimeOut - TimeElapsed, "0.0")
 
     End Sub
