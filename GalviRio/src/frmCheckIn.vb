@@ -127,7 +127,7 @@ Public Class frmCheckIn
                         ' direction from the CK class are both known and differ. A scan without a
                         ' ",F" or ",R" suffix never triggers it.
                         If ClassDirection <> Opt.Options.BarcodeDirectionTypes.Unknown AndAlso ClassDirection <> BarDirection AndAlso BarDirection <> Opt.Options.BarcodeDirectionTypes.Unknown Then
-                            DisplayError(Errors.MaxItemsExceeded)
+                            DisplayError(Errors.UpsideDown)
                             ' ListViewTitle must run before DisplayLineError. It only matches rows
                             ' whose GotInfo is still False, and DisplayLineError sets GotInfo, so
                             ' reversing the calls would leave the title and location blank.
@@ -336,7 +336,7 @@ Public Class frmCheckIn
             ' With no comma in the name, the last word is moved to the front. "Ann Marie Lee"
             ' becomes "Lee, Ann Marie", and only the first two words are kept ahead of it. On any
             ' exception the input is returned unchanged.
-            If Not ln.Contains(",") Then
+            If Not ln.Contains(",") AndAlso ln.Trim.Contains(" ") Then
                 Dim parts As String() = Split(ln, " ")
                 Dim lname As String = parts(parts.Length - 1)
                 Dim fname As String = parts(0)
@@ -567,9 +567,9 @@ Public Class frmCheckIn
         On Error Resume Next
         Dim r As DataGridViewRow
         For Each r In dgvItems.Rows
-            ' At most one row is marked Done per tick: the first one found whose first scan is
-            ' more than 30 seconds old.
-            If r.Tag.Firstscan < Now.AddSeconds(-30) Then
+            ' At most one row is marked Done per tick: the first one found that is not yet Done
+            ' and whose first scan is more than 30 seconds old.
+            If r.Tag.Firstscan < Now.AddSeconds(-30) AndAlso Not r.Tag.done Then
                 r.Tag.done = True
                 Exit For
             End If
