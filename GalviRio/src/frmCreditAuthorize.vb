@@ -150,6 +150,7 @@ Public Class frmCreditAuthorize
     Private Sub TimersInitialize()
         tmrTimeout.Enabled = True
         tmrStateMachine.Enabled = True
+        tmrProgress.Enabled = True
     End Sub
 
     Private Sub BtnDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
