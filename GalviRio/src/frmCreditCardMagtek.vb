@@ -256,7 +256,8 @@ Public Class frmCreditCardMagtek
 
                 ' The name sits between the first and second '^', and the expiry follows as YYMM.
                 ' For "...^DOE/JOHN^2605...", the year is "26" and the month is "05". With no
-                ' second '^', Mid gets a negative length and throws, and owner stays empty.
+                ' second '^', Mid gets a negative length and throws, which is reported as a format
+                ' error.
                 start = InStr(track, "^") + 1
                 finish = InStr(start, track, "^")
                 owner = Mid(track, start, finish - start)
@@ -266,7 +267,8 @@ Public Class frmCreditCardMagtek
                 _Expired = TestExpired(_ExpYear, _ExpMonth)
 
             Catch exp As Exception
-
+                ReportError("Track 1 format error")
+                Exit Sub
             End Try
 
 
@@ -291,6 +293,10 @@ Public Class frmCreditCardMagtek
             Dim codepos As Integer
             ' The card number is everything in track 2 before the '='.
             codepos = InStr(track2, "=")
+            If codepos = 0 Then
+                ReportError("Track 2 format error")
+                Exit Sub
+            End If
             cardno = Mid(track2, 1, codepos - 1)
             _CardNumber = cardno
             ' This shows characters 13 to 16, the last four digits only when the number has 16
