@@ -3,8 +3,8 @@
 ' are SQLite databases, opened through Mono.Data.Sqlite (part of Mono). The Jet SQL the program sends
 ' stays as it is and is translated when it runs:
 '   select top n ...                         -> select ... LIMIT n
-'   #date#                                   -> 'yyyy-MM-dd HH:mm:ss' (the program writes Date.ToString
-'                                               of the current culture between the #)
+'   #date#                                   -> 'yyyy-MM-dd HH:mm:ss' (the date between the # is read
+'                                               in the current culture)
 '   ALTER TABLE t ALTER COLUMN c TEXT(n)     -> select c from t LIMIT 0: SQLite text has no width to
 '                                               widen, so it only fails, as Jet would, if c is missing
 '   ?                                        -> @p0, @p1, ... bound in the order the values were added
@@ -93,6 +93,9 @@ Namespace Global.System.Data.OleDb
         End Property
         Public Function GetName(ordinal As Integer) As String
             Return Names(ordinal)
+        End Function
+        Public Function IsDBNull(ordinal As Integer) As Boolean
+            Return Rows(Current)(ordinal) Is DBNull.Value
         End Function
     End Class
 

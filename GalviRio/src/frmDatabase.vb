@@ -23,6 +23,7 @@ Public Class frmDatabase
             Okay = False
             Responselog = ""
             Request = ""
+            Balance = ""
 
 
         End Sub
@@ -88,13 +89,13 @@ Public Class frmDatabase
             Next x
             While rd.Read
                 Dim itm As New ListViewItem
-                itm.Text = rd(0)
-                itm.SubItems.Add(rd(1))
-                itm.SubItems.Add(rd(2))
-                itm.SubItems.Add(rd(3))
-                itm.SubItems.Add(rd(4))
-                itm.SubItems.Add(rd(5))
-                itm.SubItems.Add(rd(6))
+                itm.Text = CellText(rd, 0)
+                itm.SubItems.Add(CellText(rd, 1))
+                itm.SubItems.Add(CellText(rd, 2))
+                itm.SubItems.Add(CellText(rd, 3))
+                itm.SubItems.Add(CellText(rd, 4))
+                itm.SubItems.Add(CellText(rd, 5))
+                itm.SubItems.Add(CellText(rd, 6))
 
                 ListView1.Items.Add(itm)
             End While
@@ -102,6 +103,10 @@ Public Class frmDatabase
         End Try
         cn.Close()
     End Sub
+    Private Function CellText(ByVal rd As OleDbDataReader, ByVal i As Integer) As String
+        If rd.IsDBNull(i) Then Return ""
+        Return CStr(rd(i))
+    End Function
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim filename As String = "usage.mdb"
         Dim fullpath As String = DataFolder & filename
@@ -218,7 +223,7 @@ Public Class frmDatabase
         ' day.
         Try
             str = "delete from Transactions "
-            str = str & "where TransTime < #" & Now.AddDays(-2 * 366).ToString & "#"
+            str = str & "where TransTime < #" & Now.AddDays(-2 * 366).ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#"
             cmd = New OleDbCommand(str, cn)
             icount = cmd.ExecuteNonQuery()
         Catch ex As Exception
@@ -284,6 +289,7 @@ Public Class frmDatabase
             Evt("database error", "frmDatabase.Logsip2", str)
             ' Copies the template only if usage.mdb is missing, then reapplies the schema fixes so
             ' the next insert can succeed.
+            cn.Close()
             CheckFileExist("usage.mdb", "usagemaster.mdb")
             FixDatabases()
         End Try
@@ -332,6 +338,9 @@ Public Class frmDatabase
             cmd = New OleDbCommand(str, cn)
             icount = cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Evt("database error", "frmDatabase.LogPayment", ex.Message)
+            Evt("database error", "frmDatabase.LogPayment", str)
+            cn.Close()
             CheckFileExist("usage.mdb", "usagemaster.mdb")
             FixDatabases()
         End Try
