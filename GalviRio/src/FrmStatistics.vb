@@ -111,8 +111,8 @@ L0:
     End Sub
 
     Private Sub BtnDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDone.Click
-        GotoFormCard()
         UserExit = True
+        GotoFormCard()
         Me.Close()
     End Sub
 
@@ -734,9 +734,10 @@ L0:
     Private Sub FrmStatistics_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' The first close hands over to the card screen and is cancelled. GotoFormCard's own
         ' Me.Close comes back here, finds once already set, and lets that close go through. The
-        ' flag is never reset, so later closes skip this handover.
+        ' flag is never reset, so later closes skip this handover. Done hands over itself, so its
+        ' close goes straight through.
         Static once As Boolean = False
-        If once Then Exit Sub
+        If once OrElse UserExit Then Exit Sub
         once = True
         GotoFormCard()
         e.Cancel = True

@@ -171,6 +171,7 @@ TRYing:
             If KeyCode = Keys.Enter Then
                 ' XMT enter
                 frmNet.InsertBarcode(BarVar)
+                BarVar = ""
                 ' enter key was pressed.
             Else
                 If KeyCode = Keys.Back Then
@@ -276,7 +277,7 @@ TRYing:
         Static IAmClosing As Boolean = False
         If IAmClosing = False Then
             IAmClosing = True
-            GotoFormCard()
+            If Not UserExit Then GotoFormCard()
             e.Cancel = True
         Else
 
