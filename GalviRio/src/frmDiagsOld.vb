@@ -120,7 +120,7 @@ Public Class frmDiagsOld
                     lblLaser.Text = "-"
 
                     ' StatMessage is only cleared on this branch. The X7 and NoDesensitizer
-                    ' branches append to whatever Start left.
+                    ' branches append to whatever Start or Repeat left.
                     StatMessage = ""
                     timeout = 0
                     btnRepeat.Visible = False
@@ -476,9 +476,10 @@ Public Class frmDiagsOld
 
         Select Case e.KeyValue
 
-            ' End stops the process at once. Form closing handlers do not run, and the outputs are
-            ' not switched off here.
+            ' End stops the process at once. Form closing handlers do not run, so the outputs are
+            ' switched off first.
             Case 27 'Escape key pressed? Exit the application
+                AllOutputsOff()
                 End
 
             Case 13
@@ -490,6 +491,12 @@ Public Class frmDiagsOld
             Case 8
                 'Backspace key pressed. remove last character from string.
                 If Len(strScan) > 0 Then strScan = Mid(strScan, 1, Len(strScan) - 1)
+
+            Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu
+                'modifier keys add no character
+
+            Case Keys.NumPad0 To Keys.NumPad9
+                strScan = strScan & Chr(e.KeyValue - 48)
 
 
             Case Else
@@ -577,6 +584,7 @@ Public Class frmDiagsOld
     Private Sub btnRepeat_Click(sender As System.Object, e As System.EventArgs) Handles btnRepeat.Click
         ' A repeat restarts from initialization. The state machine variables and cnt are not
         ' cleared here.
+        StatMessage = ""
         MyState = States._01_Initialize
         tmrResponse.Enabled = True
     End Sub
