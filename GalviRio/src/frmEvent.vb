@@ -14,9 +14,9 @@ Public Class frmEvent
         With dgvEvents
             Dim num As Integer
             num = .RowCount
-            ' Newest rows go on top, so the bottom row is the oldest; it is dropped once more than
-            ' ten rows exist.
-            If .RowCount > 10 Then
+            ' Newest rows go on top, so the bottom row is the oldest; it is dropped once ten rows
+            ' exist.
+            If .RowCount >= 10 Then
                 .Rows.RemoveAt(num - 1) 'Remove last row if reached 10 rows
             End If
             num = .RowCount
