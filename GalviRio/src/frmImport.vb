@@ -42,6 +42,7 @@ Public Class frmImport
 
     Private Sub _ImportDelinquentFile_NewThread()
         Dim cn As OleDbConnection = Nothing
+        Dim sr As StreamReader = Nothing
         Dim DBname As String = "patronstatus.mdb"
         Dim pathPatron As String = DataFolder & DBname
         Dim charsRead As Integer = 0
@@ -57,7 +58,7 @@ Public Class frmImport
             ' File size in bytes, used as the denominator for percent.
             max = dliq_fileinfo.Length
             Dim fs As New FileStream(delinq_path & delinq_filename, FileMode.Open, FileAccess.Read)
-            Dim sr As New StreamReader(fs)
+            sr = New StreamReader(fs)
             sr.BaseStream.Seek(0, SeekOrigin.Begin)
 
             Dim InBuf() As Char = Space(50)
@@ -76,13 +77,17 @@ Public Class frmImport
                 ' text after the last line feed is never imported.
                 If ch = 10 Then
                     ' Records read as "ID|status|...", and only the first two fields are used. A
-                    ' record without two "|" separators throws, which ends the whole import.
+                    ' record without two "|" separators is skipped.
                     ix = InStr(rval, "|")
-                    idstring = Mid(rval, 1, ix - 1)
-                    rval = Mid(rval, ix + 1)
-                    ix = InStr(rval, "|")
-                    patronstatus = Mid(rval, 1, ix - 1)
-                    UpdatePatronDB(cn, idstring, patronstatus)
+                    If ix > 0 Then
+                        idstring = Mid(rval, 1, ix - 1)
+                        rval = Mid(rval, ix + 1)
+                        ix = InStr(rval, "|")
+                        If ix > 0 Then
+                            patronstatus = Mid(rval, 1, ix - 1)
+                            UpdatePatronDB(cn, idstring, patronstatus)
+                        End If
+                    End If
                     Try
                         If showprogress Then
                             ProgressBar1.Value = charsRead
@@ -108,6 +113,9 @@ Public Class frmImport
             cn.Close()
         Catch ex As Exception
 
+        Finally
+            If sr IsNot Nothing Then sr.Close()
+            If cn IsNot Nothing Then cn.Close()
         End Try
         If showprogress Then Close()
 
