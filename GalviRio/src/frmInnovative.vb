@@ -21,7 +21,6 @@ Public Class frmInnovative
             tmpstring &= inpPatron.patronFields(i).fieldTag & " " & inpPatron.patronFields(i).marcTag & inpPatron.patronFields(i).value & vbCrLf
             If inpPatron.patronFields(i).fieldTag = "47" Then
                 Dim aa As String = inpPatron.patronFields(i).value
-                Stop
             End If
         Next
 
