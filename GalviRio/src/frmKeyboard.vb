@@ -10,7 +10,7 @@ Public Class frmKeyboard
     Dim shift As Boolean = False
 
     ''' <summary>
-    ''' Counts tmrTimeout ticks since the form was shown or the case last changed.
+    ''' Counts tmrTimeout ticks since the form was shown, a key was pressed or the case last changed.
     ''' </summary>
     Dim formTimeout As Long = 0
 
@@ -205,6 +205,7 @@ Public Class frmKeyboard
         Blinkeys.Enqueue(s)
         s.highlight = True
         tmrButtonHighlight.Enabled = True
+        formTimeout = 0
     End Sub
 
     Private Sub TmrBlink_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrButtonHighlight.Tick
@@ -308,7 +309,7 @@ Public Class frmKeyboard
     Private Sub TmrTimeout_Tick(sender As Object, e As System.EventArgs) Handles tmrTimeout.Tick
         formTimeout += 1
         ' tmrTimeout ticks every 1000 ms, so Cancel runs on the 31st tick after the last reset,
-        ' about 31 seconds. Only Shown and ChangCase set the count back to zero.
+        ' about 31 seconds. Shown, KeyBlink and ChangCase set the count back to zero.
         If formTimeout > 30 Then
             Cancel()
         End If
