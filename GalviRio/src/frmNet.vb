@@ -754,6 +754,7 @@ Public Class frmNet
             End If
         Catch ex As Exception
             Ret = False
+            TmrBarcode.Enabled = True
         End Try
 
 
