@@ -237,6 +237,8 @@ Public Class FrmNetSip2
                 SIPtimeElapsed = 0
             Else
                 LogEvent(Eventtypes.Network, "Network I/O Error 86")
+                SIPtimedout = True
+                SetAnyWaitingToTimeOut()
                 If networkStream.CanRead = True Then
                     If networkStream.CanWrite = True Then
                     Else
@@ -286,8 +288,8 @@ Public Class FrmNetSip2
                     ' send the request
                     Dim SIPreq As String = Me.lvSIP.Items(index).SubItems(LvCol.sent).Text
                     SIPindex = index
-                    SIPsendNow(SIPreq)
                     Me.lvSIP.Items(index).SubItems(LvCol.status).Text = Stati.Busy
+                    SIPsendNow(SIPreq)
                     Exit For
                 End If
             Next
@@ -472,18 +474,19 @@ Public Class FrmNetSip2
             LogEvent(Eventtypes.Network, "Trying to Reconnect")
             Application.DoEvents()
             Dim t1 As New Thread(AddressOf AttemptConnection_Part2)
-            ' Tryingtoconnect is cleared as soon as the thread starts, so it only guards re-entry
-            ' through DoEvents. The connect finishes later, and Connected read straight after this
+            ' Tryingtoconnect is cleared by the background thread when its attempt ends. The
+            ' connect finishes later, and Connected read straight after this
             ' call may still be False.
             t1.Start()
-            Tryingtoconnect = False
         End If
     End Sub
 
     Private Sub AttemptConnection_Part2()
         ' initial connection to Horizon
         Try
+            Dim oldClient As TcpClient = tcpClient
             tcpClient = New TcpClient
+            If oldClient IsNot Nothing Then oldClient.Close()
             ACS_IP = Opt.Options.IPaddress
             ACS_Port = Opt.Options.Port
             tcpClient.Connect(ACS_IP, ACS_Port)
