@@ -80,6 +80,8 @@ Public Class FrmOffline
             Loop
             cn.Close()
         Catch ex As System.Exception
+        Finally
+            If cn IsNot Nothing Then cn.Close()
         End Try
     End Function
 
@@ -224,7 +226,7 @@ Public Class FrmOffline
 
     Public Sub SaveOffLine(ByVal PatronID As String, ByVal ItemID As String, ByVal DateDue As String)
         Dim CheckedOutOffline As Boolean = False
-        Dim cn As OleDbConnection
+        Dim cn As OleDbConnection = Nothing
         Dim strSQL As String = ""
         Dim identity As Integer = 0
         Dim StrP As String = "offline.mdb"
@@ -278,6 +280,8 @@ Public Class FrmOffline
             _ShowStat()
         Catch ex As Exception
 
+        Finally
+            If cn IsNot Nothing Then cn.Close()
         End Try
 
     End Sub
@@ -379,6 +383,7 @@ Public Class FrmOffline
             bw.Close()
             On Error Resume Next
         End If
+        ioS.Close()
 
     End Sub
     Private CurrentIndex As Integer
