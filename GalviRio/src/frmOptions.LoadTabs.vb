@@ -49,9 +49,9 @@ Partial Public Class frmOptions
                 Try
                     ' Val reads only the leading number and always uses "." as the decimal mark,
                     ' so "2.5 per disc" becomes "2.50" and text with no leading number becomes
-                    ' "0.00". Format then rounds to two places, so "1.005" is saved as "1.00" or
-                    ' "1.01" depending on rounding.
-                    mf.Price = Format(Val(.Rows(r).Cells(2).Value.ToString.Replace("|", "")), "0.00")
+                    ' "0.00". ToString then rounds to two places with "." as the decimal mark, so
+                    ' "1.005" is saved as "1.00" or "1.01" depending on rounding.
+                    mf.Price = Val(.Rows(r).Cells(2).Value.ToString.Replace("|", "")).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Catch ex As Exception
 
                 End Try
