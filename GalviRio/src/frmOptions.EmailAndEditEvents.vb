@@ -112,31 +112,35 @@ Partial Public Class frmOptions
             ' FormatException, which is reported as Err2.
             su = New MailAddress(txtEmailUserName.Text)
             Dim topage As New MailAddress(txtEmailTestDest.Text)
-            Dim msg As New MailMessage(su, topage)
-            If txtEmailBcc.Text <> "" Then
-                ' A bad Bcc address is dropped quietly so the test still goes to the main address.
-                Try
-                    Dim bccpage As New MailAddress(txtEmailBcc.Text)
-                    msg.Bcc.Add(bccpage)
-                Catch ex As Exception
-                End Try
-            End If
-            msg.Subject = "Self-check E-mail Test"
+            Using msg As New MailMessage(su, topage)
+                If txtEmailBcc.Text <> "" Then
+                    ' A bad Bcc address is dropped quietly so the test still goes to the main
+                    ' address.
+                    Try
+                        Dim bccpage As New MailAddress(txtEmailBcc.Text)
+                        msg.Bcc.Add(bccpage)
+                    Catch ex As Exception
+                    End Try
+                End If
+                msg.Subject = "Self-check E-mail Test"
 
-            Dim bodytext As String = "Hello. This is test E-mail from your self-check computer. " & vbCrLf
+                Dim bodytext As String = "Hello. This is test E-mail from your self-check computer. " & vbCrLf
 
-            bodytext &= vbCrLf
-            bodytext &= result
-            msg.Body = bodytext
+                bodytext &= vbCrLf
+                bodytext &= result
+                msg.Body = bodytext
 
-            Dim client1 As New SmtpClient(txtEmailServer.Text)
+                Using client1 As New SmtpClient(txtEmailServer.Text)
 
-            ' Val takes leading digits, so "587abc" gives 587 and non-numeric text gives 0.
-            ' SmtpClient rejects a port of 0 or less with an exception, which is reported as Err2.
-            client1.Port = Val(txtEmailPort.Text)
-            client1.Credentials = New System.Net.NetworkCredential(txtEmailUserName.Text, txtEmailPassword.Text)
-            client1.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
-            client1.Send(msg) 'Exception is thrown here when login, password, or server are incorrect
+                    ' Val takes leading digits, so "587abc" gives 587 and non-numeric text gives
+                    ' 0. SmtpClient rejects a port of 0 or less with an exception, which is
+                    ' reported as Err2.
+                    client1.Port = Val(txtEmailPort.Text)
+                    client1.Credentials = New System.Net.NetworkCredential(txtEmailUserName.Text, txtEmailPassword.Text)
+                    client1.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
+                    client1.Send(msg) 'Exception is thrown here when login, password, or server are incorrect
+                End Using
+            End Using
             lblEmailStatus.Text = "Sent OK."
         Catch se As SmtpException
             Dim innerText As String = ""
