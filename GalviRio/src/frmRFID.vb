@@ -23,6 +23,7 @@ Public Class frmRFID
     Private DataReady As Boolean = False
     Private InventoryData As String = ""
     Public TextLog As String
+    Private ReadOnly LogLock As New Object()
     Private FailedLastTime As Boolean = True
     Public LastInventory As String
     Public Changes As Boolean = True
@@ -92,7 +93,9 @@ Public Class frmRFID
             HEXdisplay(ans)
             EndTime = Now()
             TS = New System.TimeSpan(EndTime.Ticks - StartTime.Ticks)
-            TextLog &= "(" & TS.TotalMilliseconds.ToString & " ms)" 'log task time in log
+            SyncLock LogLock
+                TextLog &= "(" & TS.TotalMilliseconds.ToString & " ms)" 'log task time in log
+            End SyncLock
             Status = Stati.Ready
             FailedLastTime = False
             DataReady = True
@@ -365,7 +368,9 @@ Public Class frmRFID
 
         ' Also called from the inventory worker thread, so text is only collected here and copied
         ' to txtLog by the timer.
-        TextLog &= Res & vbCrLf
+        SyncLock LogLock
+            TextLog &= Res & vbCrLf
+        End SyncLock
         Return Res
     End Function
 
@@ -410,9 +415,13 @@ Public Class frmRFID
             txtLog.Clear()
         End If
         lblTmr.Refresh()
-        If TextLog <> "" Then
-            txtLog.AppendText(TextLog)
+        Dim pendingLog As String
+        SyncLock LogLock
+            pendingLog = TextLog
             TextLog = ""
+        End SyncLock
+        If pendingLog <> "" Then
+            txtLog.AppendText(pendingLog)
         End If
 
         Select Case Status
@@ -484,6 +493,12 @@ Public Class frmRFID
         Dim cnt As Integer = 0
         Dim flg As Integer = 0
         For i = 1 To tCount
+            If Len(a) < ind + 9 Then
+                tCount = i - 1
+                Count = tCount
+                Me.lblCnt.Text = tCount
+                Exit For
+            End If
             flg = Asc(Mid(a, ind))
             Select Case flg
                 ' Flags 0, 1 and 3 use a 10-byte record, flag 6 uses 9 and flag 7 uses RFmaxcnt
@@ -501,6 +516,10 @@ Public Class frmRFID
                     UID(i) = Mid(a, ind + 2, 8)
                     ind += RFmaxcnt 'no data
                 Case Else
+                    tCount = i - 1
+                    Count = tCount
+                    Me.lblCnt.Text = tCount
+                    Exit For
 
             End Select
         Next
