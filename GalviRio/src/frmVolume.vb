@@ -48,6 +48,7 @@ Public Class frmVolume
         ' gives about 50.
         v = (ymax - y) * 100 / (ymax - ymin)
         If v > Opt.Options.VolumeMaximum Then v = Opt.Options.VolumeMaximum
+        y = ymax - (v * (ymax - ymin) / 100.0)
         Language.SetVolume(CInt(v))
         Dim x As Double = 0
         x = RectangleShape2.Location.Y
