@@ -24,7 +24,7 @@ Module modDemoData
                 ' gives FakeItemID "99037001". With no closing "|" the length goes negative and
                 ' Mid throws, so the previous FakeItemID and FakeItype are kept.
                 tmpInstr = InStr(a, "|AB", CompareMethod.Binary) + 3
-                tmpInstr2 = InStr(tmpInstr + 1, a, "|", CompareMethod.Binary)
+                tmpInstr2 = InStr(tmpInstr, a, "|", CompareMethod.Binary)
                 FakeItemID = Mid(a, tmpInstr, tmpInstr2 - tmpInstr)
                 FakeItype = ""
             Catch exc As Exception
