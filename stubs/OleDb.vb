@@ -97,6 +97,9 @@ Namespace Global.System.Data.OleDb
         Public Function IsDBNull(ordinal As Integer) As Boolean
             Return Rows(Current)(ordinal) Is DBNull.Value
         End Function
+        ''' <summary>The rows were copied out when the command ran, so there is nothing left to release.</summary>
+        Public Sub Close()
+        End Sub
     End Class
 
     Public Class OleDbCommand

@@ -29,6 +29,7 @@ Module modEmailDiags
     Private Sub ReportHome_Newthread()
         StatusMsg = ""
         Dim errText As String = ""
+        Dim emessage As MailMessage = Nothing
         Try
             ' This runs first because it moves ErrorLog.txt into ErrorReport.txt, which is
             ' attached further down. Its failures are added to the body rather than stopping the
@@ -39,7 +40,7 @@ Module modEmailDiags
             sendor = New MailAddress("diagnostics@mailer.example")
 
             Dim reciever As New MailAddress("reports@support.example")
-            Dim emessage As New MailMessage(sendor, reciever)
+            emessage = New MailMessage(sendor, reciever)
 
             If Opt.Options.DiagReportCopy = True Then
                 Dim recieverTwo As MailAddress
@@ -118,6 +119,8 @@ Module modEmailDiags
             StatusMsg = "Err3: " & ex.Message & ".  " & ex.Source & ".  " & innerMsg
         Catch ex As Exception
             StatusMsg = "Err2: " & ex.Message
+        Finally
+            If emessage IsNot Nothing Then emessage.Dispose()
         End Try
         ' Cleared after both success and failure.
         Busy = False
@@ -142,9 +145,9 @@ Module modEmailDiags
         CopyErrorLog()
         Dim dbPath As String = DataFolder & "usage.mdb"
         Dim reportPath As String = DataFolder & "report.txt"
-        Dim reportDBConnection As OleDb.OleDbConnection
-        Dim dataDBConnection As OleDb.OleDbConnection
-        Dim dataAdapter As OleDb.OleDbDataReader
+        Dim reportDBConnection As OleDb.OleDbConnection = Nothing
+        Dim dataDBConnection As OleDb.OleDbConnection = Nothing
+        Dim dataAdapter As OleDb.OleDbDataReader = Nothing
         Dim command As OleDb.OleDbCommand
 
         Dim insertCommand As String = ""
@@ -203,6 +206,9 @@ Module modEmailDiags
             reportDBConnection.Close()
             dataDBConnection.Close()
         Catch ex As Exception
+            If dataAdapter IsNot Nothing Then dataAdapter.Close()
+            If reportDBConnection IsNot Nothing Then reportDBConnection.Close()
+            If dataDBConnection IsNot Nothing Then dataDBConnection.Close()
             frmDatabase.FixDatabases()
             errText = "Error copying records " & ex.Message
         End Try
@@ -256,7 +262,7 @@ Module modEmailDiags
         Dim loc2 As Integer = 0
         If loc <> 0 Then
             loc2 = InStr(loc + Len(start), str.ToUpper, fin)
-            If loc2 = 0 Then loc2 = Len(str)
+            If loc2 = 0 Then loc2 = Len(str) + 1
             res = Mid$(str, loc + Len(start), loc2 - (loc + Len(start)))
             If Len(res) > 5 Then
                 ' The Mid$ statement overwrites in place without changing the length, so the last
@@ -277,7 +283,7 @@ Module modEmailDiags
         Dim loc3 As Integer = 0
         If loc <> 0 Then
             loc2 = InStr(loc + Len(start), str.ToUpper, fin)
-            If loc2 = 0 Then loc2 = Len(str)
+            If loc2 = 0 Then loc2 = Len(str) + 1
             loc3 = InStr(Mid$(str, loc + Len(start), loc2 - (loc + Len(start))), ",")
             If loc3 <> 0 Then
                 Try

@@ -244,7 +244,7 @@ Module modEmailOffline
     If InStrx <> 0 Then
       '-----find the end of the string-------
       InStrFin = InStr(InStrx + Len(start), str.ToUpper, fin)
-      If InStrFin = 0 Then InStrFin = Len(str)
+      If InStrFin = 0 Then InStrFin = Len(str) + 1
       Key = Mid(str, InStrx + Len(start), InStrFin - (InStrx + Len(start)))
       If Len(Key) > 5 Then
         Mid(newstr, InStrx + Len(start)) = StrDup(Key.Length - 4, "*")
@@ -269,7 +269,7 @@ Module modEmailOffline
     If InStrx <> 0 Then
       '-----find the end of the string-------
       InStrFin = InStr(InStrx + Len(start), str.ToUpper, fin)
-      If InStrFin = 0 Then InStrFin = Len(str)
+      If InStrFin = 0 Then InStrFin = Len(str) + 1
       InStrComma = InStr(Mid(str, InStrx + Len(start), InStrFin - (InStrx + Len(start))), ",")
       If InStrComma <> 0 Then              ' ---if comma
         Try

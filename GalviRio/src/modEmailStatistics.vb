@@ -125,8 +125,8 @@ Module modEmailStatistics
         Dim firstnameindex As Integer = 0
         If index = 0 Then Exit Function
         finindex = InStr(index + Len(start), str.ToUpper, fin)
-        ' When no closing delimiter follows, the string length is taken as the end.
-        If finindex = 0 Then finindex = Len(str)
+        ' When no closing delimiter follows, the field runs to the end of the string.
+        If finindex = 0 Then finindex = Len(str) + 1
         ' Example: "|AESMITH,JOHN|" gives the field "SMITH,JOHN" with the comma at 6, so 5 stars
         ' give "|AE*****,JOHN|".
         firstnameindex = InStr(Mid(str, index + Len(start), finindex - (index + Len(start))), ",")
@@ -159,7 +159,7 @@ Module modEmailStatistics
         Dim finindex As Integer = 0
         If index = 0 Then Exit Function
         finindex = InStr(index + Len(start), str.ToUpper, fin)
-        If finindex = 0 Then finindex = Len(str)
+        If finindex = 0 Then finindex = Len(str) + 1
         P = Mid(str, index + Len(start), finindex - (index + Len(start)))
         ' Fields of 5 characters or fewer stay as they are. Example: "ABCDEFGH" becomes
         ' "****EFGH".

@@ -115,6 +115,7 @@ Public Class StaffTests
     Public Sub Report_masks_the_patron_id_but_its_last_four_characters()
         Assert.Equal("64|AA**********0003|AEAnn|", modEmailDiags.FindAndObfuscate("64|AA21000000000003|AEAnn|", "|AA", "|"))
         Assert.Equal("64|AA12345|", modEmailDiags.FindAndObfuscate("64|AA12345|", "|AA", "|"))
+        Assert.Equal("64|AEAnn|AA**********0003", modEmailDiags.FindAndObfuscate("64|AEAnn|AA21000000000003", "|AA", "|"))
         Assert.Equal("98YYYY|AOMain|", modEmailDiags.FindAndObfuscate("98YYYY|AOMain|", "|AA", "|"))
     End Sub
 
