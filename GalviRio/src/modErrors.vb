@@ -54,7 +54,9 @@ Public Module modErrors
         Dim stk As String = e.StackTrace
         Dim inMsg As String
         Try
-            inMsg = e.InnerException.Message
+            If e.InnerException IsNot Nothing Then
+                inMsg = e.InnerException.Message
+            End If
         Catch ex As Exception
         End Try
 
@@ -65,6 +67,9 @@ Public Module modErrors
             Using sw = New StreamWriter(fs)
                 sw.Write("Source: " & src & vbCrLf)
                 sw.Write("Message: " & msg & vbCrLf)
+                If inMsg IsNot Nothing Then
+                    sw.Write("Inner Exception: " & inMsg & vbCrLf)
+                End If
                 sw.Write("StackTrace: " & stk & vbCrLf)
                 sw.Write("..........................................................................................." & vbCrLf)
                 sw.Write("Date/Time: " & DateTime.Now.ToString() & vbCrLf)
