@@ -129,7 +129,7 @@ Module modGlobals
         p2 = 0
         If p1 <> 0 Then
             p2 = InStr(p1 + Len(start), str.ToUpper, fin)
-            If p2 = 0 Then p2 = Len(str)
+            If p2 = 0 Then p2 = Len(str) + 1
             s = Mid(str, (p1 + Len(start)), (p2 - (p1 + Len(start))))
         End If
         Return s
@@ -359,6 +359,7 @@ Module modGlobals
                         Exit Do
                     End If
                 Catch ex As Exception
+                    p1 = p1 + 1
                 End Try
             Loop
         End Sub
@@ -387,6 +388,7 @@ Module modGlobals
                         Exit Do
                     End If
                 Catch ex As Exception
+                    p1 = p1 + 1
                 End Try
             Loop
         End Sub
@@ -410,6 +412,7 @@ Module modGlobals
                         Exit Do
                     End If
                 Catch ex As Exception
+                    p1 = p1 + 1
                 End Try
             Loop
             Return ret
@@ -434,6 +437,7 @@ Module modGlobals
                         Exit Do
                     End If
                 Catch ex As Exception
+                    p1 = p1 + 1
                 End Try
             Loop
             Return ret

@@ -27,4 +27,12 @@ Public Class PatronReplyTests
         Assert.False(p.Hasfees)
         Assert.True(p.IsTeacher)
     End Sub
+
+    <Fact>
+    Public Sub LoadSIP2_returns_when_the_last_charged_item_has_no_closing_bar()
+        Dim p As New GalviRio.modGlobals.ClsPatron
+        Dim reply = Header & "000000000000000200000000AOMain|AA21000000000004|AEDan Dawson|AU31000000000008|AU31000000000010"
+        Assert.True(Threading.Tasks.Task.Run(Sub() p.LoadSIP2(reply)).Wait(5000))
+        Assert.Equal("31000000000008", p.ChargedItems(0).id)
+    End Sub
 End Class
