@@ -248,6 +248,10 @@ Public Class PaymentTests
             Assert.True(GalviRio.modGlobals.Patron.CaseOpenerNeeded)
             item.Loadfromcheckout(reply & "AFRenewed|")
             Assert.Equal("NC", item.price)
+            GalviRio.Opt.Options.ILS = GalviRio.Opt.Options.ILStypes.Sierra
+            item.LoadfromItemInfo("1803000120261215    052000AH2026-12-22|AB31000000000009|AJOn loan elsewhere|AQMedia|")
+            item.Loadfromcheckout(reply)
+            Assert.Equal("1.50", item.price)
             Forms.frmInnovative.Patrontype = "staff"
             item.Loadfromcheckout(reply)
             Assert.Equal("NC", item.price)

@@ -57,7 +57,7 @@ Module item
 
             Dim inquotes As Boolean = False
 
-            While readpos < Len(str)
+            While readpos <= Len(str)
 
                 ' Quote characters toggle quoting and are kept in the result, so a quoted value
                 ' may hold spaces.
@@ -192,7 +192,7 @@ Module item
                 Exit Sub
             End If
 
-            If PelvetraRenewal Then
+            If PelvetraRenewal AndAlso id = PelvetraID Then
                 price = "NC"
                 Exit Sub
             End If
@@ -389,10 +389,10 @@ Module item
             duedate = Find(a, "AH", "|")
 
             '44         CR current location
-            CR = Find(a, "CR", "|")
+            CR = Find(a, "|CR", "|")
 
             '44         AQ permanent location
-            AQ = Find(a, "AQ", "|")
+            AQ = Find(a, "|AQ", "|")
 
 
             Try
@@ -428,7 +428,7 @@ Module item
             ' properties value. A due date longer than 4 characters marks the item as already out,
             ' so a later checkout is priced as a renewal.
             If Opt.Options.ILS = Opt.Options.ILStypes.Sierra Or Library = Libraries.Pelvetra Then
-                itype = Find(a, "AQ", "|")
+                itype = Find(a, "|AQ", "|")
                 PelvetraItype = itype.ToUpper.Trim
                 PelvetraID = id
 
