@@ -525,10 +525,10 @@ Public Class frmRFIDcreate
         Dim key As Double = e.KeyValue
         Select Case key
             ' Esc ends the whole application, not just this screen.
-            Case 27 : End
+            Case Keys.Escape : End
             ' Enter passes the typed text into the same barcode path the scanner uses.
-            Case 13 : frmNet.InsertBarcode(Entry) : Entry = ""
-            Case 8 : If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1) : txtIdentifier.Text = Entry
+            Case Keys.Enter : frmNet.InsertBarcode(Entry) : Entry = ""
+            Case Keys.Back : If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1) : txtIdentifier.Text = Entry
             Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu ' modifier keys add nothing
             Case Keys.NumPad0 To Keys.NumPad9 : Entry &= Chr(key - 48) : txtIdentifier.Text = Entry
             Case Else

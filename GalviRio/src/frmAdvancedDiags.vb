@@ -228,13 +228,13 @@ L0:
         'In the case of a barcode scanner plugged into our keyboard port.
         Select Case e.KeyValue
             ' End stops the whole application at once, without raising FormClosing.
-            Case 27 'escape
+            Case Keys.Escape
                 End
-            Case 13 'CR
+            Case Keys.Enter
                 ' Entry is passed as collected so far, then cleared for the next scan.
                 frmNet.InsertBarcode(Entry)
                 Entry = ""
-            Case 8
+            Case Keys.Back
                 If Len(Entry) > 0 Then Entry = Mid(Entry, 1, Len(Entry) - 1)  'removing 1 character
             Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu ' modifier keys add nothing
             Case Keys.NumPad0 To Keys.NumPad9 : Entry &= Chr(e.KeyValue - 48)

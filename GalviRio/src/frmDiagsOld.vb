@@ -478,17 +478,17 @@ Public Class frmDiagsOld
 
             ' End stops the process at once. Form closing handlers do not run, so the outputs are
             ' switched off first.
-            Case 27 'Escape key pressed? Exit the application
+            Case Keys.Escape 'Escape key pressed? Exit the application
                 AllOutputsOff()
                 End
 
-            Case 13
+            Case Keys.Enter
                 'update the current screen
                 'Enter key pressed. Inject the barcode into the form, then reset the buffer
                 frmNet.InsertBarcode(strScan)
                 strScan = ""
 
-            Case 8
+            Case Keys.Back
                 'Backspace key pressed. remove last character from string.
                 If Len(strScan) > 0 Then strScan = Mid(strScan, 1, Len(strScan) - 1)
 
