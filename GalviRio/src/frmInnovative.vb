@@ -19,9 +19,6 @@ Public Class frmInnovative
         Dim tmpstring As String = ""
         For i As Integer = 1 To inpPatron.patronFields.Length - 1
             tmpstring &= inpPatron.patronFields(i).fieldTag & " " & inpPatron.patronFields(i).marcTag & inpPatron.patronFields(i).value & vbCrLf
-            If inpPatron.patronFields(i).fieldTag = "47" Then
-                Dim aa As String = inpPatron.patronFields(i).value
-            End If
         Next
 
 
