@@ -595,17 +595,17 @@ Public Class frmNet
         Try
             If SerialPort1.IsOpen = True Then
 
-                Dim temp As String = SerialPort1.ReadExisting
-                If temp <> "" Then
-                    Dim temp2 As String
+                Dim received As String = SerialPort1.ReadExisting
+                If received <> "" Then
+                    Dim logText As String
 
-                    temp2 = temp.Replace(Chr(13), "<CR>")
-                    temp2 = temp2.Replace(Chr(10), "<LF>")
+                    logText = received.Replace(Chr(13), "<CR>")
+                    logText = logText.Replace(Chr(10), "<LF>")
 
-                    txtLog.AppendText("ser:" & temp2 & vbCrLf)
+                    txtLog.AppendText("ser:" & logText & vbCrLf)
                 End If
 
-                buf = buf + temp
+                buf = buf + received
                 ' A run of more than 1000 characters with no CR is thrown away whole, so a lost
                 ' terminator cannot grow buf without limit.
                 If Len(buf) > 1000 Then
