@@ -109,8 +109,6 @@ Public Class frmImport
             Dim ImportEndTime As DateTime = Now
             ' Elapsed import time in whole milliseconds.
             ImportTime = (ImportEndTime.Subtract(ImportStartTime)).TotalMilliseconds
-            sr.Close()
-            cn.Close()
         Catch ex As Exception
 
         Finally

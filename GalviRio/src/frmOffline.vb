@@ -78,7 +78,6 @@ Public Class FrmOffline
             Do While reader.Read
                 GetPatronStatus = CStr(reader("Status"))
             Loop
-            cn.Close()
         Catch ex As System.Exception
         Finally
             If cn IsNot Nothing Then cn.Close()
