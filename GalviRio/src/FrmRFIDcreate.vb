@@ -406,14 +406,13 @@ Public Class frmRFIDcreate
             Fake = Entry
         End If
 
-        Dim s As String = ("11")    'command code
-        ' The fixed fields follow the two-digit command code in this order: the two Y/N flags,
-        ' then the transaction date, then the date seven days ahead. Each field after these is a
+        Dim s As String = ("09")    'command code
+        ' The fixed fields follow the two-digit command code in this order: the no-block flag,
+        ' then the transaction date, then the return date. Each field after these is a
         ' two-letter code followed by its value and the delimiter.
-        s &= "Y"    'renew
-        s &= "Y"    'no block
+        s &= "N"    'no block
         s &= frmNet.SipFixDate(Now)
-        s &= frmNet.SipFixDate(Now.AddDays(7))
+        s &= frmNet.SipFixDate(Now)
         s &= "AO" & AO & delimiter  'institution
         s &= "AA" & AA & delimiter  'patron id
         s &= "AB" & AB & delimiter  'item id

@@ -94,6 +94,8 @@ Public Class RFIDtag
             sum = CLng(sum + (CLng(MemByte(16)) * 256 ^ 0))
         End If
         PrimaryItemID = sum.ToString
+        ' A text ID, as ModelToMem writes it, fills bytes 3-18 up to the first NUL.
+        If MemByte(3) <> 0 Then PrimaryItemID = Mid$(Mem, 4, 16).Split(Chr(0))(0)
         ' scan for end of string
         CountryOfLibrary = ""
         ' Reads at most two characters and stops early at NUL or CR.

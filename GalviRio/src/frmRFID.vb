@@ -501,8 +501,7 @@ Public Class frmRFID
             End If
             flg = Asc(Mid(a, ind))
             Select Case flg
-                ' Flags 0, 1 and 3 use a 10-byte record, flag 6 uses 9 and flag 7 uses RFmaxcnt
-                ' bytes.
+                ' Flags 0, 1, 3 and 6 use a 10-byte record and flag 7 uses RFmaxcnt bytes.
                 Case 0, 1, 3 'no data
                     DSFid(i) = Asc(Mid(a, ind + 1))
                     UID(i) = Mid(a, ind + 2, 8)
@@ -510,7 +509,7 @@ Public Class frmRFID
                 Case 6
                     DSFid(i) = Asc(Mid(a, ind + 1))
                     UID(i) = Mid(a, ind + 2, 8)
-                    ind += 9 'no data
+                    ind += 10 'no data
                 Case 7
                     DSFid(i) = Asc(Mid(a, ind + 1))
                     UID(i) = Mid(a, ind + 2, 8)

@@ -367,12 +367,10 @@ Public Class frmRFIDtest
         If Mid(Entry, 1, 2) = "99" And Opt.Options.ILS = Opt.Options.ILStypes.None Then Fake = Entry
         'save it for the next time through
 
-        msg = "11" 'item check in request
-        msg = msg & "Y" 'skip next line if item is in collection
-        msg = msg & "Y" 'return date is required
+        msg = "09" 'item check in request
+        msg = msg & "N" 'no block
         msg = msg & frmNet.SipFixDate(Now) 'transaction date
-        ' The return date is always seven days after the transaction date.
-        msg = msg & frmNet.SipFixDate(Now.AddDays(7)) 'return date
+        msg = msg & frmNet.SipFixDate(Now) 'return date
         msg = msg & "AO" & AO & delimiter
         msg = msg & "AA" & AA & delimiter
         msg = msg & "AB" & AB & delimiter

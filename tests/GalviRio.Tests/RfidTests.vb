@@ -22,5 +22,15 @@ Public Class RfidTests
         Assert.Equal(GalviRio.RFIDtag.UsageTypes.ForCirculation, back.TypeOfUsage)
         Assert.Equal("US", back.CountryOfLibrary)
         Assert.Equal("MAIN", back.OwnerLibrary)
+        Assert.Equal("31000000000001", back.PrimaryItemID)
+    End Sub
+
+    <Fact>
+    Public Sub Inventory_reply_with_a_flag_6_record_reads_the_records_after_it()
+        Dim rfid = GalviRio.My.MyProject.Forms.frmRFID
+        Dim uid1 = "ABCDEFGH", uid2 = "IJKLMNOP"
+        rfid.Parse_Inventory(Chr(0) & Chr(&HFF) & Chr(&HB0) & Chr(0) & Chr(2) & Chr(6) & Chr(0) & uid1 & Chr(3) & Chr(0) & uid2 & "cc")
+        Assert.Equal(2, rfid.Count)
+        Assert.Equal({uid1, uid2}, {rfid.UID(1), rfid.UID(2)})
     End Sub
 End Class
