@@ -169,292 +169,298 @@ Public Class frmCoinACS
         Else
             FlagEntered = True
         End If
-        Select Case MyState
-            '==before online==
-            'get ports
-            Case MyStates.S01_Initializing
-                tmrMain.Interval = 500
-                Log("Getting PortNames")
-                PortToCheck = 0
-                If Ser1.IsOpen Then Ser1.Close()
-                Online = False
-                Ports = SerialPort.GetPortNames
-                Log("Ports.length = " & Ports.Length)
-                If Ports.Length < 2 Then
-                    Online = False
-                Else
+        ' A fault inside the switch must not leave the flag set, or every later tick returns at once.
+        Try
+            Select Case MyState
+                '==before online==
+                'get ports
+                Case MyStates.S01_Initializing
+                    tmrMain.Interval = 500
+                    Log("Getting PortNames")
                     PortToCheck = 0
-                    MyState += 1
-                End If
-                'else go to next state
-
-
-            Case MyStates.S02_TestingPort
-                If Ser1.IsOpen Then Ser1.Close() 'verify port is closed
-                If PortToCheck >= Ports.Length Then
-                    MyState = MyStates.S01_Initializing
-                Else
-
-                    If Ports(PortToCheck).ToUpperInvariant = "COM1" Then PortToCheck += 1
-                    If PortToCheck < Ports.Length AndAlso Ports(PortToCheck).ToUpperInvariant = "COM9" Then PortToCheck += 1
-                    If PortToCheck >= Ports.Length Then
-                        MyState = MyStates.S01_Initializing
+                    If Ser1.IsOpen Then Ser1.Close()
+                    Online = False
+                    Ports = SerialPort.GetPortNames
+                    Log("Ports.length = " & Ports.Length)
+                    If Ports.Length < 2 Then
                         Online = False
                     Else
+                        PortToCheck = 0
                         MyState += 1
                     End If
-                End If
+                    'else go to next state
 
 
-                '==open the port==
-            Case MyStates.S03_OpenThePort
-                Try
-                    Ser1.PortName = Ports(PortToCheck)
-                    Log("PortName=" & Ports(PortToCheck))
-                    Ser1.Open()
-                Catch ex As Exception
-                    Log("Error Opening")
-                    MyState = MyStates.S01_Initializing
-                    tmrMain.Interval = 500
-                End Try
-                Resting = 0
-                MyState += 1
-
-            Case MyStates.S04_Restabit
-                tmrMain.Interval = 60
-                Resting += CType(sender, Timer).Interval / 1000
-
-                If _TimeToDebit = True Then
-                    DebitRequest()
-                ElseIf Resting > TimeBetweenCommands Then
-                    'give refund
-                    If _FlagGiveRefund Then
-                        _FlagGiveRefund = False
-                        MyState = MyStates.S13_RequestGiveRefund
-                        _AmountDepositedStable = 0.00
-                        'Get Status from the unit
-                    Else
-                        MyState = MyStates.S04_RequestStatus
-                    End If
-
-                End If
-
-            Case MyStates.S04_RequestStatus
-                If _TimeToDebit Then
-                    DebitRequest()
-                Else
-                    Log("Status Request")
-                    Dim st As String
-                    st = ""
-                    SendToCoin(st)
-                    CommTimer = 0
-                    MyState += 1
-                End If
-
-            Case MyStates.S05_WaitingStatus
-                If ResponseReady Then
-                    If _TimeToDebit Then
-                        DebitRequest()
-                    Else
-                        Online = True
-                        Dim Temp As Integer = Rxbuf(2)
-                        'populate into provate & public variables for other module
-                        StatusBusy = Temp And 1
-                        If StatusBusy Then
-                            lblBusy.Text = "YES"
-                        Else
-                            lblBusy.Text = "NO"
-                        End If
-                        StatusEjectPressed = Temp And 16
-
-                        If StatusEjectPressed = True And ConflictPrevention_DebitStarted_ReturnDisallowed = False Then
-                            ConflictPrevention_ReturnStarted_DebitDisallowed = True
-                            MyState = MyStates.S13_RequestGiveRefund
-                            _AmountDepositedStable = 0.00
-                        Else
-                            Resting = 0
-                            MyState = MyStates.S06_Restabit
-
-                        End If
-                    End If
-                Else
-                    CommTimer += tmrMain.Interval / 1000
-                    If CommTimer > 3 Then
-                        Log("Timed Out")
-                        PortToCheck += 1
-                        MyState = MyStates.S02_TestingPort
-                    End If
-                End If
-                'After the status I get a response back for Coin Status.
-
-            Case MyStates.S06_Restabit
-                If _TimeToDebit Then
-                    DebitRequest()
-                Else
-
-                    Resting += CType(sender, Timer).Interval / 1000
-                    If Resting > TimeBetweenCommands Then
-
-                        If TimeToEnableHost Then
-                            TimeToEnableHost = False
-                            'device is ony responsive when it is IDLE and if it HOSTENABLED
-                            MyState = MyStates.S07_EnableHostControl
-                        Else
-                            If _TimeToDebit Then
-                                MyState = MyStates.S16_RequestDebit
-                            Else
-                                MyState = MyStates.S10_RequestBalance
-                            End If
-                        End If
-                    End If
-                End If
-
-            Case MyStates.S07_EnableHostControl
-                'Enable Host control
-                If _TimeToDebit Then
-                    DebitRequest()
-                Else
-                    Dim a As String
-                    a = ""
-                    SendToCoin(a)
-                    CommTimer = 0
-                    MyState += 1
-                End If
-
-            Case MyStates.S08_WaitingHostControl
-                If ResponseReady Then
-                    If _TimeToDebit Then
-                        DebitRequest()
-                    Else
-                        Resting = 0
-                        MyState = MyStates.S09_Restabit
-                    End If
-                Else
-                    CommTimer += tmrMain.Interval / 1000
-                    If CommTimer > 3 Then
+                Case MyStates.S02_TestingPort
+                    If Ser1.IsOpen Then Ser1.Close() 'verify port is closed
+                    If PortToCheck >= Ports.Length Then
                         MyState = MyStates.S01_Initializing
+                    Else
+
+                        If Ports(PortToCheck).ToUpperInvariant = "COM1" Then PortToCheck += 1
+                        If PortToCheck < Ports.Length AndAlso Ports(PortToCheck).ToUpperInvariant = "COM9" Then PortToCheck += 1
+                        If PortToCheck >= Ports.Length Then
+                            MyState = MyStates.S01_Initializing
+                            Online = False
+                        Else
+                            MyState += 1
+                        End If
                     End If
-                End If
 
-            Case MyStates.S09_Restabit
-                If _TimeToDebit Then
-                    DebitRequest()
-                Else
 
-                    Resting += CType(sender, Timer).Interval / 1000
-                    If Resting > TimeBetweenCommands Then
-                        MyState += 1
-                    End If
-                End If
-
-            Case MyStates.S10_RequestBalance
-                If _TimeToDebit Then
-                    DebitRequest()
-                Else
-                    'request balance
-                    Dim a As String
-                    a = ""
-                    SendToCoin(a)
-                    CommTimer = 0
+                    '==open the port==
+                Case MyStates.S03_OpenThePort
+                    Try
+                        Ser1.PortName = Ports(PortToCheck)
+                        Log("PortName=" & Ports(PortToCheck))
+                        Ser1.Open()
+                    Catch ex As Exception
+                        Log("Error Opening")
+                        ' With the += 1 below, the state goes on to test the next port.
+                        PortToCheck += 1
+                        MyState = MyStates.S01_Initializing
+                        tmrMain.Interval = 500
+                    End Try
+                    Resting = 0
                     MyState += 1
-                End If
 
-            Case MyStates.S11_WaitingBalance
-                Dim timestr As String
-                If ResponseReady Then
-                    'convert information
-
+                Case MyStates.S04_Restabit
+                    tmrMain.Interval = 60
+                    Resting += CType(sender, Timer).Interval / 1000
 
                     If _TimeToDebit = True Then
                         DebitRequest()
+                    ElseIf Resting > TimeBetweenCommands Then
+                        'give refund
+                        If _FlagGiveRefund Then
+                            _FlagGiveRefund = False
+                            MyState = MyStates.S13_RequestGiveRefund
+                            _AmountDepositedStable = 0.00
+                            'Get Status from the unit
+                        Else
+                            MyState = MyStates.S04_RequestStatus
+                        End If
+
+                    End If
+
+                Case MyStates.S04_RequestStatus
+                    If _TimeToDebit Then
+                        DebitRequest()
                     Else
-                        'update cash deposited only if change in balance
-                        timestr = Format(Now, "hh:mm:ss")
-                        Try
-                            If _WaitForDebit > 0 Then
-                                _WaitForDebit -= 1
+                        Log("Status Request")
+                        Dim st As String
+                        st = ""
+                        SendToCoin(st)
+                        CommTimer = 0
+                        MyState += 1
+                    End If
+
+                Case MyStates.S05_WaitingStatus
+                    If ResponseReady Then
+                        If _TimeToDebit Then
+                            DebitRequest()
+                        Else
+                            Online = True
+                            Dim Temp As Integer = Rxbuf(2)
+                            'populate into provate & public variables for other module
+                            StatusBusy = Temp And 1
+                            If StatusBusy Then
+                                lblBusy.Text = "YES"
+                            Else
+                                lblBusy.Text = "NO"
                             End If
-                            Dim highByte As Double
-                            Dim depositAmount As Double
-                            Dim lowByte As Double
-                            lowByte = Rxbuf(5)
-                            highByte = Rxbuf(4)
-                            depositAmount = ((highByte * 256) + lowByte) / 100
-                            'Now, Let's just say we see the same value twice
-                            If AmountDepositedRaw = depositAmount Then
-                                AmountDepositedStable = depositAmount
+                            StatusEjectPressed = Temp And 16
+
+                            If StatusEjectPressed = True And ConflictPrevention_DebitStarted_ReturnDisallowed = False Then
+                                ConflictPrevention_ReturnStarted_DebitDisallowed = True
+                                MyState = MyStates.S13_RequestGiveRefund
+                                _AmountDepositedStable = 0.00
+                            Else
+                                Resting = 0
+                                MyState = MyStates.S06_Restabit
+
                             End If
-                            AmountDepositedRaw = depositAmount
-                            My.Forms.frmDatabase.Balance = "(Raw=" & _AmountDepositedRaw & " Stable=" & _AmountDepositedStable & " " & timestr & ")"
-                        Catch ex As Exception
-                            AmountDepositedRaw = 0
-                            My.Forms.frmDatabase.Balance = "(Err=" & ex.Message & " Stable=" & _AmountDepositedStable & " " & timestr & ")"
-                        End Try
-                        Resting = 0
+                        End If
+                    Else
+                        CommTimer += tmrMain.Interval / 1000
+                        If CommTimer > 3 Then
+                            Log("Timed Out")
+                            PortToCheck += 1
+                            MyState = MyStates.S02_TestingPort
+                        End If
+                    End If
+                    'After the status I get a response back for Coin Status.
+
+                Case MyStates.S06_Restabit
+                    If _TimeToDebit Then
+                        DebitRequest()
+                    Else
+
+                        Resting += CType(sender, Timer).Interval / 1000
+                        If Resting > TimeBetweenCommands Then
+
+                            If TimeToEnableHost Then
+                                TimeToEnableHost = False
+                                'device is ony responsive when it is IDLE and if it HOSTENABLED
+                                MyState = MyStates.S07_EnableHostControl
+                            Else
+                                If _TimeToDebit Then
+                                    MyState = MyStates.S16_RequestDebit
+                                Else
+                                    MyState = MyStates.S10_RequestBalance
+                                End If
+                            End If
+                        End If
+                    End If
+
+                Case MyStates.S07_EnableHostControl
+                    'Enable Host control
+                    If _TimeToDebit Then
+                        DebitRequest()
+                    Else
+                        Dim a As String
+                        a = ""
+                        SendToCoin(a)
+                        CommTimer = 0
+                        MyState += 1
+                    End If
+
+                Case MyStates.S08_WaitingHostControl
+                    If ResponseReady Then
+                        If _TimeToDebit Then
+                            DebitRequest()
+                        Else
+                            Resting = 0
+                            MyState = MyStates.S09_Restabit
+                        End If
+                    Else
+                        CommTimer += tmrMain.Interval / 1000
+                        If CommTimer > 3 Then
+                            MyState = MyStates.S01_Initializing
+                        End If
+                    End If
+
+                Case MyStates.S09_Restabit
+                    If _TimeToDebit Then
+                        DebitRequest()
+                    Else
+
+                        Resting += CType(sender, Timer).Interval / 1000
+                        If Resting > TimeBetweenCommands Then
+                            MyState += 1
+                        End If
+                    End If
+
+                Case MyStates.S10_RequestBalance
+                    If _TimeToDebit Then
+                        DebitRequest()
+                    Else
+                        'request balance
+                        Dim a As String
+                        a = ""
+                        SendToCoin(a)
+                        CommTimer = 0
+                        MyState += 1
+                    End If
+
+                Case MyStates.S11_WaitingBalance
+                    Dim timestr As String
+                    If ResponseReady Then
+                        'convert information
+
+
+                        If _TimeToDebit = True Then
+                            DebitRequest()
+                        Else
+                            'update cash deposited only if change in balance
+                            timestr = Format(Now, "hh:mm:ss")
+                            Try
+                                If _WaitForDebit > 0 Then
+                                    _WaitForDebit -= 1
+                                End If
+                                Dim highByte As Double
+                                Dim depositAmount As Double
+                                Dim lowByte As Double
+                                lowByte = Rxbuf(5)
+                                highByte = Rxbuf(4)
+                                depositAmount = ((highByte * 256) + lowByte) / 100
+                                'Now, Let's just say we see the same value twice
+                                If AmountDepositedRaw = depositAmount Then
+                                    AmountDepositedStable = depositAmount
+                                End If
+                                AmountDepositedRaw = depositAmount
+                                My.Forms.frmDatabase.Balance = "(Raw=" & _AmountDepositedRaw & " Stable=" & _AmountDepositedStable & " " & timestr & ")"
+                            Catch ex As Exception
+                                AmountDepositedRaw = 0
+                                My.Forms.frmDatabase.Balance = "(Err=" & ex.Message & " Stable=" & _AmountDepositedStable & " " & timestr & ")"
+                            End Try
+                            Resting = 0
+                            MyState = MyStates.S04_Restabit
+                        End If
+                    Else
+                        CommTimer += tmrMain.Interval / 1000
+                        If CommTimer > 3 Then
+                            MyState = MyStates.S01_Initializing
+                        End If
+                    End If
+
+                Case MyStates.S13_RequestGiveRefund
+                    Dim a(3) As Byte
+                    a(0) = 2 'length
+                    a(1) = 1 'address
+                    a(2) = 39 'Command HEX PAY
+                    a(3) = 3
+                    Dim stri As String
+                    stri = SendToCoinByte(a)
+                    My.Forms.frmDatabase.Pay.Clear()
+                    My.Forms.frmDatabase.Pay.TransType = "Refund"
+                    My.Forms.frmDatabase.Pay.Request = stri
+                    CommTimer = 0
+                    MyState = MyStates.S14_GetRefundResponse
+
+                Case MyStates.S14_GetRefundResponse
+                    If ResponseReady Then
                         MyState = MyStates.S04_Restabit
-                    End If
-                Else
-                    CommTimer += tmrMain.Interval / 1000
-                    If CommTimer > 3 Then
-                        MyState = MyStates.S01_Initializing
-                    End If
-                End If
-
-            Case MyStates.S13_RequestGiveRefund
-                Dim a(3) As Byte
-                a(0) = 2 'length
-                a(1) = 1 'address
-                a(2) = 39 'Command HEX PAY
-                a(3) = 3
-                Dim stri As String
-                stri = SendToCoinByte(a)
-                My.Forms.frmDatabase.Pay.Clear()
-                My.Forms.frmDatabase.Pay.TransType = "Refund"
-                My.Forms.frmDatabase.Pay.Request = stri
-                CommTimer = 0
-                MyState = MyStates.S14_GetRefundResponse
-
-            Case MyStates.S14_GetRefundResponse
-                If ResponseReady Then
-                    MyState = MyStates.S04_Restabit
-                    My.Forms.frmDatabase.Pay.Responselog = "Okay " & ByteToHexString(Rxbuf, Rxlen)
-                    My.Forms.frmDatabase.LogPayment()
-                Else
-                    CommTimer += tmrMain.Interval / 1000
-                    If CommTimer > 3 Then
-                        My.Forms.frmDatabase.Pay.Responselog = "Timeout"
+                        My.Forms.frmDatabase.Pay.Responselog = "Okay " & ByteToHexString(Rxbuf, Rxlen)
                         My.Forms.frmDatabase.LogPayment()
-                        MyState = MyStates.S01_Initializing
+                    Else
+                        CommTimer += tmrMain.Interval / 1000
+                        If CommTimer > 3 Then
+                            My.Forms.frmDatabase.Pay.Responselog = "Timeout"
+                            My.Forms.frmDatabase.LogPayment()
+                            MyState = MyStates.S01_Initializing
+                        End If
                     End If
-                End If
 
-            Case MyStates.S16_RequestDebit
-                DebitRequest()
+                Case MyStates.S16_RequestDebit
+                    DebitRequest()
 
-                MyState = MyStates.S17_WaitDebitResponse
+                    MyState = MyStates.S17_WaitDebitResponse
 
-            Case MyStates.S17_WaitDebitResponse
-                If ResponseReady Then
-                    MyState = MyStates.S04_Restabit
-                    My.Forms.frmDatabase.Pay.Responselog = "Okay " & ByteToHexString(Rxbuf, Rxlen)
-                    My.Forms.frmDatabase.LogPayment()
-                Else
-                    CommTimer += tmrMain.Interval / 1000
-                    If CommTimer > 3 Then
-                        MyState = MyStates.S01_Initializing
-                        My.Forms.frmDatabase.Pay.Responselog = "Timed Out"
+                Case MyStates.S17_WaitDebitResponse
+                    If ResponseReady Then
+                        MyState = MyStates.S04_Restabit
+                        My.Forms.frmDatabase.Pay.Responselog = "Okay " & ByteToHexString(Rxbuf, Rxlen)
                         My.Forms.frmDatabase.LogPayment()
+                    Else
+                        CommTimer += tmrMain.Interval / 1000
+                        If CommTimer > 3 Then
+                            MyState = MyStates.S01_Initializing
+                            My.Forms.frmDatabase.Pay.Responselog = "Timed Out"
+                            My.Forms.frmDatabase.LogPayment()
 
+                        End If
                     End If
-                End If
-            Case Else
-                '== recovery state ==
-                'we keep getting this error- Once it starts running on it's own it causes trouble
-                ' Slot machine interactions stop.  As if it's stopped getting back a response?
-                ' Hung unit?  We add code to every case at S02, S05- but sometimes it hangs before then.
-                MyState = MyStates.S04_RequestStatus
-        End Select
-        FlagEntered = False
+                Case Else
+                    '== recovery state ==
+                    'we keep getting this error- Once it starts running on it's own it causes trouble
+                    ' Slot machine interactions stop.  As if it's stopped getting back a response?
+                    ' Hung unit?  We add code to every case at S02, S05- but sometimes it hangs before then.
+                    MyState = MyStates.S04_RequestStatus
+            End Select
+        Finally
+            FlagEntered = False
+        End Try
     End Sub
 
     Private Sub DebitRequest()
