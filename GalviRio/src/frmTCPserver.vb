@@ -6,7 +6,7 @@ Public Class frmTCPserver
 
     Private ServerStarted As Boolean = False
 
-    Private rxbuf(1000) As String  ' for received data
+    Private rxbuf As New Dictionary(Of String, String)  ' for received data, by connection name
     Private TimeElapsed As Double = 0
 
 
@@ -68,12 +68,14 @@ Public Class frmTCPserver
             Dim ie As System.Net.IPEndPoint
             ie = newClient.Client.RemoteEndPoint
             txtLog.AppendText("Client Connection Accepted..." & vbCrLf)
-            Dim lvi As New ListViewItem() With {.Text = "Connection " & ie.Address.ToString(), .Tag = newClient}
+            ' The name (address and port) keys the client's buffer and SIP2 requests, as rows move up when others leave.
+            Dim lvi As New ListViewItem() With {.Text = "Connection " & ie.Address.ToString(), .Tag = newClient, .Name = ie.ToString()}
             lvi.SubItems.Add("")
             lvi.SubItems.Add("")
             lvi.SubItems.Add("")
             lvi.SubItems.Add("")
             lvConn.Items.Add(lvi)
+            rxbuf(lvi.Name) = ""
         End If
     End Sub
     Private Sub GetDisconnected_Tick(sender As Object, e As EventArgs) Handles tmrGetDisconnected.Tick
@@ -88,6 +90,7 @@ Public Class frmTCPserver
         For index = count - 1 To 0 Step -1
             Dim c As System.Net.Sockets.TcpClient = lvConn.Items(index).Tag
             If Not c.Connected Then
+                rxbuf.Remove(lvConn.Items(index).Name)
                 lvConn.Items(index).Remove()
                 Exit For ' do one at a time
             End If
@@ -107,29 +110,31 @@ Public Class frmTCPserver
                 If c.Connected Then
                     Dim n As System.Net.Sockets.NetworkStream = c.GetStream
                     If n.DataAvailable Then
+                        Dim key As String = lvConn.Items(index).Name
                         ' got some data, read it
                         Dim reply(c.ReceiveBufferSize) As Byte
                         n.Read(reply, 0, c.ReceiveBufferSize)
                         Dim response As String = System.Text.Encoding.ASCII.GetString(reply)
                         response = response.Substring(0, InStr(response, vbNullChar) - 1)
-                        rxbuf(index) &= response
-                        Dim pos As Integer = InStr(rxbuf(index), vbCr)
+                        rxbuf(key) &= response
+                        Dim pos As Integer = InStr(rxbuf(key), vbCr)
                         If pos Then
                             ' have CR now truncate
-                            rxbuf(index) = rxbuf(index).Substring(0, pos - 1)
-                            ProcessRequest(index, rxbuf(index))
-                            txtLog.AppendText("RX:" & rxbuf(index) & vbCrLf)
-                            lvConn.Items(index).SubItems(Columns.received).Text = rxbuf(index)
-                            rxbuf(index) = ""
+                            rxbuf(key) = rxbuf(key).Substring(0, pos - 1)
+                            ProcessRequest(index, rxbuf(key))
+                            txtLog.AppendText("RX:" & rxbuf(key) & vbCrLf)
+                            lvConn.Items(index).SubItems(Columns.received).Text = rxbuf(key)
+                            rxbuf(key) = ""
                             ' if got a request to close client then delete it then
                             ' exit loop, if we don't then the loop might try to process other
                             ' clients and generate index out of range errors
                             If lvConn.Items(index).SubItems(Columns.status).Text = "R" Then
+                                rxbuf.Remove(key)
                                 lvConn.Items(index).Remove()
                                 Exit For
                             End If
                         End If
-                        If Len(rxbuf(index)) > 1000 Then rxbuf(index) = ""
+                        If Len(rxbuf(key)) > 1000 Then rxbuf(key) = ""
                     End If
                 End If
             Next
@@ -149,7 +154,7 @@ Public Class frmTCPserver
         For index = 0 To count - 1
             If lvConn.Items(index).SubItems(Columns.status).Text = "W" Then
                 ' waiting for reply on connection[index] from SIP2, check status
-                status = FrmNetSip2.GetReply("R" & index, reply)
+                status = FrmNetSip2.GetReply("R" & lvConn.Items(index).Name, reply)
                 Select Case status
                     Case FrmNetSip2.Stati.Okay
                         ' Ready, send to client
@@ -187,7 +192,7 @@ Public Class frmTCPserver
                             ReplyToClient(index, reply)
                         Else
                             ' send to SIP2
-                            FrmNetSip2.SIPsend("R" & index, a)
+                            FrmNetSip2.SIPsend("R" & lvConn.Items(index).Name, a)
                             lvConn.Items(index).SubItems(Columns.status).Text = "W" ' waiting for reply from SIP2
                         End If
                     Catch ex As Exception

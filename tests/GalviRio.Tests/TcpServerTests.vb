@@ -40,6 +40,18 @@ Public Class TcpServerTests
                 Assert.Equal("Hello to you" & vbCr, Reply(s))
                 s.Write(Text.Encoding.ASCII.GetBytes("9900302.00" & vbCr), 0, 11)
                 Assert.StartsWith("98", Reply(s))
+                ' A second client's part-sent line is kept for it when the first client's BYE takes its row.
+                Using c2 As New TcpClient("127.0.0.1", port)
+                    Dim rows = Forms.frmTCPserver.lvConn.Items
+                    Assert.True(Pump(Function() rows.Count = 2, 10))
+                    Dim s2 = c2.GetStream()
+                    s2.Write(Text.Encoding.ASCII.GetBytes("HEL"), 0, 3)
+                    Pump(Function() False, 1)
+                    s.Write(Text.Encoding.ASCII.GetBytes("BYE" & vbCr), 0, 4)
+                    Assert.True(Pump(Function() rows.Count = 1, 10))
+                    s2.Write(Text.Encoding.ASCII.GetBytes("LO" & vbCr), 0, 3)
+                    Assert.Equal("Hello to you" & vbCr, Reply(s2))
+                End Using
             End Using
         Finally
             GalviRio.Opt.Options.ServerEnabled = False
