@@ -174,7 +174,7 @@ Module PrintCheckInReceipt
                 ' This keeps the aspect ratio at a fixed width of 280. For example, a 560×200
                 ' image becomes 280×100.
                 Dim newheight As Integer = newwidth / Pic.Width * Pic.Height
-                Dim destRect As New Rectangle(0, 0, newwidth, newheight)
+                Dim destRect As New Rectangle(0, CInt(yPos), newwidth, newheight)
 
                 ev.Graphics.DrawImage(Pic, destRect, srcRect, GraphicsUnit.Pixel)
                 ' Following text starts below the logo.

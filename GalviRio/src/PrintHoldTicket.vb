@@ -9,19 +9,21 @@ Module PrintHoldTicket
     Dim _Phone As String
     Dim _Destination As String
     Dim _Title As String
+    Dim thread1 As Threading.Thread
 
     ''' <summary>
     ''' The page handler reads these module fields rather than parameters, so they must all be set
-    ''' before the thread starts.
+    ''' before the thread starts, and only once the previous ticket's thread has drawn its page.
     ''' </summary>
     Public Sub PrintHold(ByVal HoldFor As String, ByVal Email As String, ByVal Phone As String, ByVal Destination As String, ByVal Title As String)
+        If thread1 IsNot Nothing Then thread1.Join()
         _HoldFor = HoldFor
         _Email = Email
         _Phone = Phone
         _Destination = Destination
         _Title = Title
         ' Printing runs on its own thread so the caller returns before the job is spooled.
-        Dim thread1 As New Threading.Thread(AddressOf PrintHoldTicket_NewThread)
+        thread1 = New Threading.Thread(AddressOf PrintHoldTicket_NewThread)
         thread1.Start()
     End Sub
 
@@ -259,7 +261,7 @@ Module PrintHoldTicket
                 ' ratio survives. For example, a 560x200 image gives (280 / 560) * 200 = 100.
                 iNewHeight = (iNewWidth / iImage.Width) * iImage.Height
 
-                iDestRec = New Rectangle(0, 0, iNewWidth, iNewHeight)
+                iDestRec = New Rectangle(0, CInt(yPos), iNewWidth, iNewHeight)
 
                 ev.Graphics.DrawImage(iImage, iDestRec, iSrcRec, GraphicsUnit.Pixel)
 

@@ -399,7 +399,10 @@ Public Class frmCard
         btnSound.Visible = IsOn
         btnEnglish.Visible = IsOn
         btnSpanish.Visible = IsOn
-        btnOtherLang.Visible = IsOn
+        ' The Donate or Check In button set above keeps the Other Languages spot.
+        If Not (Opt.Patron.Options.CheckInButtonMain Or ((Payment.CoinEnabled Or Payment.CreditCardEnabled) AndAlso Payment.DonateButtonEnabled)) Then
+            btnOtherLang.Visible = IsOn
+        End If
         btnSound.Visible = IsOn
         If Master.Library = Master.Libraries.SynevelUnivBraridex Or Master.Library = Master.Libraries.PeldaRa Then
             btnOtherLang.Visible = False
@@ -1057,13 +1060,14 @@ Public Class frmCard
         If MyState = States.c07_Inactive Then Exit Sub
 
 
-        InputPin(IOpin.C2_person_detector)
+        Dim PersonPresent As Boolean = InputPin(IOpin.C2_person_detector)
         If Master.Library = Master.Libraries.SynevelUnivBraridex Then
             ' check inputs
             Static PersonGoneTicks As Integer
 
             ' person gone for long time turn off
             PersonGoneTicks += 1
+            If PersonPresent Then PersonGoneTicks = 0
             If PersonGoneTicks > 30 Then
                 PersonGoneTicks = 0
                 OutputPin(IOpin.E0_motor_scanner_swing, False)

@@ -13,6 +13,8 @@ Public Class CheckinTests
         Try
             Dim start = Date.Now.AddSeconds(-1)
             Forms.frmCard.Start()
+            ' The Check-In button takes the Other Languages spot, which stays hidden.
+            Assert.True(Forms.frmCard.BtnCheckin1.Visible AndAlso Not Forms.frmCard.btnOtherLang.Visible)
             Tap(Forms.frmCard.BtnCheckin1.lblBig)
             Assert.True(Forms.frmCheckIn.Visible)
             Forms.frmNet.InsertBarcode("31000000000008")
@@ -25,6 +27,38 @@ Public Class CheckinTests
         Finally
             Forms.frmCheckIn.GotoFormCard()
             StopStandIn(server)
+        End Try
+    End Sub
+
+    ''' <summary>A logo set to the bottom is drawn below the hold slip's and the receipt's text, not over it at the top.</summary>
+    <Fact>
+    Public Sub Logo_at_the_bottom_is_drawn_below_the_hold_slip_and_the_checkin_receipt()
+        Dim media = GalviRio.modGlobals.MediaFolder
+        GalviRio.modGlobals.MediaFolder = "/GalviRio/Media/"
+        Directory.CreateDirectory("/GalviRio/Media")
+        Using logo As New Drawing.Bitmap(56, 20)
+            Using g = Drawing.Graphics.FromImage(logo)
+                g.Clear(Drawing.Color.Red)
+            End Using
+            logo.Save("/GalviRio/Media/logo.jpg", Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Options.ReceiptLogoPos_CI = Options.LogoPosition.Bottom
+        Try
+            For Each name In {"GalviRio.PrintHoldTicket", "GalviRio.PrintCheckInReceipt"}
+                Using page As New Drawing.Bitmap(300, 3000), g = Drawing.Graphics.FromImage(page)
+                    g.Clear(Drawing.Color.White)
+                    Dim printPage = GetType(GalviRio.frmCheckIn).Assembly.GetType(name).GetMethod("Pd_PrintPage", BindingFlags.NonPublic Or BindingFlags.Static)
+                    Dim bounds As New Drawing.Rectangle(0, 0, 300, 3000)
+                    printPage.Invoke(Nothing, {Nothing, New Drawing.Printing.PrintPageEventArgs(g, bounds, bounds, New Drawing.Printing.PageSettings())})
+                    Dim red = Function(y As Integer) page.GetPixel(270, y).R > 200 AndAlso page.GetPixel(270, y).G < 80
+                    Assert.False(red(5), name)
+                    Assert.True(Enumerable.Range(0, 3000).Any(red), name)
+                End Using
+            Next
+        Finally
+            Options.ReceiptLogoPos_CI = Options.LogoPosition.Top
+            GalviRio.modGlobals.MediaFolder = media
+            File.Delete("/GalviRio/Media/logo.jpg")
         End Try
     End Sub
 

@@ -39,6 +39,22 @@ Public Class HardwareTests
         Assert.False(GalviRio.IOmod.InputPin(GalviRio.IOmod.IOpin.C2_person_detector))
     End Sub
 
+    ''' <summary>On that site's card screen the scanner motor stays on while the person detector sees someone.</summary>
+    <Fact>
+    Public Sub Person_detector_keeps_the_scanner_on_at_the_site_that_switches_it_off_when_nobody_is_there()
+        UseBoards(6)
+        Dim server = StartCardScreen()
+        Try
+            GalviRio.Master.Library = GalviRio.Master.Libraries.SynevelUnivBraridex
+            GalviRio.IOmod.OutputPin(GalviRio.IOmod.IOpin.E0_motor_scanner_swing, True)
+            Pump(Function() False, 8)
+            Assert.True(GalviRio.IOmod.GetLastOutputState(GalviRio.IOmod.IOpin.E0_motor_scanner_swing))
+        Finally
+            GalviRio.Master.Library = GalviRio.Master.Libraries.NotSet
+            StopStandIn(server)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Desensitize_on_the_main_IO_board_holds_the_DC_coils_while_the_magnet_moves()
         Dim io = UseBoards(6)(0)
