@@ -617,7 +617,13 @@ Public Class FrmCheckOut
                         'we now change the due date of DVDs offline
                         ShowOfflineDueDate()
 
-                        FrmOffline.SaveOffLine(new_patronid, new_itemid, new_duedate)
+                        If Not FrmOffline.SaveOffLine(new_patronid, new_itemid, new_duedate) Then
+                            ' Not recorded, so not checked out: the patron takes it to the desk.
+                            MyState = States.WaitEmpty
+                            DisplayError(Errors.GotoDesk)
+                            Language.Sound(Language.LangID, "056_see_desk")
+                            Exit Select
+                        End If
 
                         Dim price As String = ""
 
@@ -1005,7 +1011,9 @@ Public Class FrmCheckOut
         str = str + "Y"
         str = str + frmNet.SipFixDate(Now)
         str = str + frmNet.SipFixDate(Now)
-        str = str + "|AB" & bar & delimiter
+        str = str + "AO" & AO & delimiter
+        str = str + "AB" & bar & delimiter
+        str = str + "AC" & AC & delimiter
         If Opt.Patron.Options.PasswordRequired Then
             str = str + "AD" & Patron.PIN & delimiter
         End If

@@ -223,7 +223,7 @@ Public Class FrmOffline
         Next
     End Function
 
-    Public Sub SaveOffLine(ByVal PatronID As String, ByVal ItemID As String, ByVal DateDue As String)
+    Public Function SaveOffLine(ByVal PatronID As String, ByVal ItemID As String, ByVal DateDue As String) As Boolean
         Dim CheckedOutOffline As Boolean = False
         Dim cn As OleDbConnection = Nothing
         Dim strSQL As String = ""
@@ -277,13 +277,14 @@ Public Class FrmOffline
             dgv.Rows(row).Cells("colStatus").Value = ""
             row += 1
             _ShowStat()
+            Return True
         Catch ex As Exception
-
+            Return False
         Finally
             If cn IsNot Nothing Then cn.Close()
         End Try
 
-    End Sub
+    End Function
 
     Public Sub Start(Optional ByVal Show_me As Boolean = False)
         Opt.Options.GetForm(Me)

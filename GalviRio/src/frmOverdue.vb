@@ -39,6 +39,7 @@ Public Class frmOverdue
     End Sub
 
     Public Sub GotoResumeCheckout()
+        TimersStopForScreenExit()
         FrmCheckOut.ResumeFromDialog()
         FrmCheckOut.Focus()
         FrmCheckOut.Show()

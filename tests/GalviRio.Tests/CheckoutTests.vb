@@ -89,6 +89,8 @@ Public Class CheckoutTests
             ' The check-in reply (10) must put checkout back to waiting for items, not its 6 s timeout.
             Assert.True(Pump(Function() Forms.frmDatabase.Responselog.StartsWith("10") AndAlso
                                  Forms.FrmCheckOut.lblDebug3.Text = "WaitingItem2", 4))
+            ' The 09 carries the institution and terminal password fields, as the check-in screen's does.
+            Assert.Matches("^09Y.{36}AO" & GalviRio.modGlobals.AO & "\|AB31000000000004\|AC", Forms.frmDatabase.Request)
             Assert.Equal(0, Grid.RowCount)
             WhenShown(Forms.frmMediaFeeAccept, Forms.frmMediaFeeAccept.btnYes)
             Forms.frmNet.BarcodeAllowDupe(10)

@@ -37,6 +37,12 @@ Public Class OfflineTests
             Assert.True(Pump(Function() queue.RowCount = 1, 30))
             Forms.frmNet.InsertBarcode("31000000000099")
             Assert.True(Pump(Function() queue.RowCount = 2, 30))
+            ' A checkout that can't be saved (offline.mdb gone) is not listed: the patron is sent to the desk.
+            File.Move("/GalviRio/offline.mdb", "/GalviRio/offline.away")
+            Forms.frmNet.InsertBarcode("31000000000003")
+            Assert.True(Pump(Function() Forms.FrmCheckOut.lblInfo.Text = GalviRio.Language.Mess(56) AndAlso GalviRio.Language.Mess(56) <> "", 30))
+            Assert.Equal({2, 2}, {queue.RowCount, Forms.FrmCheckOut.dgv.RowCount})
+            File.Move("/GalviRio/offline.away", "/GalviRio/offline.mdb")
             Forms.FrmCheckOut.GotoFormCard()
 
             server = StartStandIn("Sip2Server", port, FreePort().ToString())
