@@ -8,8 +8,12 @@ Imports HIDIOWINCS
 Public Class HardwareTests
     Implements IDisposable
 
-    ''' <summary>Plugs in boards 1, 2, 3 with these roles and lets FrmDelcom scan them.</summary>
+    ''' <summary>
+    ''' Plugs in boards 1, 2, 3 with these roles and lets FrmDelcom scan them. A card screen left
+    ''' on by an earlier test is made inactive, so its person-detector tick writes to no board.
+    ''' </summary>
     Friend Shared Function UseBoards(ParamArray roles As UInteger()) As List(Of DelcomHID.Board)
+        GalviRio.My.MyProject.Forms.frmCard.MyState = GalviRio.frmCard.States.c07_Inactive
         DelcomHID.Boards.Clear()
         For Each r In roles
             DelcomHID.Boards.Add(New DelcomHID.Board With {.Role = r})
